@@ -1,0 +1,52 @@
+Partial Class frmFonts
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlDialogResult As System.Windows.Forms.Panel
+    Friend WithEvents Panel54 As System.Windows.Forms.Panel
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOk As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents RadioButton50 As RadioButton
+    Friend WithEvents RadioButton49 As RadioButton
+    Friend WithEvents RadioButton48 As RadioButton
+    Friend WithEvents RadioButton47 As RadioButton
+    Friend WithEvents RadioButton46 As RadioButton
+    Friend WithEvents RadioButton45 As RadioButton
+    Friend WithEvents RadioButton44 As RadioButton
+    Friend WithEvents RadioButton43 As RadioButton
+    Friend WithEvents RadioButton42 As RadioButton
+    Friend WithEvents RadioButton41 As RadioButton
+    Friend WithEvents RadioButton40 As RadioButton
+    Friend WithEvents RadioButton39 As RadioButton
+    Friend WithEvents RadioButton38 As RadioButton
+    Friend WithEvents RadioButton37 As RadioButton
+    Friend WithEvents RadioButton36 As RadioButton
+    Friend WithEvents RadioButton35 As RadioButton
+    Friend WithEvents RadioButton34 As RadioButton
+    Friend WithEvents RadioButton33 As RadioButton
+    Friend WithEvents RadioButton32 As RadioButton
+    Friend WithEvents RadioButton31 As RadioButton
+    Friend WithEvents RadioButton30 As RadioButton
+    Friend WithEvents RadioButton29 As RadioButton
+    Friend WithEvents RadioButton28 As RadioButton
+    Friend WithEvents RadioButton27 As RadioButton
+    Friend WithEvents RadioButton26 As RadioButton
+    Friend WithEvents RadioButton25 As RadioButton
+    Friend WithEvents RadioButton24 As RadioButton
+    Friend WithEvents RadioButton23 As RadioButton
+    Friend WithEvents RadioButton22 As RadioButton
+    Friend WithEvents RadioButton21 As RadioButton
+    Friend WithEvents RadioButton20 As RadioButton
+    Friend WithEvents RadioButton19 As RadioButton
+    Friend WithEvents RadioButton18 As RadioButton
+    Friend WithEvents RadioButton17 As RadioButton
+    Friend WithEvents RadioButton16 As RadioButton
+    Friend WithEvents RadioButton15 As RadioButton
+    Friend WithEvents RadioButton14 As RadioButton
+    Friend WithEvents RadioButton13 As RadioButton
+    Friend WithEvents RadioButton12 As RadioButton
+    Friend WithEvents RadioButton11 As RadioButton
+    Friend WithEvents RadioButton10 As RadioButton
+End Class

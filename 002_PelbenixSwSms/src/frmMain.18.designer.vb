@@ -1,0 +1,8 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+End Class
+
+Public Class tmp
+
+End Class

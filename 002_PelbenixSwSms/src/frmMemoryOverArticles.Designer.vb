@@ -1,0 +1,125 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMemoryOverArticles
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMemoryOverArticles))
+        Me.pnlDialogResult = New System.Windows.Forms.Panel()
+        Me.Panel54 = New System.Windows.Forms.Panel()
+        Me.btnCancel = New System.Windows.Forms.Button()
+        Me.btnOk = New System.Windows.Forms.Button()
+        Me.panelScaleSettings = New System.Windows.Forms.Panel()
+        Me.lvArticles = New System.Windows.Forms.ListView()
+        Me.pnlDialogResult.SuspendLayout()
+        Me.Panel54.SuspendLayout()
+        Me.panelScaleSettings.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pnlDialogResult
+        '
+        Me.pnlDialogResult.Controls.Add(Me.Panel54)
+        Me.pnlDialogResult.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.pnlDialogResult.Location = New System.Drawing.Point(0, 417)
+        Me.pnlDialogResult.Name = "pnlDialogResult"
+        Me.pnlDialogResult.Size = New System.Drawing.Size(800, 33)
+        Me.pnlDialogResult.TabIndex = 8
+        '
+        'Panel54
+        '
+        Me.Panel54.Controls.Add(Me.btnCancel)
+        Me.Panel54.Controls.Add(Me.btnOk)
+        Me.Panel54.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Panel54.Location = New System.Drawing.Point(620, 0)
+        Me.Panel54.Name = "Panel54"
+        Me.Panel54.Size = New System.Drawing.Size(180, 33)
+        Me.Panel54.TabIndex = 0
+        '
+        'btnCancel
+        '
+        Me.btnCancel.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.btnCancel.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnCancel.Location = New System.Drawing.Point(93, 6)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(75, 23)
+        Me.btnCancel.TabIndex = 0
+        Me.btnCancel.Text = "&Zrušiť"
+        Me.btnCancel.UseVisualStyleBackColor = False
+        '
+        'btnOk
+        '
+        Me.btnOk.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.btnOk.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnOk.Location = New System.Drawing.Point(12, 6)
+        Me.btnOk.Name = "btnOk"
+        Me.btnOk.Size = New System.Drawing.Size(75, 23)
+        Me.btnOk.TabIndex = 1
+        Me.btnOk.Text = "&Použiť"
+        Me.btnOk.UseVisualStyleBackColor = False
+        Me.btnOk.Visible = False
+        '
+        'panelScaleSettings
+        '
+        Me.panelScaleSettings.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.panelScaleSettings.Controls.Add(Me.lvArticles)
+        Me.panelScaleSettings.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.panelScaleSettings.Location = New System.Drawing.Point(0, 0)
+        Me.panelScaleSettings.Name = "panelScaleSettings"
+        Me.panelScaleSettings.Padding = New System.Windows.Forms.Padding(5)
+        Me.panelScaleSettings.Size = New System.Drawing.Size(800, 417)
+        Me.panelScaleSettings.TabIndex = 11
+        '
+        'lvArticles
+        '
+        Me.lvArticles.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.lvArticles.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lvArticles.HideSelection = False
+        Me.lvArticles.Location = New System.Drawing.Point(5, 5)
+        Me.lvArticles.Name = "lvArticles"
+        Me.lvArticles.Size = New System.Drawing.Size(790, 407)
+        Me.lvArticles.TabIndex = 0
+        Me.lvArticles.UseCompatibleStateImageBehavior = False
+        '
+        'frmMemoryOverArticles
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(800, 450)
+        Me.Controls.Add(Me.panelScaleSettings)
+        Me.Controls.Add(Me.pnlDialogResult)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.Name = "frmMemoryOverArticles"
+        Me.Text = "PLU - Pamäť"
+        Me.pnlDialogResult.ResumeLayout(False)
+        Me.Panel54.ResumeLayout(False)
+        Me.panelScaleSettings.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents pnlDialogResult As System.Windows.Forms.Panel
+    Friend WithEvents Panel54 As System.Windows.Forms.Panel
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOk As System.Windows.Forms.Button
+    Friend WithEvents panelScaleSettings As Panel
+    Friend WithEvents lvArticles As ListView
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmPrintFormBodyItems
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtPrintFormName As System.Windows.Forms.TextBox
+    Friend WithEvents tsBtnDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtPrintFormDescription As System.Windows.Forms.TextBox
+    Friend WithEvents txtTmp As System.Windows.Forms.TextBox
+    Friend WithEvents Panel17 As System.Windows.Forms.Panel
+    Friend WithEvents lblLabelNumber As System.Windows.Forms.Label
+    Friend WithEvents cboLabelNumber As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCoef As System.Windows.Forms.Label
+    Friend WithEvents lblWidth As System.Windows.Forms.Label
+    Friend WithEvents tbCoef As System.Windows.Forms.TrackBar
+    Friend WithEvents tbWidth As System.Windows.Forms.TrackBar
+    Friend WithEvents tbCoefWhole As System.Windows.Forms.TrackBar
+    Friend WithEvents Panel18 As System.Windows.Forms.Panel
+    Friend WithEvents pbSendingStatus As System.Windows.Forms.ProgressBar
+    Friend WithEvents Panel19 As System.Windows.Forms.Panel
+    Friend WithEvents lblLabelHeight As System.Windows.Forms.Label
+    Friend WithEvents txtLabelHeight As System.Windows.Forms.TextBox
+    Friend WithEvents tsBtnAdd As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents tsBtnAddPluS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddPluSName As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddPluSDesc1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddPluSDesc2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddPluSDesc3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddPluSDesc4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddPluSDesc5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddPluSDesc6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddPluSDesc7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddPluSDesc8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddPluSDesc9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddWeight As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddTare As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddDate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddDatePacking As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddDateBestBefore As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddDateExpiry As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddUnitPrice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddTotal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddTotalWeight As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddTotalOperations As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddTotalPrice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddTotalText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddFreeText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddFreeText1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddFreeText2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddFreeText3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddFreeText4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsBtnAddFreeText5 As System.Windows.Forms.ToolStripMenuItem
+End Class

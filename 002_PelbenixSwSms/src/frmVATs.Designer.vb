@@ -1,0 +1,109 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmVATs
+    Inherits System.Windows.Forms.Form
+
+    'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Richiesto da Progettazione Windows Form
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
+    'Può essere modificata in Progettazione Windows Form.  
+    'Non modificarla nell'editor del codice.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmVATs))
+        Me.lvVATs = New System.Windows.Forms.ListView()
+        Me.pnlDialogResult = New System.Windows.Forms.Panel()
+        Me.Panel54 = New System.Windows.Forms.Panel()
+        Me.btnCancel = New System.Windows.Forms.Button()
+        Me.btnOk = New System.Windows.Forms.Button()
+        Me.pnlDialogResult.SuspendLayout()
+        Me.Panel54.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'lvVATs
+        '
+        Me.lvVATs.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lvVATs.Location = New System.Drawing.Point(0, 0)
+        Me.lvVATs.Name = "lvVATs"
+        Me.lvVATs.Size = New System.Drawing.Size(594, 339)
+        Me.lvVATs.TabIndex = 2
+        Me.lvVATs.UseCompatibleStateImageBehavior = False
+        '
+        'pnlDialogResult
+        '
+        Me.pnlDialogResult.Controls.Add(Me.Panel54)
+        Me.pnlDialogResult.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.pnlDialogResult.Location = New System.Drawing.Point(0, 339)
+        Me.pnlDialogResult.Name = "pnlDialogResult"
+        Me.pnlDialogResult.Size = New System.Drawing.Size(594, 33)
+        Me.pnlDialogResult.TabIndex = 3
+        '
+        'Panel54
+        '
+        Me.Panel54.Controls.Add(Me.btnCancel)
+        Me.Panel54.Controls.Add(Me.btnOk)
+        Me.Panel54.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Panel54.Location = New System.Drawing.Point(414, 0)
+        Me.Panel54.Name = "Panel54"
+        Me.Panel54.Size = New System.Drawing.Size(180, 33)
+        Me.Panel54.TabIndex = 0
+        '
+        'btnCancel
+        '
+        Me.btnCancel.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.btnCancel.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnCancel.Location = New System.Drawing.Point(10, 5)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(75, 23)
+        Me.btnCancel.TabIndex = 0
+        Me.btnCancel.Text = "&Zrušiť"
+        Me.btnCancel.UseVisualStyleBackColor = False
+        '
+        'btnOk
+        '
+        Me.btnOk.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.btnOk.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnOk.Location = New System.Drawing.Point(90, 5)
+        Me.btnOk.Name = "btnOk"
+        Me.btnOk.Size = New System.Drawing.Size(75, 23)
+        Me.btnOk.TabIndex = 1
+        Me.btnOk.Text = "&Použiť"
+        Me.btnOk.UseVisualStyleBackColor = False
+        '
+        'frmVATs
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.DimGray
+        Me.ClientSize = New System.Drawing.Size(594, 372)
+        Me.Controls.Add(Me.lvVATs)
+        Me.Controls.Add(Me.pnlDialogResult)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmVATs"
+        Me.Text = "frmVATs"
+        Me.pnlDialogResult.ResumeLayout(False)
+        Me.Panel54.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents lvVATs As System.Windows.Forms.ListView
+    Friend WithEvents pnlDialogResult As System.Windows.Forms.Panel
+    Friend WithEvents Panel54 As System.Windows.Forms.Panel
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOk As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' Axis along which objects are distributed.
+''' </summary>
+Public Enum Distribution
+    Horizontal
+    Vertical
+End Enum
