@@ -240,6 +240,25 @@ namespace ElbeNix {
         public short lMix;
         
         public int nPeso;
+        
+        public int Traza;
+        
+        public short lTraza;
+    }
+    
+    /// <summary>
+    /// Trazabilidad
+    /// </summary>
+    [StructLayout(LayoutKind.Sequential, Pack=4)]
+    public struct Trazabilidad {
+        
+        public int Code;
+        
+        [MarshalAs(UnmanagedType.BStr)]
+        public string Id;
+        
+        [MarshalAs(UnmanagedType.ByValArray, SizeConst=41, ArraySubType=UnmanagedType.BStr)]
+        public string[] DescTraza;
     }
     
     /// <summary>
