@@ -1,10 +1,5 @@
 Partial Public Class cApplication
 
-    Private Property mSelectedScale As cScale
-    Private Property EuroScale As ElbeNix.Garrenia
-    Private Property mPelravio As cPelravio
-    Public ReadOnly Property Pelravio As cPelravio
-    Public Property MUI As cMUI
     ''' <summary>
     ''' Returns Configure's nonzero code if connecting fails, Erase_Totals' result otherwise, and -1
     ''' on any exception. Every exit path restores the default cursor.

@@ -5,12 +5,8 @@ Imports System.Windows.Forms
 Partial Public Class cApplication
 
 
-    Public WithEvents MUI As cMUI
 
-    Property Id As Int64
 
-    Public Property OK As Boolean
-    Public Property SelectedScale As cScale
 
 #Region " Delete Shop "
     '********************************************************************************************

@@ -14,7 +14,6 @@ Imports System.Security.Cryptography
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Public Property Id As Int64
 
 #Region "DALLAZA SCALE EVENTHANDLER"
 

@@ -3,7 +3,6 @@ Option Explicit On
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents ProgramExitTimer, NewTicketsTimer, MemoryAllocationErrorTimer As Timer
 
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

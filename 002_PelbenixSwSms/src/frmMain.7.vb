@@ -4,8 +4,6 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 #Region "Variables"
-    Property Id As Long
-    Property OK As Boolean
 
 #End Region
 

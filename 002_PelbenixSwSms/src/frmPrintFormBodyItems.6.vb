@@ -13,7 +13,6 @@ Partial Public Class frmPrintFormBodyItems
 
 #Region "Public Properties"
 
-    Public Property Id() As Long
 
 #End Region
 
