@@ -32,6 +32,7 @@ Public Class DallazaArticleMemoryStatus
     Private mUse_LongText As Boolean = False
     Private mTextLength As Integer = 0
     Private mIngredientsLinesNeeded As Integer = 0
+    Private mError_LongTextOversize As Boolean = False
 #End Region
 
 
@@ -63,6 +64,15 @@ Public Class DallazaArticleMemoryStatus
         End Get
         Set(value As Integer)
             mIngredientsLinesNeeded = value
+        End Set
+    End Property
+
+    Public Property Error_LongTextOversize As Boolean
+        Get
+            Return mError_LongTextOversize
+        End Get
+        Set(value As Boolean)
+            mError_LongTextOversize = value
         End Set
     End Property
 

@@ -6,7 +6,6 @@ Imports System
 Imports System.ComponentModel
 Imports System.Threading
 Imports iLogLibrary
-Imports System.String
 Imports System.Array
 
 ''' <summary>
@@ -627,7 +626,7 @@ Public Class DallazaScale
                     ' DoEvents lets the form handle input while this loop spins. Another call on
                     ' this object can therefore start before the current one returns, and both
                     ' would use the same Port, Instring, Command and mERR.
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
 
                 Loop While CRpos <= 0
 
@@ -708,7 +707,7 @@ Public Class DallazaScale
                     ' Dividing by count + 1 keeps the percentage below 100. With 10 tares the last
                     ' step shows Int(1000 / 11) = 90.
                     f.SetProgressValue("Import ", CInt(Int(i * 100 / (tmpTareSelected + 1))), i, tmpTareSelected)
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
 
 
                     Dim TareString As String = ""
@@ -823,7 +822,7 @@ Public Class DallazaScale
                                 Exit Do
                             End If
 
-                            Application.DoEvents()
+                            System.Windows.Forms.Application.DoEvents()
 
                         Loop While CRpos <= 0
 
@@ -1013,7 +1012,7 @@ L_ERR:
                                 Exit Do
                             End If
 
-                            Application.DoEvents()
+                            System.Windows.Forms.Application.DoEvents()
 
                         Loop While CRpos <= 0
 
@@ -1202,7 +1201,7 @@ L_ERR:
                                 Exit Do
                             End If
 
-                            Application.DoEvents()
+                            System.Windows.Forms.Application.DoEvents()
 
                         Loop While CRpos <= 0
 
@@ -1505,7 +1504,7 @@ L_ERR:
                             Exit Do
                         End If
 
-                        Application.DoEvents()
+                        System.Windows.Forms.Application.DoEvents()
 
                     Loop While CRpos <= 0
 
@@ -1659,7 +1658,7 @@ L_ERR:
                                         Exit Do
                                     End If
 
-                                    Application.DoEvents()
+                                    System.Windows.Forms.Application.DoEvents()
 
                                 Loop While CRpos <= 0
 
@@ -1890,7 +1889,7 @@ L_ERR:
                             Exit Do
                         End If
 
-                        Application.DoEvents()
+                        System.Windows.Forms.Application.DoEvents()
 
                     Loop While CRpos <= 0
 

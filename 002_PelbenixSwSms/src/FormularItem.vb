@@ -17,6 +17,19 @@ Public Class FormularItem
         Middle = 1
         Right = 2
     End Enum
+    ''' <summary>ItemSize: the glyph size of a text item, or 4 for a barcode.</summary>
+    Public Enum eFontSize
+        _12x16 = 0
+        _16x24 = 1
+        _48x16 = 2
+        _48x24 = 3
+        _Barcode = 4
+    End Enum
+    ''' <summary>The label an item belongs to, in the order of the designer's cboItemType.</summary>
+    Public Enum eItemType
+        [Single] = 0
+        Total = 1
+    End Enum
     Private mId As Long
     Private mOk As Boolean = False
     Private mVersion As String = "1.0.0.0"

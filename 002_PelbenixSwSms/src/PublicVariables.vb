@@ -6,6 +6,7 @@ Module PublicVariables
 
     Public DataStore As New cDatabase
     Public EpCom As New cApplication
+    Public iSpecChar As String = "''"
     Public iLog As New Pelbenix.Application.Log.Ilog(ThisApplicationPath & "\" & EpCom.AppName & ".apl", ThisApplicationPath & "\" & EpCom.AppName & ".erl")
     Public AppUser = New User
     Public DigitTable(,) As Integer = {{0, 0, 0}, {2, 5, 5}, {4, 1, 9}, {6, 6, 4}, {8, 2, 8}, {9, 7, 3}, {1, 3, 7}, {3, 8, 2}, {5, 4, 6}, {7, 9, 1}}
@@ -38,7 +39,7 @@ Module PublicVariables
                 If (Math.Abs(TimeDiff.TotalMilliseconds) < ms) Then
                     ' DoEvents keeps the form responsive, but queued events, clicks included, run
                     ' inside this wait.
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
                 Else
                     Exit Do
                 End If

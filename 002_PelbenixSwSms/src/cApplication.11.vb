@@ -278,19 +278,19 @@ Partial Public Class cApplication
         ' copied. EuroScale takes the Garrenia_Vat fields, and Pelravio takes the cVAT object.
         If CommonData Then
           PublicVariables.DataStore.GetVATs(mCommonScale.VATs)
-          ScaleVATs.type1 = mCommonScale.VATs.VAT_1
-          ScaleVATs.type2 = mCommonScale.VATs.VAT_2
-          ScaleVATs.type3 = mCommonScale.VATs.VAT_3
-          ScaleVATs.type4 = mCommonScale.VATs.VAT_4
-          ScaleVATs.type5 = mCommonScale.VATs.VAT_5
+          ScaleVATs.type1 = mCommonScale.VATs.Rate(1)
+          ScaleVATs.type2 = mCommonScale.VATs.Rate(2)
+          ScaleVATs.type3 = mCommonScale.VATs.Rate(3)
+          ScaleVATs.type4 = mCommonScale.VATs.Rate(4)
+          ScaleVATs.type5 = mCommonScale.VATs.Rate(5)
           VATs = mCommonScale.VATs
         Else
           PublicVariables.DataStore.GetVATs(Scale.VATs)
-          ScaleVATs.type1 = Scale.VATs.VAT_1
-          ScaleVATs.type2 = Scale.VATs.VAT_2
-          ScaleVATs.type3 = Scale.VATs.VAT_3
-          ScaleVATs.type4 = Scale.VATs.VAT_4
-          ScaleVATs.type5 = Scale.VATs.VAT_5
+          ScaleVATs.type1 = Scale.VATs.Rate(1)
+          ScaleVATs.type2 = Scale.VATs.Rate(2)
+          ScaleVATs.type3 = Scale.VATs.Rate(3)
+          ScaleVATs.type4 = Scale.VATs.Rate(4)
+          ScaleVATs.type5 = Scale.VATs.Rate(5)
           VATs = Scale.VATs
         End If
 
@@ -347,7 +347,7 @@ Partial Public Class cApplication
             mPelravio.DataBits = Scale.RS232DataBits
             mPelravio.StopBits = Scale.RS232StopBits
             mPelravio.ScaleNumber = Scale.Number.ToString.PadLeft(2, "0")
-          Case cScale.ScaleType.Dallaza
+          Case cScale.ScaleType.DallazaArgeo
             .SubItems.Add(Scale.RS232PortName)
             mDallaza.PortName = Scale.RS232PortName
             mDallaza.BaudRate = Scale.RS232BaudRate
@@ -364,7 +364,7 @@ Partial Public Class cApplication
           Case cScale.ScaleType.EuroScale
           Case cScale.ScaleType.Pelravio  '>Pelravio
             Result = mPelravio.RequestScale
-          Case cScale.ScaleType.Dallaza
+          Case cScale.ScaleType.DallazaArgeo
             Result = mDallaza.RequestScale
         End Select
 
@@ -384,7 +384,7 @@ Partial Public Class cApplication
           Case cScale.ScaleType.Pelravio  '>Pelravio
             Result = mPelravio.WriteTares(Scale.Tares)
             mPelravio.CloseScale()
-          Case cScale.ScaleType.Dallaza
+          Case cScale.ScaleType.DallazaArgeo
             ' Dallaza receives the whole scale and decides from SendInternalTares which tares to
             ' write. It is not closed here.
             Result = mDallaza.WriteTares(Scale, SendInternalTares)

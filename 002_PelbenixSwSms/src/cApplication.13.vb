@@ -46,7 +46,7 @@ Partial Public Class cApplication
 
                     lvi.SubItems.Add(Scale.IpAdress)
 
-                Case cScale.ScaleType.PelravioHold
+                Case cScale.ScaleType.Pelravio
 
                     lvi.SubItems.Add(Scale.RS232PortName)
 
@@ -112,7 +112,7 @@ Partial Public Class cApplication
                     ' the whole send.
                     AutoContinueTimer.Start()
 
-                Case cScale.ScaleType.PelravioHold
+                Case cScale.ScaleType.Pelravio
 
                     iResult = CInt(mPelravio.RequestScale) ' scale response
 
@@ -425,7 +425,7 @@ Partial Public Class cApplication
                             ' The width argument is 25 for EuroScale and PelravioHold and 30 for
                             ' DallazaArgeo. Any other type skips the split.
                             Select Case Scale.Type
-                                Case cScale.ScaleType.EuroScale, cScale.ScaleType.PelravioHold
+                                Case cScale.ScaleType.EuroScale, cScale.ScaleType.Pelravio
                                     PublicVariables.EpCom.SplitArticleNameToTexts(mArticle, 25, True)
                                 Case cScale.ScaleType.DallazaArgeo
                                     PublicVariables.EpCom.SplitArticleNameToTexts(mArticle, 30, True)
@@ -436,7 +436,7 @@ Partial Public Class cApplication
                         If mArticle.LongText.Length > 0 Then
 
                             Select Case Scale.Type
-                                Case cScale.ScaleType.EuroScale, cScale.ScaleType.PelravioHold
+                                Case cScale.ScaleType.EuroScale, cScale.ScaleType.Pelravio
                                     PublicVariables.EpCom.AddLongTextToArticleTexts(mArticle, mArticle.LongText, mArticle.LongTextsStartAt, 25, 40)
                                 Case cScale.ScaleType.DallazaArgeo
                                     PublicVariables.EpCom.AddLongTextToArticleTexts(mArticle, mArticle.LongText, mArticle.LongTextsStartAt, 30, 50)
@@ -673,7 +673,7 @@ Partial Public Class cApplication
 
                                 End If
 
-                            Case cScale.ScaleType.PelravioHold
+                            Case cScale.ScaleType.Pelravio
 
                                 iResult = mPelravio.WriteArticle(mArticle)
 
@@ -698,7 +698,7 @@ Partial Public Class cApplication
 
                             EuroScale.Reset()
 
-                        Case cScale.ScaleType.PelravioHold
+                        Case cScale.ScaleType.Pelravio
 
                             iResult = CInt(mPelravio.CloseScale)
 

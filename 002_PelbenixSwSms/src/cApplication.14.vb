@@ -26,7 +26,7 @@ Partial Public Class cApplication
                 Case cScale.ScaleType.EuroScale
                     lvItem.SubItems.Add(Scale.IpAdress)
                 Case cScale.ScaleType.Pelravio
-                Case cScale.ScaleType.Dallaza
+                Case cScale.ScaleType.DallazaArgeo
                     lvItem.SubItems.Add(Scale.RS232PortName)
                     ' The serial settings must be on mDallaza before RequestScale is called below.
                     mDallaza.PortName = Scale.RS232PortName
@@ -54,7 +54,7 @@ Partial Public Class cApplication
                         Exit Function
                     End If
                 Case cScale.ScaleType.Pelravio
-                Case cScale.ScaleType.Dallaza
+                Case cScale.ScaleType.DallazaArgeo
                     ErrorCode = mDallaza.RequestScale
                     If ErrorCode <> 0 Then
                         lvItem.SubItems(2).Text = ErrorDescription(200 + ErrorCode)
@@ -138,7 +138,7 @@ Partial Public Class cApplication
                             ' range, which also aborts the transfer.
                             ErrorCode = EuroScale.Send_Client(CInt(mCustomer.Number), mCustomer.Name, mCustomer.Data1, mCustomer.Data2, mCustomer.Data3, mCustomer.Data4, 0)
                         Case cScale.ScaleType.Pelravio
-                        Case cScale.ScaleType.Dallaza
+                        Case cScale.ScaleType.DallazaArgeo
                             ErrorCode = CInt(mDallaza.SendCustomer(Scale, mCustomer))
                     End Select
 
@@ -152,7 +152,7 @@ Partial Public Class cApplication
                         ' before Configure.
                         Call EuroScale.Reset()
                     Case cScale.ScaleType.Pelravio
-                    Case cScale.ScaleType.Dallaza
+                    Case cScale.ScaleType.DallazaArgeo
                 End Select
 
                 lvItem.SubItems(2).Text = TotalCounter.ToString & " " & MUI.UiText(1440) & " " & MUI.UiText(1324)

@@ -38,50 +38,50 @@ Partial Public Class cApplication
                 ' The number runs from just after "PLU<" to the next ">". For example, with "PLU<"
                 ' at position 10 in "...PLU<123>", the digits start at 14 and EndPos is 17, so Mid
                 ' takes 17-10-4 = 3 characters, giving "123".
-                DArticleId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "PLU<") + 4, EndPos - InStr(mDestinationObject, "PLU<") - 4))
+                DArticleId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "PLU<") + 4, EndPos - InStr(mDestinationObject, "PLU<") - 4))
                 ' The family tag is optional in an article key. Without it, InStr returns 0, and
                 ' using 0 as a start position throws, so DFamilyId falls back to 0. The SCA, SEC
                 ' and SHO tags are required; a missing one ends in the outer Catch.
                 Try
                     EndPos = InStr(InStr(mDestinationObject, "FAM<"), mDestinationObject, ">")
-                    DFamilyId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "FAM<") + 4, EndPos - InStr(mDestinationObject, "FAM<") - 4))
+                    DFamilyId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "FAM<") + 4, EndPos - InStr(mDestinationObject, "FAM<") - 4))
                 Catch ex As Exception
                     DFamilyId = 0
                 End Try
                 EndPos = InStr(InStr(mDestinationObject, "SCA<"), mDestinationObject, ">")
-                DScaleId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SCA<") + 4, EndPos - InStr(mDestinationObject, "SCA<") - 4))
+                DScaleId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SCA<") + 4, EndPos - InStr(mDestinationObject, "SCA<") - 4))
                 EndPos = InStr(InStr(mDestinationObject, "SEC<"), mDestinationObject, ">")
-                DSectionId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SEC<") + 4, EndPos - InStr(mDestinationObject, "SEC<") - 4))
+                DSectionId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SEC<") + 4, EndPos - InStr(mDestinationObject, "SEC<") - 4))
                 EndPos = InStr(InStr(mDestinationObject, "SHO<"), mDestinationObject, ">")
-                DShopId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SHO<") + 4, EndPos - InStr(mDestinationObject, "SHO<") - 4))
+                DShopId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SHO<") + 4, EndPos - InStr(mDestinationObject, "SHO<") - 4))
             ElseIf InStr(mDestinationObject, ">FAM<") <> 0 Then
                 DObject = "FAM"
                 EndPos = InStr(InStr(mDestinationObject, "FAM<"), mDestinationObject, ">")
-                DFamilyId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "FAM<") + 4, EndPos - InStr(mDestinationObject, "FAM<") - 4))
+                DFamilyId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "FAM<") + 4, EndPos - InStr(mDestinationObject, "FAM<") - 4))
                 EndPos = InStr(InStr(mDestinationObject, "SCA<"), mDestinationObject, ">")
-                DScaleId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SCA<") + 4, EndPos - InStr(mDestinationObject, "SCA<") - 4))
+                DScaleId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SCA<") + 4, EndPos - InStr(mDestinationObject, "SCA<") - 4))
                 EndPos = InStr(InStr(mDestinationObject, "SEC<"), mDestinationObject, ">")
-                DSectionId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SEC<") + 4, EndPos - InStr(mDestinationObject, "SEC<") - 4))
+                DSectionId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SEC<") + 4, EndPos - InStr(mDestinationObject, "SEC<") - 4))
                 EndPos = InStr(InStr(mDestinationObject, "SHO<"), mDestinationObject, ">")
-                DShopId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SHO<") + 4, EndPos - InStr(mDestinationObject, "SHO<") - 4))
+                DShopId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SHO<") + 4, EndPos - InStr(mDestinationObject, "SHO<") - 4))
             ElseIf InStr(mDestinationObject, ">SCA<") <> 0 Then
                 DObject = "SCA"
                 EndPos = InStr(InStr(mDestinationObject, "SCA<"), mDestinationObject, ">")
-                DScaleId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SCA<") + 4, EndPos - InStr(mDestinationObject, "SCA<") - 4))
+                DScaleId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SCA<") + 4, EndPos - InStr(mDestinationObject, "SCA<") - 4))
                 EndPos = InStr(InStr(mDestinationObject, "SEC<"), mDestinationObject, ">")
-                DSectionId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SEC<") + 4, EndPos - InStr(mDestinationObject, "SEC<") - 4))
+                DSectionId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SEC<") + 4, EndPos - InStr(mDestinationObject, "SEC<") - 4))
                 EndPos = InStr(InStr(mDestinationObject, "SHO<"), mDestinationObject, ">")
-                DShopId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SHO<") + 4, EndPos - InStr(mDestinationObject, "SHO<") - 4))
+                DShopId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SHO<") + 4, EndPos - InStr(mDestinationObject, "SHO<") - 4))
             ElseIf InStr(mDestinationObject, ">SEC<") <> 0 Then
                 DObject = "SEC"
                 EndPos = InStr(InStr(mDestinationObject, "SEC<"), mDestinationObject, ">")
-                DSectionId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SEC<") + 4, EndPos - InStr(mDestinationObject, "SEC<") - 4))
+                DSectionId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SEC<") + 4, EndPos - InStr(mDestinationObject, "SEC<") - 4))
                 EndPos = InStr(InStr(mDestinationObject, "SHO<"), mDestinationObject, ">")
-                DShopId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SHO<") + 4, EndPos - InStr(mDestinationObject, "SHO<") - 4))
+                DShopId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SHO<") + 4, EndPos - InStr(mDestinationObject, "SHO<") - 4))
             ElseIf InStr(mDestinationObject, ">SHO<") <> 0 Then
                 DObject = "SHO"
                 EndPos = InStr(InStr(mDestinationObject, "SHO<"), mDestinationObject, ">")
-                DShopId = CLng(Mid(mDestinationObject, InStr(mDestinationObject, "SHO<") + 4, EndPos - InStr(mDestinationObject, "SHO<") - 4))
+                DShopId = CLng(Strings.Mid(mDestinationObject, InStr(mDestinationObject, "SHO<") + 4, EndPos - InStr(mDestinationObject, "SHO<") - 4))
             ElseIf InStr(mDestinationObject, ">SHP") <> 0 Then
                 DObject = "SHP"
             End If
@@ -136,7 +136,7 @@ Partial Public Class cApplication
                             ' ">SHO<7>" at position 1, the close is at 7 and 7-1-5 = 1 character
                             ' is taken, giving "7".
                             StartPos = InStr(InStr(mSourceObject, ">SHO<") + 1, mSourceObject, ">")
-                            SShopId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
+                            SShopId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
                             ' Headings are copied only for an STR or ALL source. SEL and OBJ copy
                             ' without them.
                             Dim CopyHeadings As Boolean = False
@@ -160,9 +160,9 @@ Partial Public Class cApplication
                     Select Case SObject
                         Case "<SEC>"
                             StartPos = InStr(InStr(mSourceObject, ">SHO<") + 1, mSourceObject, ">")
-                            SShopId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
+                            SShopId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
                             StartPos = InStr(InStr(mSourceObject, ">SEC<") + 1, mSourceObject, ">")
-                            SSectionId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
+                            SSectionId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
                             Dim CopyHeadings As Boolean = False
                             If SString = "STR" Then
                                 CopyHeadings = True
@@ -182,11 +182,11 @@ Partial Public Class cApplication
                     Select Case SObject
                         Case "<SCA>"
                             StartPos = InStr(InStr(mSourceObject, ">SHO<") + 1, mSourceObject, ">")
-                            SShopId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
+                            SShopId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
                             StartPos = InStr(InStr(mSourceObject, ">SEC<") + 1, mSourceObject, ">")
-                            SSectionId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
+                            SSectionId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
                             StartPos = InStr(InStr(mSourceObject, ">SCA<") + 1, mSourceObject, ">")
-                            SScaleId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SCA<") + 5, StartPos - InStr(mSourceObject, ">SCA<") - 5))
+                            SScaleId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SCA<") + 5, StartPos - InStr(mSourceObject, ">SCA<") - 5))
                             Dim CopyHeadings As Boolean = False
                             If SString = "STR" Then
                                 CopyHeadings = True
@@ -207,16 +207,16 @@ Partial Public Class cApplication
                         ' A scale destination accepts three source kinds: SPL, SIT and SCU.
                         Case "<SPL>"
                             StartPos = InStr(InStr(mSourceObject, ">SHO<") + 1, mSourceObject, ">")
-                            SShopId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
+                            SShopId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
                             StartPos = InStr(InStr(mSourceObject, ">SEC<") + 1, mSourceObject, ">")
-                            SSectionId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
+                            SSectionId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
                             StartPos = InStr(InStr(mSourceObject, ">SCA<") + 1, mSourceObject, ">")
-                            SScaleId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SCA<") + 5, StartPos - InStr(mSourceObject, ">SCA<") - 5))
+                            SScaleId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SCA<") + 5, StartPos - InStr(mSourceObject, ">SCA<") - 5))
                             ' A source without a FAM tag leaves SFamilyId at 0 rather than failing
                             ' the paste.
                             Try
                                 StartPos = InStr(InStr(mSourceObject, ">FAM<") + 1, mSourceObject, ">")
-                                SFamilyId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">FAM<") + 5, StartPos - InStr(mSourceObject, ">FAM<") - 5))
+                                SFamilyId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">FAM<") + 5, StartPos - InStr(mSourceObject, ">FAM<") - 5))
                             Catch ex As Exception
                             End Try
                             Dim CopyHeadings As Boolean = False
@@ -239,13 +239,13 @@ Partial Public Class cApplication
                             Dim DataPos As Long = InStr(mSourceObject, "DTA")
                             Dim SDataType As String
                             If DataPos > 0 Then
-                                SDataType = Mid(mSourceObject, DataPos + 4, 3)
+                                SDataType = Strings.Mid(mSourceObject, DataPos + 4, 3)
                                 StartPos = InStr(InStr(mSourceObject, ">SHO<") + 1, mSourceObject, ">")
-                                SShopId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
+                                SShopId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
                                 StartPos = InStr(InStr(mSourceObject, ">SEC<") + 1, mSourceObject, ">")
-                                SSectionId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
+                                SSectionId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
                                 StartPos = InStr(InStr(mSourceObject, ">SCA<") + 1, mSourceObject, ">")
-                                SScaleId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SCA<") + 5, StartPos - InStr(mSourceObject, ">SCA<") - 5))
+                                SScaleId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SCA<") + 5, StartPos - InStr(mSourceObject, ">SCA<") - 5))
                                 Select Case SDataType
                                     Case "ROT"
                                     Case "PLU"
@@ -286,17 +286,17 @@ Partial Public Class cApplication
                                         ' 20-character key with "<CLI>" at 14, DataPos is 19 and
                                         ' the length is 20-19+1 = 2.
                                         DataPos = InStr(mSourceObject, "<CLI>") + 5
-                                        ClientId = CLng(Mid(mSourceObject, DataPos, mSourceObject.Length - DataPos + 1))
+                                        ClientId = CLng(Strings.Mid(mSourceObject, DataPos, mSourceObject.Length - DataPos + 1))
                                         DataStore.CopyCustomer(ClientId, SScaleId, DScaleId, SSectionId, DSectionId, SShopId, DShopId)
                                 End Select
                             End If
                         Case "<SCU>"
                             StartPos = InStr(InStr(mSourceObject, ">SHO<") + 1, mSourceObject, ">")
-                            SShopId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
+                            SShopId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
                             StartPos = InStr(InStr(mSourceObject, ">SEC<") + 1, mSourceObject, ">")
-                            SSectionId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
+                            SSectionId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
                             StartPos = InStr(InStr(mSourceObject, ">SCA<") + 1, mSourceObject, ">")
-                            SScaleId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SCA<") + 5, StartPos - InStr(mSourceObject, ">SCA<") - 5))
+                            SScaleId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SCA<") + 5, StartPos - InStr(mSourceObject, ">SCA<") - 5))
                             Dim CopyHeadings As Boolean = False
                             ' SEL limits the customer copy to the selected ones. STR adds
                             ' headings. OBJ copies neither.
@@ -322,18 +322,18 @@ Partial Public Class cApplication
                     Select Case SObject
                         Case "<PLU>"
                             StartPos = InStr(InStr(mSourceObject, ">SHO<") + 1, mSourceObject, ">")
-                            SShopId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
+                            SShopId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SHO<") + 5, StartPos - InStr(mSourceObject, ">SHO<") - 5))
                             StartPos = InStr(InStr(mSourceObject, ">SEC<") + 1, mSourceObject, ">")
-                            SSectionId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
+                            SSectionId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SEC<") + 5, StartPos - InStr(mSourceObject, ">SEC<") - 5))
                             StartPos = InStr(InStr(mSourceObject, ">SCA<") + 1, mSourceObject, ">")
-                            SScaleId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">SCA<") + 5, StartPos - InStr(mSourceObject, ">SCA<") - 5))
+                            SScaleId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">SCA<") + 5, StartPos - InStr(mSourceObject, ">SCA<") - 5))
                             Try
                                 StartPos = InStr(InStr(mSourceObject, ">FAM<") + 1, mSourceObject, ">")
-                                SFamilyId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">FAM<") + 5, StartPos - InStr(mSourceObject, ">FAM<") - 5))
+                                SFamilyId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">FAM<") + 5, StartPos - InStr(mSourceObject, ">FAM<") - 5))
                             Catch ex As Exception
                             End Try
                             StartPos = InStr(InStr(mSourceObject, ">PLU<") + 1, mSourceObject, ">")
-                            SArticleId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">PLU<") + 5, StartPos - InStr(mSourceObject, ">PLU<") - 5))
+                            SArticleId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">PLU<") + 5, StartPos - InStr(mSourceObject, ">PLU<") - 5))
                             frmMain.Cursor = Cursors.WaitCursor
                             DataStore.CopyArticle(SArticleId, SFamilyId, DFamilyId, SScaleId, DScaleId, SSectionId, DSectionId, SShopId, DShopId)
                             frmMain.Cursor = Cursors.Default
@@ -355,7 +355,7 @@ Partial Public Class cApplication
                             ' destination; other source strings are ignored silently.
                             If SString = "ITM" Then
                                 StartPos = InStr(InStr(mSourceObject, ">PLU<") + 1, mSourceObject, ">")
-                                SArticleId = CLng(Mid(mSourceObject, InStr(mSourceObject, ">PLU<") + 5, StartPos - InStr(mSourceObject, ">PLU<") - 5))
+                                SArticleId = CLng(Strings.Mid(mSourceObject, InStr(mSourceObject, ">PLU<") + 5, StartPos - InStr(mSourceObject, ">PLU<") - 5))
                                 For Each Lvi As ListViewItem In frmMain.lvContent.SelectedItems
                                     ' Each selected item's Tag must convert with CLng. A failing
                                     ' item stops the loop, and the copies already made to earlier

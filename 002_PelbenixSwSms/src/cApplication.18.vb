@@ -207,8 +207,8 @@ Partial Public Class cApplication
                         ' date followed by the ticket number padded to six digits, so ticket 42
                         ' ends in "000042". Numbers above 999999 are printed in full and widen the
                         ' field.
-                        mTicketNumber = Year(mTicket.TicketDate).ToString.Substring(2, 2) & Month(mTicket.TicketDate).ToString("00") & Day(mTicket.TicketDate).ToString("00") & mTicket.TicketNumber.ToString("000000")
-                        mTicketDate = Year(mTicket.TicketDate).ToString.Substring(2, 2) & Month(mTicket.TicketDate).ToString("00") & Day(mTicket.TicketDate).ToString("00")
+                        mTicketNumber = Year(mTicket.TicketDate).ToString.Substring(2, 2) & Month(mTicket.TicketDate).ToString("00") & DateAndTime.Day(mTicket.TicketDate).ToString("00") & mTicket.TicketNumber.ToString("000000")
+                        mTicketDate = Year(mTicket.TicketDate).ToString.Substring(2, 2) & Month(mTicket.TicketDate).ToString("00") & DateAndTime.Day(mTicket.TicketDate).ToString("00")
                         mTicketTime = Hour(mTicket.TicketTime).ToString("00") & Minute(mTicket.TicketTime).ToString("00") & Second(mTicket.TicketTime).ToString("00")
                         For Each mItem As TicketItem In mTicket.Items
                             mOrderNumber = mItem.OrderNumber

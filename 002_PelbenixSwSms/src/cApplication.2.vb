@@ -63,10 +63,10 @@ Partial Public Class cApplication
                             ' Each character is one hex digit holding four option bits. For
                             ' example, "5020" gives first digit 5 (bits 1 and 4), which turns on
                             ' Demo and Euroscale, and third digit 2, which turns on TicketsPda.
-                            mOkSettled(1) = Integer.Parse(Mid(.EnabledOptions, 1, 1), System.Globalization.NumberStyles.HexNumber)
-                            mOkSettled(2) = Integer.Parse(Mid(.EnabledOptions, 2, 1), System.Globalization.NumberStyles.HexNumber)
-                            mOkSettled(3) = Integer.Parse(Mid(.EnabledOptions, 3, 1), System.Globalization.NumberStyles.HexNumber)
-                            mOkSettled(4) = Integer.Parse(Mid(.EnabledOptions, 4, 1), System.Globalization.NumberStyles.HexNumber)
+                            mOkSettled(1) = Integer.Parse(Strings.Mid(.EnabledOptions, 1, 1), System.Globalization.NumberStyles.HexNumber)
+                            mOkSettled(2) = Integer.Parse(Strings.Mid(.EnabledOptions, 2, 1), System.Globalization.NumberStyles.HexNumber)
+                            mOkSettled(3) = Integer.Parse(Strings.Mid(.EnabledOptions, 3, 1), System.Globalization.NumberStyles.HexNumber)
+                            mOkSettled(4) = Integer.Parse(Strings.Mid(.EnabledOptions, 4, 1), System.Globalization.NumberStyles.HexNumber)
                             mEoDemo = (mOkSettled(1) And 1) <> 0
                             mEoPelravio = (mOkSettled(1) And 2) <> 0
                             mEoEuroscale = (mOkSettled(1) And 4) <> 0

@@ -428,8 +428,8 @@ Partial Public Class cDatabase
                 .CommandType = System.Data.CommandType.Text
                 .Connection = EpCom_OleDBConnection
                 .CommandText = "INSERT INTO VATs (ShopID, VAT01, VAT02, VAT03, VAT04, VAT05 ) " & _
-                "VALUES (" & VAT.ShopID.ToString & ", " & VAT.VAT01.ToString & ", " & _
-                VAT.VAT02.ToString & ", " & VAT.VAT03.ToString & ", " & VAT.VAT04.ToString & ", " & VAT.VAT05.ToString & " )"
+                "VALUES (" & VAT.ShopID.ToString & ", " & VAT.Rate(1).ToString & ", " & _
+                VAT.Rate(2).ToString & ", " & VAT.Rate(3).ToString & ", " & VAT.Rate(4).ToString & ", " & VAT.Rate(5).ToString & " )"
                 .ExecuteNonQuery()
             End With
 
@@ -469,12 +469,12 @@ Partial Public Class cDatabase
                 .CommandType = System.Data.CommandType.Text
                 .Connection = EpCom_OleDBConnection
                 .CommandText = "INSERT INTO Tares (Tare01, Tare02, Tare03, Tare04, Tare05, Tare06, Tare07, Tare08, Tare09, Tare10 ) " & _
-                "VALUES (" & Tare.Tare01.ToString & ", " & _
-                Tare.Tare02.ToString & ", " & Tare.Tare03.ToString & ", " & _
-                Tare.Tare04.ToString & ", " & Tare.Tare05.ToString & ", " & _
-                Tare.Tare06.ToString & ", " & Tare.Tare07.ToString & ", " & _
-                Tare.Tare08.ToString & ", " & Tare.Tare09.ToString & ", " & _
-                Tare.Tare10.ToString & " )"
+                "VALUES (" & Tare.Rate(1).ToString & ", " & _
+                Tare.Rate(2).ToString & ", " & Tare.Rate(3).ToString & ", " & _
+                Tare.Rate(4).ToString & ", " & Tare.Rate(5).ToString & ", " & _
+                Tare.Rate(6).ToString & ", " & Tare.Rate(7).ToString & ", " & _
+                Tare.Rate(8).ToString & ", " & Tare.Rate(9).ToString & ", " & _
+                Tare.Rate(10).ToString & " )"
                 .ExecuteNonQuery()
             End With
 

@@ -526,8 +526,8 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
 
             EpCom_OleDBCommand.CommandText = "UPDATE VATs SET " &
-                "VAT01 = " & VATs.Vats(1).ToString & ", VAT02 = " & VATs.Vats(2) & ", VAT03 = " & VATs.Vats(3) & ", " &
-                "VAT04 = " & VATs.Vats(4) & ", VAT05 = " & VATs.Vats(5) & "  WHERE ID = " & VATs.Id.ToString
+                "VAT01 = " & VATs.Rate(1).ToString & ", VAT02 = " & VATs.Rate(2) & ", VAT03 = " & VATs.Rate(3) & ", " &
+                "VAT04 = " & VATs.Rate(4) & ", VAT05 = " & VATs.Rate(5) & "  WHERE ID = " & VATs.Id.ToString
 
             EpCom_OleDBCommand.ExecuteNonQuery()
 
@@ -566,10 +566,10 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
 
             EpCom_OleDBCommand.CommandText = "UPDATE Tares SET " &
-                "Tare01 = " & Tares.Tares(1).ToString & ", Tare02 = " & Tares.Tares(2) & ", Tare03 = " & Tares.Tares(3) & ", " &
-                "Tare04 = " & Tares.Tares(4) & ", Tare05 = " & Tares.Tares(5) & ", " &
-                "Tare06 = " & Tares.Tares(6).ToString & ", Tare07 = " & Tares.Tares(7) & ", Tare08 = " & Tares.Tares(8) & ", " &
-                "Tare09 = " & Tares.Tares(9) & ", Tare10 = " & Tares.Tares(10) & "  WHERE ID = " & Tares.Id.ToString
+                "Tare01 = " & Tares.Rate(1).ToString & ", Tare02 = " & Tares.Rate(2) & ", Tare03 = " & Tares.Rate(3) & ", " &
+                "Tare04 = " & Tares.Rate(4) & ", Tare05 = " & Tares.Rate(5) & ", " &
+                "Tare06 = " & Tares.Rate(6).ToString & ", Tare07 = " & Tares.Rate(7) & ", Tare08 = " & Tares.Rate(8) & ", " &
+                "Tare09 = " & Tares.Rate(9) & ", Tare10 = " & Tares.Rate(10) & "  WHERE ID = " & Tares.Id.ToString
 
             EpCom_OleDBCommand.ExecuteNonQuery()
 

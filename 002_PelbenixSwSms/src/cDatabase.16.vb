@@ -88,16 +88,16 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandType = CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             EpCom_OleDBCommand.CommandText = "UPDATE FreeTexts SET " &
-                                        "Freetext01 = '" & Replace(FreeTexts.Texts(1), "'", "''") & "', " &
-                                        "Freetext02 = '" & Replace(FreeTexts.Texts(2), "'", "''") & "', " &
-                                        "Freetext03 = '" & Replace(FreeTexts.Texts(3), "'", "''") & "', " &
-                                        "Freetext04 = '" & Replace(FreeTexts.Texts(4), "'", "''") & "', " &
-                                        "Freetext05 = '" & Replace(FreeTexts.Texts(5), "'", "''") & "', " &
-                                        "Freetext06 = '" & Replace(FreeTexts.Texts(6), "'", "''") & "', " &
-                                        "Freetext07 = '" & Replace(FreeTexts.Texts(7), "'", "''") & "', " &
-                                        "Freetext08 = '" & Replace(FreeTexts.Texts(8), "'", "''") & "', " &
-                                        "Freetext09 = '" & Replace(FreeTexts.Texts(9), "'", "''") & "', " &
-                                        "Freetext10 = '" & Replace(FreeTexts.Texts(10), "'", "''") & "' " &
+                                        "Freetext01 = '" & Replace(FreeTexts.Freetexts(1), "'", "''") & "', " &
+                                        "Freetext02 = '" & Replace(FreeTexts.Freetexts(2), "'", "''") & "', " &
+                                        "Freetext03 = '" & Replace(FreeTexts.Freetexts(3), "'", "''") & "', " &
+                                        "Freetext04 = '" & Replace(FreeTexts.Freetexts(4), "'", "''") & "', " &
+                                        "Freetext05 = '" & Replace(FreeTexts.Freetexts(5), "'", "''") & "', " &
+                                        "Freetext06 = '" & Replace(FreeTexts.Freetexts(6), "'", "''") & "', " &
+                                        "Freetext07 = '" & Replace(FreeTexts.Freetexts(7), "'", "''") & "', " &
+                                        "Freetext08 = '" & Replace(FreeTexts.Freetexts(8), "'", "''") & "', " &
+                                        "Freetext09 = '" & Replace(FreeTexts.Freetexts(9), "'", "''") & "', " &
+                                        "Freetext10 = '" & Replace(FreeTexts.Freetexts(10), "'", "''") & "' " &
                                         " WHERE ID = " & FreeTexts.Id.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
             FreeTexts.OK = True
@@ -131,16 +131,16 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandType = CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             EpCom_OleDBCommand.CommandText = "UPDATE Offers SET Banner = '" & Replace(Offers.Banner, "'", "''") & "', " & _
-                                        "Offer01 = '" & Replace(Offers.Offers(1), "'", "''") & "', " & _
-                                        "Offer02 = '" & Replace(Offers.Offers(2), "'", "''") & "', " & _
-                                        "Offer03 = '" & Replace(Offers.Offers(3), "'", "''") & "', " & _
-                                        "Offer04 = '" & Replace(Offers.Offers(4), "'", "''") & "', " & _
-                                        "Offer05 = '" & Replace(Offers.Offers(5), "'", "''") & "', " & _
-                                        "Offer06 = '" & Replace(Offers.Offers(6), "'", "''") & "', " & _
-                                        "Offer07 = '" & Replace(Offers.Offers(7), "'", "''") & "', " & _
-                                        "Offer08 = '" & Replace(Offers.Offers(8), "'", "''") & "', " & _
-                                        "Offer09 = '" & Replace(Offers.Offers(9), "'", "''") & "', " & _
-                                        "Offer10 = '" & Replace(Offers.Offers(10), "'", "''") & "' " & _
+                                        "Offer01 = '" & Replace(Offers.Item(1), "'", "''") & "', " & _
+                                        "Offer02 = '" & Replace(Offers.Item(2), "'", "''") & "', " & _
+                                        "Offer03 = '" & Replace(Offers.Item(3), "'", "''") & "', " & _
+                                        "Offer04 = '" & Replace(Offers.Item(4), "'", "''") & "', " & _
+                                        "Offer05 = '" & Replace(Offers.Item(5), "'", "''") & "', " & _
+                                        "Offer06 = '" & Replace(Offers.Item(6), "'", "''") & "', " & _
+                                        "Offer07 = '" & Replace(Offers.Item(7), "'", "''") & "', " & _
+                                        "Offer08 = '" & Replace(Offers.Item(8), "'", "''") & "', " & _
+                                        "Offer09 = '" & Replace(Offers.Item(9), "'", "''") & "', " & _
+                                        "Offer10 = '" & Replace(Offers.Item(10), "'", "''") & "' " & _
                                         " WHERE ID = " & Offers.Id.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
             Offers.OK = True

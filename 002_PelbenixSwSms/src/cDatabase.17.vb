@@ -353,10 +353,10 @@ Partial Public Class cDatabase
                     + "'" + Replace(.Texts(48), "'", PublicVariables.iSpecChar) + "', " _
                     + "'" + Replace(.Texts(49), "'", PublicVariables.iSpecChar) + "', " _
                     + "'" + Replace(.Texts(50), "'", PublicVariables.iSpecChar) + "', " _
-                    + "'" + Replace(.ProductDesc(2), "'", PublicVariables.iSpecChar) + "', " _
-                    + "'" + Replace(.ProductDesc(3), "'", PublicVariables.iSpecChar) + "', " _
-                    + "'" + Replace(.ProductDesc(4), "'", PublicVariables.iSpecChar) + "', " _
-                    + "'" + Replace(.ProductDesc(5), "'", PublicVariables.iSpecChar) + "', " _
+                    + "'" + Replace(.Descriptions(1), "'", PublicVariables.iSpecChar) + "', " _
+                    + "'" + Replace(.Descriptions(2), "'", PublicVariables.iSpecChar) + "', " _
+                    + "'" + Replace(.Descriptions(3), "'", PublicVariables.iSpecChar) + "', " _
+                    + "'" + Replace(.Descriptions(4), "'", PublicVariables.iSpecChar) + "', " _
                     + "" + CStr(.TextsFonts(1)) + ", " _
                     + "" + CStr(.TextsFonts(2)) + ", " _
                     + "" + CStr(.TextsFonts(3)) + ", " _

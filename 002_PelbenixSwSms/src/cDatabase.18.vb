@@ -375,10 +375,10 @@ Partial Public Class cDatabase
             For i As Integer = 1 To 50
                 EpCom_OleDBCommand.Parameters.AddWithValue("?", If(Article.Texts(i), ""))
             Next
-            EpCom_OleDBCommand.Parameters.AddWithValue("?", If(Article.ProductDesc02, ""))
-            EpCom_OleDBCommand.Parameters.AddWithValue("?", If(Article.ProductDesc03, ""))
-            EpCom_OleDBCommand.Parameters.AddWithValue("?", If(Article.ProductDesc04, ""))
-            EpCom_OleDBCommand.Parameters.AddWithValue("?", If(Article.ProductDesc05, ""))
+            EpCom_OleDBCommand.Parameters.AddWithValue("?", If(Article.Descriptions(1), ""))
+            EpCom_OleDBCommand.Parameters.AddWithValue("?", If(Article.Descriptions(2), ""))
+            EpCom_OleDBCommand.Parameters.AddWithValue("?", If(Article.Descriptions(3), ""))
+            EpCom_OleDBCommand.Parameters.AddWithValue("?", If(Article.Descriptions(4), ""))
             EpCom_OleDBCommand.Parameters.AddWithValue("?", If(Article.LongText, ""))
             ' CStr turns LongTextsStartAt into text before binding, so the column receives a
             ' string.

@@ -169,10 +169,10 @@ Partial Public Class cDatabase
                 End If
                 ' Item(1) to Item(4) come from ProductDesc02 to ProductDesc05; ProductDesc01 is
                 ' not read here.
-                Article.Item(1) = .Item("ProductDesc02")
-                Article.Item(2) = .Item("ProductDesc03")
-                Article.Item(3) = .Item("ProductDesc04")
-                Article.Item(4) = .Item("ProductDesc05")
+                Article.Descriptions(1) = .Item("ProductDesc02")
+                Article.Descriptions(2) = .Item("ProductDesc03")
+                Article.Descriptions(3) = .Item("ProductDesc04")
+                Article.Descriptions(4) = .Item("ProductDesc05")
 
                 If Not (IsDBNull(.Item("AutoPrint"))) Then
                     Article.PrintAutomatic = .Item("AutoPrint")

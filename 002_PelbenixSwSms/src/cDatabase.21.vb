@@ -92,10 +92,10 @@ Partial Public Class cDatabase
                     Article.KeyNumber = CLng(.Item("KeyNumber"))
                     ' Indexes 1 to 4 are filled from columns ProductDesc02 to ProductDesc05;
                     ' ProductDesc01 is not read here.
-                    Article.ProductDesc(1) = CStr(.Item("ProductDesc02"))
-                    Article.ProductDesc(2) = CStr(.Item("ProductDesc03"))
-                    Article.ProductDesc(3) = CStr(.Item("ProductDesc04"))
-                    Article.ProductDesc(4) = CStr(.Item("ProductDesc05"))
+                    Article.Descriptions(0) = CStr(.Item("ProductDesc02"))
+                    Article.Descriptions(1) = CStr(.Item("ProductDesc03"))
+                    Article.Descriptions(2) = CStr(.Item("ProductDesc04"))
+                    Article.Descriptions(3) = CStr(.Item("ProductDesc05"))
 
                     Article.OK = True
                 End With

@@ -89,11 +89,11 @@ Partial Public Class cDatabase
       If EpCom_DataSet.Tables(0).Rows.Count > 0 Then
 
         With EpCom_DataSet.Tables(0).Rows(0)
-          VATs.Item(1) = .Item("VAT01")
-          VATs.Item(2) = .Item("VAT02")
-          VATs.Item(3) = .Item("VAT03")
-          VATs.Item(4) = .Item("VAT04")
-          VATs.Item(5) = .Item("VAT05")
+          VATs.Rate(1) = .Item("VAT01")
+          VATs.Rate(2) = .Item("VAT02")
+          VATs.Rate(3) = .Item("VAT03")
+          VATs.Rate(4) = .Item("VAT04")
+          VATs.Rate(5) = .Item("VAT05")
         End With
 
       End If
@@ -133,11 +133,11 @@ Partial Public Class cDatabase
       If EpCom_DataSet.Tables(0).Rows.Count > 0 Then
 
         With EpCom_DataSet.Tables(0).Rows(0)
-          VATs.Item(1) = .Item("VAT01")
-          VATs.Item(2) = .Item("VAT02")
-          VATs.Item(3) = .Item("VAT03")
-          VATs.Item(4) = .Item("VAT04")
-          VATs.Item(5) = .Item("VAT05")
+          VATs.Rate(1) = .Item("VAT01")
+          VATs.Rate(2) = .Item("VAT02")
+          VATs.Rate(3) = .Item("VAT03")
+          VATs.Rate(4) = .Item("VAT04")
+          VATs.Rate(5) = .Item("VAT05")
         End With
 
       End If
@@ -178,16 +178,16 @@ Partial Public Class cDatabase
       If EpCom_DataSet.Tables(0).Rows.Count > 0 Then
 
         With EpCom_DataSet.Tables(0).Rows(0)
-          Tare.Item(1) = .Item("Tare01")
-          Tare.Item(2) = .Item("Tare02")
-          Tare.Item(3) = .Item("Tare03")
-          Tare.Item(4) = .Item("Tare04")
-          Tare.Item(5) = .Item("Tare05")
-          Tare.Item(6) = .Item("Tare06")
-          Tare.Item(7) = .Item("Tare07")
-          Tare.Item(8) = .Item("Tare08")
-          Tare.Item(9) = .Item("Tare09")
-          Tare.Item(10) = .Item("Tare10")
+          Tare.Rate(1) = .Item("Tare01")
+          Tare.Rate(2) = .Item("Tare02")
+          Tare.Rate(3) = .Item("Tare03")
+          Tare.Rate(4) = .Item("Tare04")
+          Tare.Rate(5) = .Item("Tare05")
+          Tare.Rate(6) = .Item("Tare06")
+          Tare.Rate(7) = .Item("Tare07")
+          Tare.Rate(8) = .Item("Tare08")
+          Tare.Rate(9) = .Item("Tare09")
+          Tare.Rate(10) = .Item("Tare10")
         End With
 
       End If
@@ -313,11 +313,11 @@ Partial Public Class cDatabase
         With EpCom_DataSet.Tables(0).Rows(0)
 
 
-          HeadingsLegends.Item(1) = Trim(.Item("Heading01"))
-          HeadingsLegends.Item(2) = Trim(.Item("Heading02"))
-          HeadingsLegends.Item(3) = Trim(.Item("Heading03"))
-          HeadingsLegends.Item(4) = Trim(.Item("Heading04"))
-          HeadingsLegends.Item(5) = Trim(.Item("Heading05"))
+          HeadingsLegends.Headings(1) = Trim(.Item("Heading01"))
+          HeadingsLegends.Headings(2) = Trim(.Item("Heading02"))
+          HeadingsLegends.Headings(3) = Trim(.Item("Heading03"))
+          HeadingsLegends.Headings(4) = Trim(.Item("Heading04"))
+          HeadingsLegends.Headings(5) = Trim(.Item("Heading05"))
 
           ' Heading fonts and legends are copied without Trim, while headings and legend fonts are
           ' trimmed.
@@ -376,17 +376,17 @@ Partial Public Class cDatabase
         With EpCom_DataSet.Tables(0).Rows(0)
 
 
-          FreeTexts.Item(1) = Trim(.Item("Freetext01"))
-          FreeTexts.Item(2) = Trim(.Item("Freetext02"))
-          FreeTexts.Item(3) = Trim(.Item("Freetext03"))
-          FreeTexts.Item(4) = Trim(.Item("Freetext04"))
-          FreeTexts.Item(5) = Trim(.Item("Freetext05"))
+          FreeTexts.Freetexts(1) = Trim(.Item("Freetext01"))
+          FreeTexts.Freetexts(2) = Trim(.Item("Freetext02"))
+          FreeTexts.Freetexts(3) = Trim(.Item("Freetext03"))
+          FreeTexts.Freetexts(4) = Trim(.Item("Freetext04"))
+          FreeTexts.Freetexts(5) = Trim(.Item("Freetext05"))
           ' Texts 6 to 10 are copied as stored, without Trim.
-          FreeTexts.Item(6) = .Item("Freetext06")
-          FreeTexts.Item(7) = .Item("Freetext07")
-          FreeTexts.Item(8) = .Item("Freetext08")
-          FreeTexts.Item(9) = .Item("Freetext09")
-          FreeTexts.Item(10) = .Item("Freetext10")
+          FreeTexts.Freetexts(6) = .Item("Freetext06")
+          FreeTexts.Freetexts(7) = .Item("Freetext07")
+          FreeTexts.Freetexts(8) = .Item("Freetext08")
+          FreeTexts.Freetexts(9) = .Item("Freetext09")
+          FreeTexts.Freetexts(10) = .Item("Freetext10")
 
 
         End With

@@ -89,7 +89,7 @@ Public Class cFormularItems
 
         Catch ex As Exception
             mOk = False
-            PublicVariables.iLog.SaveErrLog("cPrintForm.vb", "Initialize", My.Computer.Name, PublicVariables.AppUser.WholeName, Err.Erl, "0", ex.Source, ex.Message, Nothing)
+            PublicVariables.iLog.SaveErrLog("cPrintForm.vb", "Initialize", My.Computer.Name, PublicVariables.AppUser.Name, Err.Erl, "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
             Initialize = 0
@@ -105,7 +105,7 @@ Public Class cFormularItems
             Next
         Catch ex As Exception
             mOk = False
-            PublicVariables.iLog.SaveErrLog("cPrintForm.vb", "SaveItems", My.Computer.Name, PublicVariables.AppUser.WholeName, Err.Erl, "0", ex.Source, ex.Message, Nothing)
+            PublicVariables.iLog.SaveErrLog("cPrintForm.vb", "SaveItems", My.Computer.Name, PublicVariables.AppUser.Name, Err.Erl, "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
             SaveItems = 0
@@ -128,7 +128,7 @@ Public Class cFormularItems
 
         Catch ex As Exception
             mOk = False
-            PublicVariables.iLog.SaveErrLog("cPrintForm.vb", "ReleaseItems", My.Computer.Name, PublicVariables.AppUser.WholeName, Err.Erl, "0", ex.Source, ex.Message, Nothing)
+            PublicVariables.iLog.SaveErrLog("cPrintForm.vb", "ReleaseItems", My.Computer.Name, PublicVariables.AppUser.Name, Err.Erl, "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
             ReleaseItems = 0

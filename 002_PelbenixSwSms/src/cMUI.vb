@@ -14,6 +14,13 @@ Public Class cMUI
   Private mVersion As String = "1.0.0.0"
 
   ''' <summary>
+  ''' Text numbers of UiText known by name.
+  ''' </summary>
+  Public Enum Tokens As Long
+    MenuArticles_ClmnFullDescription = 1189
+  End Enum
+
+  ''' <summary>
   ''' Field initializers run before the constructor body. The path is therefore taken from
   ''' ThisApplicationPath once, when the object is created, and later changes to that path are not
   ''' seen.

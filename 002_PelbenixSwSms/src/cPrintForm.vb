@@ -513,7 +513,7 @@ Public Class cPrintForm
             iLog.SaveErrLog("cPrintForm.vb",
                  "Add",
                  My.Computer.Name,
-                 AppUser.WholeName,
+                 AppUser.Name,
                  Err.Erl,
                  "0",
                  ex.Source, ex.Message
@@ -534,7 +534,7 @@ Public Class cPrintForm
             iLog.SaveErrLog("cPrintForm.vb",
                  "Update",
                  My.Computer.Name,
-                 AppUser.WholeName,
+                 AppUser.Name,
                  Err.Erl,
                  "0",
                  ex.Source, ex.Message
@@ -560,7 +560,7 @@ Public Class cPrintForm
             iLog.SaveErrLog("cPrintForm.vb",
                  "ReadParameters",
                  My.Computer.Name,
-                 AppUser.WholeName,
+                 AppUser.Name,
                  Err.Erl,
                  "0",
                  ex.Source, ex.Message
@@ -583,7 +583,7 @@ Public Class cPrintForm
              "FileName.vb",
              "ReadFormularBodyItems",
               My.Computer.Name,
-              AppUser.WholeName,
+              AppUser.Name,
                   Err.Erl,
                   "0",
                  ex.Source, ex.Message
@@ -619,7 +619,7 @@ Public Class cPrintForm
             iLog.SaveErrLog("cPrintForm.vb",
                  "ShowPrintFormBodyItems",
                  My.Computer.Name,
-                 AppUser.WholeName,
+                 AppUser.Name,
                  Err.Erl,
                  "0",
                  ex.Source, ex.Message
@@ -699,7 +699,7 @@ Public Class cPrintForm
             iLog.SaveErrLog("cPrintForm.vb",
                  "PrintFormular",
                  My.Computer.Name,
-                 AppUser.WholeName,
+                 AppUser.Name,
                  Err.Erl,
                  "0",
                  ex.Source, ex.Message

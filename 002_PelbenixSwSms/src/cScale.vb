@@ -1662,7 +1662,7 @@ Public Class cScale
             For i As Integer = 1 To TextStructure.Length
                 mStringa = ""
                 mNextChar = ""
-                mFileStructureChar = Mid(TextStructure, i, 1)
+                mFileStructureChar = Strings.Mid(TextStructure, i, 1)
                 Select Case mFileStructureChar
                     Case "["
                         ' InStr and Mid are both 1-based, so the position found is usable
@@ -1671,7 +1671,7 @@ Public Class cScale
                         ' then read as pattern again.
                         mSostitutionChar = InStr(i, TextStructure, "]")
                         If mSostitutionChar > 0 Then
-                            mStringa = Mid(TextStructure, i + 1, mSostitutionChar - i - 1)
+                            mStringa = Strings.Mid(TextStructure, i + 1, mSostitutionChar - i - 1)
                             mNomeFile = mNomeFile & mStringa
                             i = mSostitutionChar
                         Else
@@ -1679,7 +1679,7 @@ Public Class cScale
                         End If
                     Case "]"
                     Case "%"
-                        mNextChar = Mid(TextStructure, i + 1, 1)
+                        mNextChar = Strings.Mid(TextStructure, i + 1, 1)
 
                         ' The letter is case-insensitive. An unknown letter, or "%" as the final
                         ' character, adds nothing, and the letter is still skipped.

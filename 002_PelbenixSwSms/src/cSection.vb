@@ -300,12 +300,12 @@ Public Class cSection
         ' The local Node hides this class's Node property for the rest of the method, so the
         ' section's own tree node has to be reached as Me.Node.
         Dim Node As TreeNode
-        ' Only EuroScale and Ghibli set a state image. Pelravio and CT12 keep the node's default
-        ' index.
+        ' Only EuroScale and Pelravio set a state image. Dallaza Argeo and CT12 keep the node's
+        ' default index.
         Select Case Scale.Type
             Case cScale.ScaleType.EuroScale
                 Scale.Node.StateImageIndex = 2
-            Case cScale.ScaleType.Ghibli
+            Case cScale.ScaleType.Pelravio
                 Scale.Node.StateImageIndex = 5
             Case cScale.ScaleType.Pelravio
             Case cScale.ScaleType.CT12
@@ -331,7 +331,7 @@ Public Class cSection
         Select Case Scale.Type
             Case cScale.ScaleType.EuroScale
 
-            Case cScale.ScaleType.Ghibli
+            Case cScale.ScaleType.Pelravio
 
             Case cScale.ScaleType.Pelravio
 
@@ -339,12 +339,12 @@ Public Class cSection
 
         End Select
         ' Children are added in the order of these blocks, which fixes their order in the tree.
-        ' EuroScale gets PLU, VAT, BAR, HEL, FTX, OFF, CLI, TRA, LAB. Ghibli gets PLU, KEY, TAR,
-        ' VAT, BAR, HEL, PKD, LAB. Pelravio gets PLU, TAR, CLI, LAB. CT12 gets only PLU and LAB.
+        ' EuroScale gets PLU, VAT, BAR, HEL, FTX, OFF, CLI, TRA, LAB. Pelravio gets PLU, KEY, TAR,
+        ' VAT, BAR, HEL, PKD, CLI, LAB. Dallaza Argeo and CT12 get only PLU and LAB.
         Select Case Scale.Type
             Case cScale.ScaleType.EuroScale
 
-            Case cScale.ScaleType.Ghibli
+            Case cScale.ScaleType.Pelravio
                 Node = New TreeNode
                 Node.Name = "SCA<" & Scale.Id.ToString & ">SEC<" & Id.ToString & ">SHO<" & mShopID.ToString & ">DTA<KEY>"
                 Node.Text = PublicVariables.EpCom.MUI.UiText(1277)
@@ -355,7 +355,7 @@ Public Class cSection
         End Select
         Select Case Scale.Type
             Case cScale.ScaleType.EuroScale
-            Case cScale.ScaleType.Ghibli, cScale.ScaleType.Pelravio
+            Case cScale.ScaleType.Pelravio, cScale.ScaleType.Pelravio
                 Node = New TreeNode
                 Node.Name = "SCA<" & Scale.Id.ToString & ">SEC<" & Id.ToString & ">SHO<" & mShopID.ToString & ">DTA<TAR>"
                 Node.Text = PublicVariables.EpCom.MUI.UiText(1196)
@@ -369,7 +369,7 @@ Public Class cSection
             Case cScale.ScaleType.CT12
         End Select
         Select Case Scale.Type
-            Case cScale.ScaleType.EuroScale, cScale.ScaleType.Ghibli
+            Case cScale.ScaleType.EuroScale, cScale.ScaleType.Pelravio
                 Node = New TreeNode
                 Node.Name = "SCA<" & Scale.Id.ToString & ">SEC<" & Id.ToString & ">SHO<" & mShopID.ToString & ">DTA<VAT>"
                 Node.Text = PublicVariables.EpCom.MUI.UiText(1275)
@@ -384,7 +384,7 @@ Public Class cSection
             Case cScale.ScaleType.CT12
         End Select
         Select Case Scale.Type
-            Case cScale.ScaleType.EuroScale, cScale.ScaleType.Ghibli
+            Case cScale.ScaleType.EuroScale, cScale.ScaleType.Pelravio
                 Node = New TreeNode
                 Node.Name = "SCA<" & Scale.Id.ToString & ">SEC<" & Id.ToString & ">SHO<" & mShopID.ToString & ">DTA<BAR>"
                 Node.Text = PublicVariables.EpCom.MUI.UiText(1274)
@@ -399,7 +399,7 @@ Public Class cSection
             Case cScale.ScaleType.CT12
         End Select
         Select Case Scale.Type
-            Case cScale.ScaleType.EuroScale, cScale.ScaleType.Ghibli
+            Case cScale.ScaleType.EuroScale, cScale.ScaleType.Pelravio
                 Node = New TreeNode
                 Node.Name = "SCA<" & Scale.Id.ToString & ">SEC<" & Id.ToString & ">SHO<" & mShopID.ToString & ">DTA<HEL>"
                 Node.Text = PublicVariables.EpCom.MUI.UiText(1278)
@@ -425,7 +425,7 @@ Public Class cSection
                 End If
                 Node.Tag = Scale.Node.Tag & " > " & Node.Text
                 Scale.Node.Nodes.Add(Node)
-            Case cScale.ScaleType.Ghibli
+            Case cScale.ScaleType.Pelravio
             Case cScale.ScaleType.Pelravio
             Case cScale.ScaleType.CT12
         End Select
@@ -441,7 +441,7 @@ Public Class cSection
                 End If
                 Node.Tag = Scale.Node.Tag & " > " & Node.Text
                 Scale.Node.Nodes.Add(Node)
-            Case cScale.ScaleType.Ghibli
+            Case cScale.ScaleType.Pelravio
                 Node = New TreeNode
                 Node.Name = "SCA<" & Scale.Id.ToString & ">SEC<" & Id.ToString & ">SHO<" & mShopID.ToString & ">DTA<PKD>"
                 Node.Text = PublicVariables.EpCom.MUI.UiText(1330)
@@ -461,7 +461,7 @@ Public Class cSection
                 End If
                 Node.Tag = Scale.Node.Tag & " > " & Node.Text
                 Scale.Node.Nodes.Add(Node)
-            Case cScale.ScaleType.Ghibli
+            Case cScale.ScaleType.Pelravio
             Case cScale.ScaleType.CT12
         End Select
         Select Case Scale.Type
@@ -476,7 +476,7 @@ Public Class cSection
                 Node.Tag = Scale.Node.Tag & " > " & Node.Text
                 Scale.Node.Nodes.Add(Node)
             Case cScale.ScaleType.Pelravio
-            Case cScale.ScaleType.Ghibli
+            Case cScale.ScaleType.Pelravio
             Case cScale.ScaleType.CT12
         End Select
         Node = New TreeNode

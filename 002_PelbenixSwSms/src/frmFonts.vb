@@ -76,4 +76,13 @@ Partial Class frmFonts
     Dim mOk As Boolean
     Dim mVersion As String
     Dim mFonts As cFonts
+
+    Public Property Fonts() As cFonts
+        Get
+            Return mFonts
+        End Get
+        Set(ByVal value As cFonts)
+            mFonts = value
+        End Set
+    End Property
 End Class

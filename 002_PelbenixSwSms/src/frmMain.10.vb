@@ -36,7 +36,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub tsBtnAgenda_Click(sender As System.Object, e As System.EventArgs) Handles tsBtnAgenda.Click
-        EpCom.WorkingMode = A.cApplication.WorkingModes.Agenda
+        EpCom.WorkingMode = cApplication.WorkingModes.Agenda
         panelAgenda.BringToFront()
         tvNavigator.BringToFront()
         ' Switching back to Agenda restores the content of the last navigator selection. With no
@@ -48,7 +48,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub tsBtnTickets_Click(sender As System.Object, e As System.EventArgs) Handles tsBtnTickets.Click
-        EpCom.WorkingMode = A.cApplication.WorkingModes.Tickets
+        EpCom.WorkingMode = cApplication.WorkingModes.Tickets
         panelTickets.BringToFront()
         ' The content label is reset to the text kept in its Tag.
         lblContent.Text = lblContent.Tag
@@ -415,7 +415,7 @@ Partial Public Class frmMain
         ClosingStatusForm.Show()
         ' Closing is always cancelled here. The form really closes only through ProgramExitTimer,
         ' once no EuroScale scale is still reading tickets.
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
         Me.Cursor = Cursors.WaitCursor
 
         ' A second close request while the timer is already running does not restart the wait.
@@ -528,7 +528,7 @@ Partial Public Class frmMain
         ClosingStatusForm.Show()
         ' The status form is shown and painted before the stop request, so it is visible during
         ' the wait that follows.
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
 
         EpCom.StopReadingTickets()
 

@@ -120,15 +120,15 @@ Partial Public Class frmMain
                     If Me.txtDallazaMemoryProductsCount.SelectionStart = 0 Then
                         If Me.txtDallazaMemoryProductsCount.SelectionStart + Me.txtDallazaMemoryProductsCount.SelectionLength < Me.txtDallazaMemoryProductsCount.Text.Length Then 'Going to be replaced FIRST char
                             ' With "250", "2" selected and 9 typed, the number checked is 950.
-                            If CInt(e.KeyChar & Mid(Me.txtDallazaMemoryProductsCount.Text, Me.txtDallazaMemoryProductsCount.SelectionLength + 1, Me.txtDallazaMemoryProductsCount.Text.Length - Me.txtDallazaMemoryProductsCount.SelectionLength)) > MAXValue Then e.Handled = True
+                            If CInt(e.KeyChar & Strings.Mid(Me.txtDallazaMemoryProductsCount.Text, Me.txtDallazaMemoryProductsCount.SelectionLength + 1, Me.txtDallazaMemoryProductsCount.Text.Length - Me.txtDallazaMemoryProductsCount.SelectionLength)) > MAXValue Then e.Handled = True
                         Else 'Going EVERY single char in the TB
                             If CInt(CStr(e.KeyChar)) > MAXValue Then e.Handled = True
                         End If
                     Else
                         If Me.txtDallazaMemoryProductsCount.SelectionStart + Me.txtDallazaMemoryProductsCount.SelectionLength < Me.txtDallazaMemoryProductsCount.Text.Length Then 'Going to be replaced MIDDLE of TB
-                            If CInt(Mid(Me.txtDallazaMemoryProductsCount.Text, 1, Me.txtDallazaMemoryProductsCount.SelectionStart) & e.KeyChar & Mid(Me.txtDallazaMemoryProductsCount.Text, Me.txtDallazaMemoryProductsCount.SelectionStart + Me.txtDallazaMemoryProductsCount.SelectionLength + 1, Me.txtDallazaMemoryProductsCount.Text.Length - Me.txtDallazaMemoryProductsCount.SelectionStart + Me.txtDallazaMemoryProductsCount.SelectionLength)) > MAXValue Then e.Handled = True
+                            If CInt(Strings.Mid(Me.txtDallazaMemoryProductsCount.Text, 1, Me.txtDallazaMemoryProductsCount.SelectionStart) & e.KeyChar & Strings.Mid(Me.txtDallazaMemoryProductsCount.Text, Me.txtDallazaMemoryProductsCount.SelectionStart + Me.txtDallazaMemoryProductsCount.SelectionLength + 1, Me.txtDallazaMemoryProductsCount.Text.Length - Me.txtDallazaMemoryProductsCount.SelectionStart + Me.txtDallazaMemoryProductsCount.SelectionLength)) > MAXValue Then e.Handled = True
                         Else 'Going LAST char in the TB
-                            If CInt(Mid(Me.txtDallazaMemoryProductsCount.Text, 1, Me.txtDallazaMemoryProductsCount.SelectionStart) & e.KeyChar) > MAXValue Then e.Handled = True
+                            If CInt(Strings.Mid(Me.txtDallazaMemoryProductsCount.Text, 1, Me.txtDallazaMemoryProductsCount.SelectionStart) & e.KeyChar) > MAXValue Then e.Handled = True
                         End If
                     End If
                 Else 'Nothing is marked
@@ -141,7 +141,7 @@ Partial Public Class frmMain
                         Else
                             ' The key is inserted at SelectionStart. With "50" and the caret after
                             ' the 5, typing 7 checks 570.
-                            If CInt(Mid(Me.txtDallazaMemoryProductsCount.Text, 1, Me.txtDallazaMemoryProductsCount.SelectionStart) & e.KeyChar & Mid(Me.txtDallazaMemoryProductsCount.Text, Me.txtDallazaMemoryProductsCount.SelectionStart + 1, Me.txtDallazaMemoryProductsCount.Text.Length - Me.txtDallazaMemoryProductsCount.SelectionStart)) > MAXValue Then e.Handled = True
+                            If CInt(Strings.Mid(Me.txtDallazaMemoryProductsCount.Text, 1, Me.txtDallazaMemoryProductsCount.SelectionStart) & e.KeyChar & Strings.Mid(Me.txtDallazaMemoryProductsCount.Text, Me.txtDallazaMemoryProductsCount.SelectionStart + 1, Me.txtDallazaMemoryProductsCount.Text.Length - Me.txtDallazaMemoryProductsCount.SelectionStart)) > MAXValue Then e.Handled = True
                         End If
                     End If
                 End If
@@ -170,15 +170,15 @@ Partial Public Class frmMain
                 If Me.txtDallazaMemoryIngredientsCount.SelectionLength > 0 Then 'Text is marked and will be removed
                     If Me.txtDallazaMemoryIngredientsCount.SelectionStart = 0 Then
                         If Me.txtDallazaMemoryIngredientsCount.SelectionStart + Me.txtDallazaMemoryIngredientsCount.SelectionLength < Me.txtDallazaMemoryIngredientsCount.Text.Length Then 'Going to be replaced FIRST char
-                            If CInt(e.KeyChar & Mid(Me.txtDallazaMemoryIngredientsCount.Text, Me.txtDallazaMemoryIngredientsCount.SelectionLength + 1, Me.txtDallazaMemoryIngredientsCount.Text.Length - Me.txtDallazaMemoryIngredientsCount.SelectionLength)) > MAXValue Then e.Handled = True
+                            If CInt(e.KeyChar & Strings.Mid(Me.txtDallazaMemoryIngredientsCount.Text, Me.txtDallazaMemoryIngredientsCount.SelectionLength + 1, Me.txtDallazaMemoryIngredientsCount.Text.Length - Me.txtDallazaMemoryIngredientsCount.SelectionLength)) > MAXValue Then e.Handled = True
                         Else 'Going EVERY single char in the TB
                             If CInt(CStr(e.KeyChar)) > MAXValue Then e.Handled = True
                         End If
                     Else
                         If Me.txtDallazaMemoryIngredientsCount.SelectionStart + Me.txtDallazaMemoryIngredientsCount.SelectionLength < Me.txtDallazaMemoryIngredientsCount.Text.Length Then 'Going to be replaced MIDDLE of TB
-                            If CInt(Mid(Me.txtDallazaMemoryIngredientsCount.Text, 1, Me.txtDallazaMemoryIngredientsCount.SelectionStart) & e.KeyChar & Mid(Me.txtDallazaMemoryIngredientsCount.Text, Me.txtDallazaMemoryIngredientsCount.SelectionStart + Me.txtDallazaMemoryIngredientsCount.SelectionLength + 1, Me.txtDallazaMemoryIngredientsCount.Text.Length - Me.txtDallazaMemoryIngredientsCount.SelectionStart + Me.txtDallazaMemoryIngredientsCount.SelectionLength)) > MAXValue Then e.Handled = True
+                            If CInt(Strings.Mid(Me.txtDallazaMemoryIngredientsCount.Text, 1, Me.txtDallazaMemoryIngredientsCount.SelectionStart) & e.KeyChar & Strings.Mid(Me.txtDallazaMemoryIngredientsCount.Text, Me.txtDallazaMemoryIngredientsCount.SelectionStart + Me.txtDallazaMemoryIngredientsCount.SelectionLength + 1, Me.txtDallazaMemoryIngredientsCount.Text.Length - Me.txtDallazaMemoryIngredientsCount.SelectionStart + Me.txtDallazaMemoryIngredientsCount.SelectionLength)) > MAXValue Then e.Handled = True
                         Else 'Going LAST char in the TB
-                            If CInt(Mid(Me.txtDallazaMemoryIngredientsCount.Text, 1, Me.txtDallazaMemoryIngredientsCount.SelectionStart) & e.KeyChar) > MAXValue Then e.Handled = True
+                            If CInt(Strings.Mid(Me.txtDallazaMemoryIngredientsCount.Text, 1, Me.txtDallazaMemoryIngredientsCount.SelectionStart) & e.KeyChar) > MAXValue Then e.Handled = True
                         End If
                     End If
                 Else 'Nothing is marked
@@ -188,7 +188,7 @@ Partial Public Class frmMain
                         If Me.txtDallazaMemoryIngredientsCount.SelectionStart = Me.txtDallazaMemoryIngredientsCount.Text.Length Then 'Adding at the end
                             If CInt(Me.txtDallazaMemoryIngredientsCount.Text & e.KeyChar) > MAXValue Then e.Handled = True
                         Else
-                            If CInt(Mid(Me.txtDallazaMemoryIngredientsCount.Text, 1, Me.txtDallazaMemoryIngredientsCount.SelectionStart) & e.KeyChar & Mid(Me.txtDallazaMemoryIngredientsCount.Text, Me.txtDallazaMemoryIngredientsCount.SelectionStart + 1, Me.txtDallazaMemoryIngredientsCount.Text.Length - Me.txtDallazaMemoryIngredientsCount.SelectionStart)) > MAXValue Then e.Handled = True
+                            If CInt(Strings.Mid(Me.txtDallazaMemoryIngredientsCount.Text, 1, Me.txtDallazaMemoryIngredientsCount.SelectionStart) & e.KeyChar & Strings.Mid(Me.txtDallazaMemoryIngredientsCount.Text, Me.txtDallazaMemoryIngredientsCount.SelectionStart + 1, Me.txtDallazaMemoryIngredientsCount.Text.Length - Me.txtDallazaMemoryIngredientsCount.SelectionStart)) > MAXValue Then e.Handled = True
                         End If
                     End If
                 End If

@@ -140,7 +140,7 @@ Partial Public Class frmMain
 					tsTxtOrderLocal.Text = ""
 					tsbtReadArticles.Visible = True
 					tsSeparatorReadPLu.Visible = True
-				Case cScale.ScaleType.Eo5200
+				Case cScale.ScaleType.CT12
 					tsBtnManualReadTickets2.Enabled = False
 					tsBtnManualClearTickets2.Enabled = False
 					tsTxtBatchLocal.Text = ""
@@ -241,15 +241,15 @@ Partial Public Class frmMain
 			For Each eScaleType In [Enum].GetValues(GetType(ScaleTypes))
 				Dim oScale As New ScaleType
 				Select Case eScaleType
-					Case PublicVariables.ScaleTypes.None
+					Case 0
 						oScale.Name = ""
-					Case PublicVariables.ScaleTypes.ELSA_EuroScale
+					Case PublicVariables.ScaleTypes.EuroScale
 						oScale.Name = "EPELSA - :EuroScale"
-					Case PublicVariables.ScaleTypes.ELSA_Pelravio
+					Case PublicVariables.ScaleTypes.Pelravio
 						oScale.Name = "EPELSA - :Pelravio"
 					Case PublicVariables.ScaleTypes.DallazaArgeo
 						oScale.Name = "Dallaza Argeo:E(GT)-AF05"
-					Case PublicVariables.ScaleTypes.Eo5200
+					Case PublicVariables.ScaleTypes.CT12
 						oScale.Name = "EPELSA - :CT12"
 					Case Else
 						' Any value without a display name shows its enum name.
@@ -299,7 +299,7 @@ Partial Public Class frmMain
 					cboDeviceType.SelectedIndex = 1
 				Case cScale.ScaleType.DallazaArgeo
 					cboDeviceType.SelectedIndex = 2
-				Case cScale.ScaleType.Eo5200
+				Case cScale.ScaleType.CT12
 					cboDeviceType.SelectedIndex = 3
 				Case Else
 					cboDeviceType.SelectedIndex = 0

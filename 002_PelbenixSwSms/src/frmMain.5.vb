@@ -255,7 +255,7 @@ Partial Public Class frmMain
             ClosingStatusForm.Show()
             ' DoEvents lets the closing form paint before the wait cursor is set and the exit
             ' timer starts.
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
             Me.Cursor = Cursors.WaitCursor
 
             ' The timer starts only if it is not already running, so repeated clicks do not

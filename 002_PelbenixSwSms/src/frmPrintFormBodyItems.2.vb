@@ -238,7 +238,7 @@ Partial Public Class frmPrintFormBodyItems
     Catch ex As Exception
       ' A failure to display clears OK and is logged instead of being raised to the caller.
       mOk = False
-      PublicVariables.iLog.SaveErrLog("frmPrintFormItems.vb", "DisplayPrintFormBodyItems", My.Computer.Name, PublicVariables.AppUser.WholeName, Err.Erl, "0", ex.Source, ex.Message, Nothing)
+      PublicVariables.iLog.SaveErrLog("frmPrintFormItems.vb", "DisplayPrintFormBodyItems", My.Computer.Name, PublicVariables.AppUser.Name, Err.Erl, "0", ex.Source, ex.Message, Nothing)
       Return -1
     Finally
       DisplayPrintFormBodyItems = 0

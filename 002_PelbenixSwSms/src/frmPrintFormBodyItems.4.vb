@@ -22,7 +22,7 @@ Partial Public Class frmPrintFormBodyItems
                     ' UCase$ makes the lookup ignore case, so "a" and "A" both give char_A_N.
                     ' UCase$ returns a one-character string, which is then compared with the
                     ' string labels below.
-                    Select Case UCase$(Character)
+                    Select Case UCase(Character)
                         Case "A"
                             ' New Bitmap makes a separate copy of the resource image, so changes
                             ' the caller makes to the result do not reach the shared resource.
@@ -137,7 +137,7 @@ Partial Public Class frmPrintFormBodyItems
                 ' an image in styles 0 and 1, such as "+" or "?", falls through to the blank image
                 ' here.
                 Case 2
-                    Select Case UCase$(Character)
+                    Select Case UCase(Character)
                         Case "A"
                             GetBitmap = New Bitmap(My.Resources.char_A_DW)
                         Case "B"
@@ -218,7 +218,7 @@ Partial Public Class frmPrintFormBodyItems
                 ' This style covers the same characters as style 0, including the punctuation
                 ' marks. A character that previews in style 0 therefore also previews here.
                 Case 1
-                    Select Case UCase$(Character)
+                    Select Case UCase(Character)
                         Case "A"
                             GetBitmap = New Bitmap(My.Resources.char_A_DH)
                         Case "B"
@@ -329,7 +329,7 @@ Partial Public Class frmPrintFormBodyItems
                 ' Like style 2, this style has images only for letters and digits. All other
                 ' characters come out as the double-size blank.
                 Case 3
-                    Select Case UCase$(Character)
+                    Select Case UCase(Character)
                         Case "A"
                             GetBitmap = New Bitmap(My.Resources.char_A_DWH)
                         Case "B"

@@ -28,7 +28,7 @@ Partial Public Class frmPrintFormBodyItems
         Try
             '
             'get last character of item type
-            LastChar = Right(item.ItemType, 1)
+            LastChar = Strings.Right(item.ItemType, 1)
             '
             Select Case item.ItemSize
                 Case FormularItem.eFontSize._12x16                                  'Size=0
@@ -61,7 +61,7 @@ Partial Public Class frmPrintFormBodyItems
                     xLen = 100                  'it was 103.182, but to be easier to see on screeen, increasing it 4 times
                     If item.ItemText.Length > 11 Then
                         'We are using the [11] for the position so if the text is longer than 11, take it off
-                        btxt = Left(item.ItemText, 12)
+                        btxt = Strings.Left(item.ItemText, 12)
                     Else
                         btxt = item.ItemText
                     End If
@@ -79,7 +79,7 @@ Partial Public Class frmPrintFormBodyItems
                         LastChar = "8" Or
                         LastChar = "9" Then
                         ' We are using the [11] for the position so if the text is longer than 11, take it off
-                        If item.ItemText.Length > 11 Then item.ItemText = Left(item.ItemText, 12)
+                        If item.ItemText.Length > 11 Then item.ItemText = Strings.Left(item.ItemText, 12)
                         ' For digit-ending types the stored ItemText was cut to 12 characters just
                         ' above, so the width follows the shortened text. Other types always get
                         ' 12 * 4.15 = 49.8 units.
@@ -115,7 +115,7 @@ Partial Public Class frmPrintFormBodyItems
                     xLen = 110
                     If item.ItemText.Length > 11 Then
                         'We are using the [11] for the position so if the text is longer than 11, take it off
-                        btxt = Left(item.ItemText, 12)
+                        btxt = Strings.Left(item.ItemText, 12)
                     Else
                         btxt = item.ItemText
                     End If
@@ -133,7 +133,7 @@ Partial Public Class frmPrintFormBodyItems
                         LastChar = "8" Or
                         LastChar = "9" Then
                         ' We are using the [11] for the position so if the text is longer than 11, take it off
-                        If item.ItemText.Length > 11 Then item.ItemText = Left(item.ItemText, 12)
+                        If item.ItemText.Length > 11 Then item.ItemText = Strings.Left(item.ItemText, 12)
                         item.Width = (myCoef * (item.ItemText.Length() * 4.15) * mZoom)
                     Else
                         item.Width = (myCoef * (12 * 4.15) * mZoom)
@@ -297,7 +297,7 @@ Partial Public Class frmPrintFormBodyItems
         End If
         ' The first two characters of the combo entry are used as the body item key. On Error
         ' Resume Next makes a missing key leave the selection unchanged.
-        mPrintForm.Body.Item(Left(cboItems.Text, 2)).SelectItem()
+        mPrintForm.Body.Item(Strings.Left(cboItems.Text, 2)).SelectItem()
     End Sub
     '
     '
@@ -314,7 +314,7 @@ Partial Public Class frmPrintFormBodyItems
             ' EditingItem stays True for the whole update and is reset only after the redraw.
             myTempItem.EditingItem = True
             'Update global text
-            Select Case Right(myTempItem.ItemType, 1)
+            Select Case Strings.Right(myTempItem.ItemType, 1)
                 Case "0"
                     mPrintForm.Text1 = txtItemText.Text
                 Case "1"

@@ -157,15 +157,15 @@ Public Class frmScale
         For Each eType As ScaleTypes In [Enum].GetValues(GetType(ScaleTypes))
             Dim oScaleType As New ScaleType
             Select Case eType
-                Case ScaleTypes.ScNone
+                Case 0
                     oScaleType.Name = ""
-                Case ScaleTypes.ScEuroScale
+                Case ScaleTypes.EuroScale
                     oScaleType.Name = "EuroScale"
-                Case ScaleTypes.ScPelravio
+                Case ScaleTypes.Pelravio
                     oScaleType.Name = "Pelravio"
-                Case ScaleTypes.ScDallazaArgeoE_GT_AF05
+                Case ScaleTypes.DallazaArgeo
                     oScaleType.Name = "Dallaza Argeo:E(GT)-AF05"
-                Case ScaleTypes.ScCT12
+                Case ScaleTypes.CT12
                     oScaleType.Name = "CT12"
 
                 Case Else

@@ -113,16 +113,16 @@ Public Class frmTare
 
         ' Items are indexed 1 to 10. Setting Text raises TextChanged, which fills the matching kg
         ' preview box.
-        txtTare1.Text = mTare.Item(1).ToString
-        txtTare2.Text = mTare.Item(2).ToString
-        txtTare3.Text = mTare.Item(3).ToString
-        txtTare4.Text = mTare.Item(4).ToString
-        txtTare5.Text = mTare.Item(5).ToString
-        txtTare6.Text = mTare.Item(6).ToString
-        txtTare7.Text = mTare.Item(7).ToString
-        txtTare8.Text = mTare.Item(8).ToString
-        txtTare9.Text = mTare.Item(9).ToString
-        txtTare10.Text = mTare.Item(10).ToString
+        txtTare1.Text = mTare.Rate(1).ToString
+        txtTare2.Text = mTare.Rate(2).ToString
+        txtTare3.Text = mTare.Rate(3).ToString
+        txtTare4.Text = mTare.Rate(4).ToString
+        txtTare5.Text = mTare.Rate(5).ToString
+        txtTare6.Text = mTare.Rate(6).ToString
+        txtTare7.Text = mTare.Rate(7).ToString
+        txtTare8.Text = mTare.Rate(8).ToString
+        txtTare9.Text = mTare.Rate(9).ToString
+        txtTare10.Text = mTare.Rate(10).ToString
 
         ' Runs after the fields are filled, so the tare captions are replaced last.
         Call ApplyMUITexts()
@@ -152,16 +152,16 @@ Public Class frmTare
         If localErr = False Then
 
             ' Stored as raw integers in the scale's units. The kg conversion is only for display.
-            mTare.Item(1) = CInt(txtTare1.Text)
-            mTare.Item(2) = CInt(txtTare2.Text)
-            mTare.Item(3) = CInt(txtTare3.Text)
-            mTare.Item(4) = CInt(txtTare4.Text)
-            mTare.Item(5) = CInt(txtTare5.Text)
-            mTare.Item(6) = CInt(txtTare6.Text)
-            mTare.Item(7) = CInt(txtTare7.Text)
-            mTare.Item(8) = CInt(txtTare8.Text)
-            mTare.Item(9) = CInt(txtTare9.Text)
-            mTare.Item(10) = CInt(txtTare10.Text)
+            mTare.Rate(1) = CInt(txtTare1.Text)
+            mTare.Rate(2) = CInt(txtTare2.Text)
+            mTare.Rate(3) = CInt(txtTare3.Text)
+            mTare.Rate(4) = CInt(txtTare4.Text)
+            mTare.Rate(5) = CInt(txtTare5.Text)
+            mTare.Rate(6) = CInt(txtTare6.Text)
+            mTare.Rate(7) = CInt(txtTare7.Text)
+            mTare.Rate(8) = CInt(txtTare8.Text)
+            mTare.Rate(9) = CInt(txtTare9.Text)
+            mTare.Rate(10) = CInt(txtTare10.Text)
             mTare.OK = True
             ' OK is set before Close, so a caller that reads it after the dialog returns sees
             ' True.

@@ -197,7 +197,7 @@ Public Class frmTares
                 ' by zero. For example, 25 of 50 lines gives Int(2500 / 51) = 49.
                 xx.SetProgressValue("CSV ", CInt(Int((ProgressCounter * 100) / (CsvLinesCount + 1))), ProgressCounter, CsvLinesCount)
                 ' Refresh the form.
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
             Loop
 
             xx.Close()
@@ -433,7 +433,7 @@ Public Class frmTares
                 ColisionError = False
                 ' maxRow + 1 is the row count, so the last row reaches just under 100.
                 xx.SetProgressValue("Import ", CInt(Int((i * 100) / (maxRow + 1))), i, maxRow)
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
 
                 ' iDataCsv - toto si predtym nacital zo sablony
                 ' proste nazvy stlpcov moze mat hocijake priradene napr. Long_Name, Zkr, No

@@ -91,11 +91,11 @@ Partial Public Class frmVAT
         If Me.mVAT.ScaleID <> 0 Then Me.txtVATScale.Text = mVAT.ScaleName & "   [" & mVAT.ScaleID & "]"
         ' Rates use indexes 1 to 5, one for each box. Setting each text fires its TextChanged
         ' handler, which fills the matching percent box.
-        Me.txtVAT1.Text = Me.mVAT.VATs(1).ToString
-        Me.txtVAT2.Text = Me.mVAT.VATs(2).ToString
-        Me.txtVAT3.Text = Me.mVAT.VATs(3).ToString
-        Me.txtVAT4.Text = Me.mVAT.VATs(4).ToString
-        Me.txtVAT5.Text = Me.mVAT.VATs(5).ToString
+        Me.txtVAT1.Text = Me.mVAT.Rate(1).ToString
+        Me.txtVAT2.Text = Me.mVAT.Rate(2).ToString
+        Me.txtVAT3.Text = Me.mVAT.Rate(3).ToString
+        Me.txtVAT4.Text = Me.mVAT.Rate(4).ToString
+        Me.txtVAT5.Text = Me.mVAT.Rate(5).ToString
         ' This runs after the fields are filled and replaces the designer's label texts with the
         ' localized ones.
         ApplyMUITexts()
@@ -116,11 +116,11 @@ Partial Public Class frmVAT
         ' The VATs are written only when all five boxes are filled, so nothing is updated
         ' partially.
         If Not tErr Then
-            Me.mVAT.VATs(1) = CInt(Me.txtVAT1.Text)
-            Me.mVAT.VATs(2) = CInt(Me.txtVAT2.Text)
-            Me.mVAT.VATs(3) = CInt(Me.txtVAT3.Text)
-            Me.mVAT.VATs(4) = CInt(Me.txtVAT4.Text)
-            Me.mVAT.VATs(5) = CInt(Me.txtVAT5.Text)
+            Me.mVAT.Rate(1) = CInt(Me.txtVAT1.Text)
+            Me.mVAT.Rate(2) = CInt(Me.txtVAT2.Text)
+            Me.mVAT.Rate(3) = CInt(Me.txtVAT3.Text)
+            Me.mVAT.Rate(4) = CInt(Me.txtVAT4.Text)
+            Me.mVAT.Rate(5) = CInt(Me.txtVAT5.Text)
             Me.mVAT.OK = True
             Me.Close()
         Else

@@ -57,7 +57,7 @@ Module mMain
             mainNotifyIcon.ShowBalloonTip(1000, EpCom.MUI.UiText(1549), EpCom.MUI.UiText(1550), mainToolTipIcon)
             ' Runs the message loop without a main form, so closing frmMain does not end the
             ' program; only Application.Exit does.
-            Application.Run()
+            System.Windows.Forms.Application.Run()
 
         Catch ex As Exception
             ' Any start-up failure shows a message box and Main returns, which ends the program.
@@ -79,7 +79,7 @@ Module mMain
         ' Hiding the icon before exiting removes it from the tray at once.
         mainNotifyIcon.Visible = False
         mainNotifyIcon = Nothing
-        Application.Exit()
+        System.Windows.Forms.Application.Exit()
     End Sub
 
 End Module
