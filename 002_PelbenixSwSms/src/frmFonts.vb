@@ -85,4 +85,26 @@ Partial Class frmFonts
             mFonts = value
         End Set
     End Property
+
+    Private Sub frmFonts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' RadioButtonN stands beside font N in the sample picture.
+        For Each FontButton As RadioButton In Panel2.Controls.OfType(Of RadioButton)()
+            AddHandler FontButton.CheckedChanged, AddressOf FontButton_CheckedChanged
+        Next
+    End Sub
+
+    Private Sub FontButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim FontButton As RadioButton = CType(sender, RadioButton)
+        If FontButton.Checked Then mFonts.Number = FontButton.Name.Substring("RadioButton".Length)
+    End Sub
+
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        mFonts.OK = True
+        Me.Close()
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        mFonts.OK = False
+        Me.Close()
+    End Sub
 End Class
