@@ -268,7 +268,7 @@ Partial Public Class cPelravio
                     ' DoEvents keeps the form responsive during the wait and lets timer Tick
                     ' handlers run. Command and Instring are shared fields, so only one command
                     ' should be in flight at a time.
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
                 Loop Until CRpos > 0
 
                 Return 0
@@ -350,7 +350,7 @@ Partial Public Class cPelravio
                         'no CR yet
                     End If
 
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
                 Loop Until CRpos > 0
 
                 ' mERR is a String converted to Long on return. A non-numeric payload throws, and
@@ -431,7 +431,7 @@ Partial Public Class cPelravio
                         'no CR yet
                     End If
 
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
                 Loop Until CRpos > 0
 
                 Return mERR
