@@ -3,8 +3,9 @@
 ' of the interop's CoClass interface; the structs stay those of 001. It is a plain scale in memory, one per
 ' address given to Configure ("ip:port", shared by every instance): it keeps what is sent to it, answers
 ' Query_Item_GA from the items it holds and hands out the tickets found in its ticket folder.
-' Return codes as 002 reads them: 0 OK, 1 already configured, 3 bad TCP/IP parameters (Configure),
-' 4 data not found (no such item or ticket), 1004 not configured, 1101 file access error.
+' Return codes as 002 reads them: 0 OK, 1 already configured, 3 bad TCP/IP parameters (Configure) or a
+' ticket file not in the form below, 4 data not found (no such item or ticket), 1004 not configured,
+' 1101 file access error.
 '
 ' Tickets: <program folder>\EuroScale\<ip>_<port>\*.txt, one ticket a file, put there by a user or a test.
 ' Each line is one record of "name=value" pairs split by blanks; the names are the fields of
