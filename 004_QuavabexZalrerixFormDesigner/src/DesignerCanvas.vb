@@ -816,7 +816,7 @@ Public Class DesignerCanvas
             (HandleType.BottomLeft, New PointF(bounds.Left, bounds.Bottom)),
             (HandleType.Left, New PointF(bounds.Left, bounds.Top + bounds.Height / 2))
         }
-        For Each handle In [handles]
+        For Each handle As (HandleType, PointF) In [handles]
             Dim handleBounds As New RectangleF(handle.Item2.X - handleSize / 2, handle.Item2.Y - handleSize / 2, handleSize, handleSize)
             If handleBounds.Contains(pt) Then
                 Return handle.Item1
@@ -1405,7 +1405,6 @@ Public Class DesignerCanvas
                             isDrawingLine = False
                             ghostLine.EndPoint = placePoint
                             ghostLine.Parent = Temporary_LineObject.Parent
-                            Objects.Add(ghostLine)
                             SelectedObjects.Clear()
                             SelectedObjects.Add(ghostLine)
                             Invalidate()
@@ -1606,7 +1605,7 @@ Public Class DesignerCanvas
                         End If
                         IncremetObjectsID(pasted)
                         UndoManager.ExecuteAction(New AddObjectAction(Me, pasted))
-                        RaiseEvent PasteModePlaced_DesignerObject(source, pasted)
+                        RaiseEvent PasteModePlaced_DesignerObject(pasted, source)
                     Next
                 Else
                     For Each source As DesignerObject In GhostObjects
@@ -1614,7 +1613,7 @@ Public Class DesignerCanvas
                         pasted.Location = New PointF(placePoint.X + source.Location.X, placePoint.Y + source.Location.Y)
                         IncremetObjectsID(pasted)
                         UndoManager.ExecuteAction(New AddObjectAction(Me, pasted))
-                        RaiseEvent PasteModePlaced_DesignerObject(source, pasted)
+                        RaiseEvent PasteModePlaced_DesignerObject(pasted, source)
                     Next
                 End If
                 ' Pasting is one-shot: after a single click the ghost list is cleared and paste
@@ -2767,6 +2766,7 @@ StoreTransformState:
                                        ev.Handled = True
                                        FinishInlineEdit(txtObj, tb)
                                    ElseIf ev.KeyCode = Keys.Escape Then
+                                       InlineTextBox = Nothing
                                        Controls.Remove(tb)
                                        tb.Dispose()
                                    End If
@@ -2776,6 +2776,9 @@ StoreTransformState:
     End Sub
 
     Private Sub FinishInlineEdit(txtObj As TextObject, tb As TextBox)
+        ' Removing the box below takes its focus and raises LostFocus, which calls here again.
+        If tb IsNot InlineTextBox Then Return
+        InlineTextBox = Nothing
         Dim oldText As String = txtObj.TextValue
         Dim newText As String = tb.Text
         txtObj.TextValue = newText

@@ -216,7 +216,7 @@ Imports System.ComponentModel
 
 	Public Overrides Sub DrawSelectionHandles(g As Graphics, bounds As RectangleF, zoom As Single)
 
-		Dim handleSize As Integer = 6 ' Velikost Ročice
+		Dim handleSize As Single = 6 ' Velikost Ročice
 
 		Dim [handles](7) As PointF
 
