@@ -588,6 +588,7 @@ Public Class GroupAction
 		For Each obj In ObjectsToGroup
 			Canvas.Objects.Remove(obj)
 		Next
+		Group.Children.Clear()
 		Group.Children.AddRange(ObjectsToGroup)
 		Canvas.Objects.Add(Group)
 		Canvas.SelectedObjects.Clear()
