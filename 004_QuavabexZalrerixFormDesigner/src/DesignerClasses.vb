@@ -216,7 +216,7 @@ Imports System.ComponentModel
 
 	Public Overrides Sub DrawSelectionHandles(g As Graphics, bounds As RectangleF, zoom As Single)
 
-		Dim handleSize As Integer = 6 ' Velikost Ročice
+		Dim handleSize As Single = 6 ' Velikost Ročice
 
 		Dim [handles](7) As PointF
 
@@ -588,6 +588,7 @@ Public Class GroupAction
 		For Each obj In ObjectsToGroup
 			Canvas.Objects.Remove(obj)
 		Next
+		Group.Children.Clear()
 		Group.Children.AddRange(ObjectsToGroup)
 		Canvas.Objects.Add(Group)
 		Canvas.SelectedObjects.Clear()
