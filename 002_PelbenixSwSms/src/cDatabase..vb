@@ -26,8 +26,6 @@ Partial Public Class cDatabase
             Dim Label As cLabel
             Dim MyRow As DataRow
 
-            Label = New cLabel()
-
             EpCom_OleDBCommand = New OleDbCommand
             EpCom_DataSet = New DataSet
             ' ScaleId is a Long, so ToString gives digits with an optional minus sign and the
@@ -44,6 +42,8 @@ Partial Public Class cDatabase
             If EpCom_DataSet.Tables(0).Rows.Count > 0 Then
                 For Each MyRow In EpCom_DataSet.Tables(0).Rows
                     Dim MyDs As DataSet
+
+                    Label = New cLabel()
 
                     With Label
                         ' ScaleID, Name and LabelNumber have no DBNull check. A null in any of

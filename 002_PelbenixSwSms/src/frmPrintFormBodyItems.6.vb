@@ -472,7 +472,7 @@ Partial Public Class frmPrintFormBodyItems
         mItem.Height = myCoef * 3 * mZoom
         ' Six-character sample, matching MaxChars 6.
         mItem.ItemText = "123456"
-        mItem.ItemType = mPrintForm.LabelType & "Z"
+        mItem.ItemType = mPrintForm.LabelType & "Y"
         mItem.NewItem = True
         mItem.AddingItem = True
         mPrintForm.Body.Add(mItem)
