@@ -11,6 +11,7 @@ Public Class ImportData
 
     Private mActualCsvData As New List(Of ImportItem)
     Private mTareFields As New List(Of ImportColumn)
+    Private mProductFields As New List(Of ImportColumn)
     Private mColisionName As String = ""
     Private mTare_Name As String = ""
     Private mTare_Number As String = ""
@@ -34,6 +35,19 @@ Public Class ImportData
         End Get
         Set(ByVal value As List(Of ImportColumn))
             mTareFields = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The PLU fields a column of ImportFormProduct can be mapped to; the first entry (Id -1) leaves
+    ''' a column out.
+    ''' </summary>
+    Public Property ProductFields() As List(Of ImportColumn)
+        Get
+            Return mProductFields
+        End Get
+        Set(ByVal value As List(Of ImportColumn))
+            mProductFields = value
         End Set
     End Property
 
@@ -86,6 +100,15 @@ Public Class ImportData
         mTareFields.Add(New ImportColumn(0, "Názov"))
         mTareFields.Add(New ImportColumn(1, "Číslo"))
         mTareFields.Add(New ImportColumn(2, "Hodnota"))
+        ' The ids are the ones ImportFormProduct.SetArticleField writes.
+        Dim ProductFieldNames() As String = {"PLU", "Kód", "Názov", "Jednotková cena", "EAN13", "Číslo skupiny", "Vážený", "Spotrebujte do", "Minimálna trvanlivosť", "Tara", "Číslo tary", "DPH", "Dlhý text"}
+        mProductFields.Add(New ImportColumn(-1, "-- neimportovať --"))
+        For i As Integer = 0 To ProductFieldNames.Length - 1
+            mProductFields.Add(New ImportColumn(i, ProductFieldNames(i)))
+        Next
+        For i As Integer = 1 To 40
+            mProductFields.Add(New ImportColumn(12 + i, "Text " & i.ToString))
+        Next
     End Sub
 
 #End Region
