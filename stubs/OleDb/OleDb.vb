@@ -49,6 +49,11 @@ Namespace Global.System.Data.OleDb
             End If
             mSqlite = New SqliteConnection("Data Source=" & DataSourcePath(mConnectionString) & ";FailIfMissing=True")
             mSqlite.Open()
+            ' Jet reads the file as it opens it, SQLite only at the first statement: a file that is
+            ' no database fails here, as with Jet.
+            Using Command As New SqliteCommand("SELECT COUNT(*) FROM sqlite_master", mSqlite)
+                Command.ExecuteScalar()
+            End Using
         End Sub
 
         Public Sub Close()
