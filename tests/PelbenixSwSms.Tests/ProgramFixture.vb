@@ -1,0 +1,75 @@
+Imports System.IO
+Imports Xunit
+Imports Pelbenix.Sw.Sms
+
+''' <summary>
+''' The program as mMain.Main builds it, once for all tests: a fresh program folder (the tests' own
+''' bin folder) without Data, Language, mui and Tickets, then EpCom (settings, language file, the
+''' database) and EpCom.Start (the shop tree). The licence stand-in enables no option: a test sets
+''' the EpCom.Eo... options it needs itself.
+''' </summary>
+Public Class ProgramFixture
+
+    Public Shared ReadOnly Folder As String = Path.GetDirectoryName(GetType(ProgramFixture).Assembly.Location)
+
+    Public Sub New()
+        For Each SubFolder As String In {"Data", "Language", "mui", "Tickets", "EuroScale", "export"}
+            If Directory.Exists(Path.Combine(Folder, SubFolder)) Then Directory.Delete(Path.Combine(Folder, SubFolder), True)
+        Next
+        StartProgram()
+    End Sub
+
+    ''' <summary>
+    ''' Apart from New: Mono builds the program's modules (EpCom...) as soon as it compiles a method
+    ''' that reads them, and the folder must be fresh by then.
+    ''' </summary>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)>
+    Private Shared Sub StartProgram()
+        EpCom.Start()
+    End Sub
+
+End Class
+
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramFixture)
+End Class
+
+''' <summary>
+''' Answers the message boxes and dialogs that a job opens on this thread: each form that opens is
+''' closed with the next of the given results (the last one repeats), and its text is kept.
+''' </summary>
+Public Class DialogAnswers
+    Implements IDisposable
+
+    Private WithEvents Ticker As New Timer With {.Interval = 50}
+    Private ReadOnly mResults As Queue(Of DialogResult)
+    Private mLast As DialogResult
+    Private ReadOnly mKnown As New HashSet(Of Form)
+    Public ReadOnly Texts As New List(Of String)
+
+    Public Sub New(ParamArray Results() As DialogResult)
+        mResults = New Queue(Of DialogResult)(Results)
+        mLast = If(Results.Length > 0, Results(Results.Length - 1), DialogResult.OK)
+        For Each f As Form In System.Windows.Forms.Application.OpenForms
+            mKnown.Add(f)
+        Next
+        Ticker.Start()
+    End Sub
+
+    Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
+        For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
+            If Not mKnown.Contains(f) AndAlso f.Visible AndAlso f.Modal Then
+                Texts.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                f.DialogResult = If(mResults.Count > 0, mResults.Dequeue(), mLast)
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ticker.Stop()
+        Ticker.Dispose()
+    End Sub
+
+End Class
