@@ -36,21 +36,23 @@ Public Class ProgramCollection
 End Class
 
 ''' <summary>
-''' Answers the message boxes and dialogs that a job opens on this thread: each form that opens is
-''' closed with the next of the given results (the last one repeats), and its text is kept.
+''' Answers the message boxes and dialogs that a job opens on this thread, in the order they open:
+''' each answer is a DialogResult (the form is closed with it) or a Sub(f As Form) that fills
+''' the form in and presses its own buttons. The last answer repeats. Each form's title and texts
+''' are kept in Texts.
 ''' </summary>
 Public Class DialogAnswers
     Implements IDisposable
 
     Private WithEvents Ticker As New Timer With {.Interval = 50}
-    Private ReadOnly mResults As Queue(Of DialogResult)
-    Private mLast As DialogResult
+    Private ReadOnly mAnswers As Queue(Of Object)
+    Private mLast As Object = DialogResult.OK
     Private ReadOnly mKnown As New HashSet(Of Form)
     Public ReadOnly Texts As New List(Of String)
 
-    Public Sub New(ParamArray Results() As DialogResult)
-        mResults = New Queue(Of DialogResult)(Results)
-        mLast = If(Results.Length > 0, Results(Results.Length - 1), DialogResult.OK)
+    Public Sub New(ParamArray Answers() As Object)
+        mAnswers = New Queue(Of Object)(Answers)
+        If Answers.Length > 0 Then mLast = Answers(Answers.Length - 1)
         For Each f As Form In System.Windows.Forms.Application.OpenForms
             mKnown.Add(f)
         Next
@@ -60,9 +62,15 @@ Public Class DialogAnswers
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
         For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
             If Not mKnown.Contains(f) AndAlso f.Visible AndAlso f.Modal Then
+                mKnown.Add(f)
                 Texts.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                f.DialogResult = If(mResults.Count > 0, mResults.Dequeue(), mLast)
-                f.Close()
+                Dim answer As Object = If(mAnswers.Count > 0, mAnswers.Dequeue(), mLast)
+                If TypeOf answer Is DialogResult Then
+                    f.DialogResult = CType(answer, DialogResult)
+                    f.Close()
+                Else
+                    CType(answer, [Delegate]).DynamicInvoke(f)
+                End If
             End If
         Next
     End Sub
