@@ -63,7 +63,9 @@ Public Class DialogAnswers
         For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
             If Not mKnown.Contains(f) AndAlso f.Visible AndAlso f.Modal Then
                 mKnown.Add(f)
-                Texts.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                ' Mono's message box draws its text, kept in the field msgbox_text, instead of a control.
+                Dim message As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                Texts.Add(f.Text & ": " & If(message IsNot Nothing, CStr(message.GetValue(f)) & " ", "") & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
                 Dim answer As Object = If(mAnswers.Count > 0, mAnswers.Dequeue(), mLast)
                 If TypeOf answer Is DialogResult Then
                     f.DialogResult = CType(answer, DialogResult)

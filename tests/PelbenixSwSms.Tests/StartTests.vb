@@ -19,6 +19,27 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub TrialWithinItsDaysGoesOnWithNoOptionEnabled()
+        Dim options() As String = {"EoEuroscale", "EoPelravio", "EoDallazaArgeo", "EoTickets", "EoTicketsPda"}
+        Dim saved As Boolean() = options.Select(Function(o) CBool(CallByName(EpCom, o, CallType.Get))).ToArray()
+        Try
+            For Each o As String In options
+                CallByName(EpCom, o, CallType.Let, False)
+            Next
+            Using answers As New DialogAnswers(DialogResult.OK)
+                Assert.Equal(0L, EpCom.CheckActivation())
+                Assert.Contains(answers.Texts, Function(t) t.StartsWith("TRIAL VERSION") AndAlso t.Contains(EpCom.DemoDays.ToString))
+            End Using
+            Assert.All(options, Sub(o) Assert.False(CBool(CallByName(EpCom, o, CallType.Get))))
+            Assert.False(EpCom.IsSerialNumberOk("1234-5678-9012"))
+        Finally
+            For i As Integer = 0 To options.Length - 1
+                CallByName(EpCom, options(i), CallType.Let, saved(i))
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TrialPastItsDaysStopsTheProgram()
         ' A copy of the program's database whose data set was created DemoDays + 1 days ago.
         Dim expiredFile As String = Path.Combine(ProgramFixture.Folder, "Data", "Expired.mdb")
