@@ -62,10 +62,12 @@ Public Class cFormularItems
 
     Public Function Add(ByVal FormularItem As FormularItem) As Long
 
-        ' The Id is Count + 1 and also serves as the string key. After a Remove the next Id can
-        ' match a key still in use. For example, with keys 1, 2, 3, removing 2 leaves Count 2, so
-        ' the next Id is 3 and Collection.Add throws on the duplicate key.
+        ' The Id is Count + 1, or the next one free after a Remove, and also serves as the string
+        ' key.
         FormularItem.Id() = mCol.Count + 1
+        Do While mCol.Contains(CStr(FormularItem.Id))
+            FormularItem.Id += 1
+        Loop
         FormularItem.EventHandler() = mEventHandler
         mCol.Add(FormularItem, CStr(FormularItem.Id))
     End Function

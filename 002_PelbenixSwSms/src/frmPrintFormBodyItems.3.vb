@@ -137,10 +137,8 @@ Partial Public Class frmPrintFormBodyItems
                 myCoef *= myFactor
             End If
 
-            ' LabelNumber is 1-based and the combo index is 0-based. A LabelNumber outside the
-            ' combo's range throws here, and the display and permission setup below are then
-            ' skipped.
-            cboLabelNumber.SelectedIndex = mPrintForm.LabelNumber - 1
+            ' Picks the combo's entry for LabelNumber; a number the list lacks is only shown.
+            cboLabelNumber.Text = mPrintForm.LabelNumber.ToString
             DisplayPrintFormBodyItems(True)
 
             ' Editing is shown when the form allows deletion or the role name is exactly

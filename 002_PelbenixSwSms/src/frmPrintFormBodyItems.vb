@@ -41,7 +41,7 @@ Partial Public Class frmPrintFormBodyItems
     ''' that mixes them needs a conversion between the two types, and the result type depends on
     ''' which conversion is chosen.
     ''' </summary>
-    Private mZoom As Decimal
+    Private mZoom As Decimal = 1
     Private FreeXPosition As Double
 
     Private tmpCoef As Double
