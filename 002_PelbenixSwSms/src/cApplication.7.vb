@@ -519,7 +519,8 @@ Partial Public Class cApplication
         Try
 
             ' Id and ScaleId must be set before GetLabel, which loads the label from the store
-            ' into mLabel.
+            ' into a fresh mLabel, so no field of the label opened before carries over.
+            mLabel = New cLabel
             mLabel.Id = LabelID
             mLabel.ScaleId = mSelectedScale.Id
             DataStore.GetLabel(mLabel)
