@@ -1189,6 +1189,22 @@ Public Class cLabel
         PublicVariables.EpCom.SendScalesLabelToScale(Me, PublicVariables.EpCom.SelectedScale, LabelType)
     End Sub
 
+    ''' <summary>
+    ''' The designer's Export: the label as laid out is shown in the print preview, then printed
+    ''' on the default printer if the user says so.
+    ''' </summary>
+    Private Sub mLabelPacking_ExportLabel() Handles mLabelPacking.ExportLabel
+        With mLabelPacking
+            .OK = True
+            .PrintWithPreview = True
+            .SetPrintStyle()
+            If MsgBox(PublicVariables.EpCom.MUI.UiText(1025) & " ?", MsgBoxStyle.YesNo, mName) = MsgBoxResult.Yes Then
+                .PrintWithPreview = False
+                .SetPrintStyle()
+            End If
+        End With
+    End Sub
+
 #End Region
 
 End Class

@@ -55,7 +55,7 @@ Public Class cPrintForm
     Private mText9 As String = ""
     Private mText10 As String = ""
     Friend WithEvents TlacovyFormularPreview As PrintPreviewDialog
-    Public WithEvents TlacovyFormular As PrintDocument
+    Public WithEvents TlacovyFormular As New PrintDocument
     Private mFormularPrintFormBodyItems As frmPrintFormBodyItems
     ''' <summary>
     ''' These fields hold print-run state and are reset at the start of every PrintFormular call.
@@ -688,10 +688,9 @@ Public Class cPrintForm
                     PreviewDialog.ShowDialog()
                 End Using
             Else
-                Using PrintDocument As New PrintDocument
-                    PrintDocument.Dispose()
-                    PrintDocument.Print()
-                End Using
+                ' A document shown in the preview keeps the preview's controller: set the printer's.
+                TlacovyFormular.PrintController = New StandardPrintController
+                TlacovyFormular.Print()
             End If
 
         Catch ex As Exception
@@ -710,6 +709,32 @@ Public Class cPrintForm
             PrintFormular = 0
         End Try
     End Function
+
+    ''' <summary>
+    ''' Draws the label on the page (in hundredths of an inch, Mm to the mm) from the page offset:
+    ''' its outline and each body item of the label type shown, placed by its alignment as in the
+    ''' designer, with its text in a fixed-pitch font of 3 mm (the designer's pitch). The text goes
+    ''' in as outlines, which place it alike on the printer and in the preview.
+    ''' </summary>
+    Private Sub TlacovyFormular_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles TlacovyFormular.PrintPage
+        Const Mm As Single = 100 / 25.4F
+        Try
+            e.Graphics.DrawRectangle(Pens.Black, mPageOffsetX * Mm, mPageOffsetY * Mm, mItemWidth * Mm, mItemHeight * Mm)
+            For Each Item As FormularItem In mBody
+                If Strings.Left(Item.ItemType, 1) = mLabelType Then
+                    Using ItemText As New Drawing2D.GraphicsPath, Placing As New StringFormat
+                        Placing.Alignment = CType(Item.ItemAlignment, StringAlignment)
+                        ItemText.AddString(Item.ItemText, FontFamily.GenericMonospace, FontStyle.Regular, 3 * Mm, New PointF((mPageOffsetX + Item.ItemxPos) * Mm, (mPageOffsetY + Item.ItemyPos) * Mm), Placing)
+                        e.Graphics.FillPath(Brushes.Black, ItemText)
+                    End Using
+                End If
+            Next
+            e.HasMorePages = False
+        Catch ex As Exception
+            mOk = False
+            iLog.SaveErrLog("cPrintForm.vb", "TlacovyFormular_PrintPage", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message)
+        End Try
+    End Sub
 
     ''' <summary>
     ''' Each body item event is passed on unchanged to the matching Body event of this class, with
