@@ -465,7 +465,7 @@ Partial Public Class cDatabase
                                 "ScaleID = " & Scale.Id.ToString & ", " & _
                                 "Name = ?, " & _
                                 "OrderIndex = " & oTextBlock_Dallaza.Index.ToString & " WHERE ID = " & oTextBlock_Dallaza.Id.ToString
-                        EpCom_OleDBCommand.Parameters.AddWithValue("@Name", If(oTextBlock_Dallaza.Content, ""))
+                        EpCom_OleDBCommand.Parameters.AddWithValue("@Name", If(oTextBlock_Dallaza.Name, ""))
                         EpCom_OleDBCommand.ExecuteNonQuery()
                     Else
                         oTextBlock_Dallaza.DontUpdate_New = False
