@@ -404,10 +404,9 @@ Partial Public Class cDatabase
                 For Each oTextBlock_Dallaza As TextBlock_Dallaza In Scale.TextBlocks_Dallaza
                     If oTextBlock_Dallaza.Id > 0 Then
                         sIDs += oTextBlock_Dallaza.Id.ToString & ","
-                        ' The OrderIndex list is built only from stored blocks, in step with the
-                        ' ID list.
-                        sOrderIds += oTextBlock_Dallaza.Index.ToString & ","
                     End If
+                    ' The OrderIndex list holds every position the scale keeps, new blocks included.
+                    sOrderIds += oTextBlock_Dallaza.Index.ToString & ","
                 Next
                 If sIDs.Length > 1 Then
                     sIDs = sIDs.Substring(0, sIDs.Length - 1)
@@ -429,13 +428,6 @@ Partial Public Class cDatabase
                                     "WHERE ScaleId = " & Scale.Id.ToString
                         EpCom_OleDBCommand.ExecuteNonQuery()
                     End If
-                End If
-                If sOrderIds.Length > 0 Then
-                    ' Any row of the scale whose OrderIndex is not a kept position is dropped,
-                    ' article rows included. Article text at a removed position goes with it.
-                    EpCom_OleDBCommand.CommandText = "DELETE FROM ArticleTextBlocks " & _
-                                "WHERE ScaleID = " & Scale.Id.ToString & "  AND OrderIndex NOT IN (" & sOrderIds & ") "
-                    EpCom_OleDBCommand.ExecuteNonQuery()
                 End If
                 For Each oTextBlock_Dallaza As TextBlock_Dallaza In Scale.TextBlocks_Dallaza
                     If oTextBlock_Dallaza.Id = 0 Then
@@ -471,6 +463,15 @@ Partial Public Class cDatabase
                         oTextBlock_Dallaza.DontUpdate_New = False
                     End If
                 Next
+                If sOrderIds.Length > 0 Then
+                    ' Any row of the scale whose OrderIndex is not a kept position is dropped,
+                    ' article rows included; it runs after the blocks got their positions above,
+                    ' so a block behind a removed one stays.
+                    EpCom_OleDBCommand.Parameters.Clear()
+                    EpCom_OleDBCommand.CommandText = "DELETE FROM ArticleTextBlocks " & _
+                                "WHERE ScaleID = " & Scale.Id.ToString & "  AND OrderIndex NOT IN (" & sOrderIds & ") "
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                End If
             End If
 
         Catch ex As Exception
