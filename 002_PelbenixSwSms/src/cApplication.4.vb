@@ -454,7 +454,13 @@ Partial Public Class cApplication
 
   Public Function ListArticles_Family(ByVal LV As ListView, ByVal FamilyID As Long) As Long
     Try
-      PublicVariables.DataStore.ListArticles_Family(LV, FamilyID)
+      ' Family 0 is no family chosen (a scale's PLU node): the selected scale's articles, as that
+      ' node lists them, and not every article of the database.
+      If FamilyID = 0 Then
+        PublicVariables.DataStore.ListArticles_Scale(LV, SelectedScale.Id)
+      Else
+        PublicVariables.DataStore.ListArticles_Family(LV, FamilyID)
+      End If
 
       ' The articles-listed event is raised only after the list has been filled, and only for
       ' DallazaArgeo scales.

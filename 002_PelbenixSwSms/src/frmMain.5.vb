@@ -285,7 +285,7 @@ Partial Public Class frmMain
 
             ' Only PLU and TRA rows, and LAB rows with a selection, react to a double-click; the
             ' other types do nothing.
-            Case "PLU"
+            Case "PLU", "PLUC"
                 Edit(False)
 
             Case "LAB"
@@ -522,7 +522,7 @@ Partial Public Class frmMain
 
             Case "BAR"
 
-            Case "PLU"
+            Case "PLU", "PLUC"
                 EpCom.SelectedArticle.Id = CLng(lvContent.Items(e.Index).Tag)
                 EpCom.SelectArticle(CUInt(e.NewValue))
                 If EpCom.OK Then

@@ -45,7 +45,7 @@ Partial Public Class frmMain
                 Case "CLI"
                     If lvContent.SelectedItems.Count > 0 Then PublicVariables.EpCom.SelectedScale.Customers.Id = lvContent.SelectedItems.Item(0).Tag
 
-                Case "PLU"
+                Case "PLU", "PLUC"
                     ' ReadArticle must run after the id is set, so that the label preview shows
                     ' the article that was just selected.
                     PublicVariables.EpCom.SelectedArticle.Id = lvContent.SelectedItems.Item(0).Tag
@@ -280,7 +280,7 @@ Partial Public Class frmMain
                 PublicVariables.EpCom.DeleteCustomer(lvContent.SelectedItems.Item(0).Tag)
                 PublicVariables.EpCom.ListCustomers(lvContent)
 
-            Case "PLU"
+            Case "PLU", "PLUC"
                 ' False means the delete button never takes the delete-everything path.
                 DeletePLU(False)
 
@@ -338,7 +338,7 @@ Partial Public Class frmMain
                     PublicVariables.EpCom.DeleteCustomer(lvContent.SelectedItems.Item(0).Tag)
                     PublicVariables.EpCom.ListCustomers(lvContent)
 
-                Case "PLU"
+                Case "PLU", "PLUC"
                     Me.Cursor = Cursors.WaitCursor
                     PublicVariables.EpCom.DeleteArticle(lvContent.SelectedItems.Item(0).Tag, False)
                     PublicVariables.EpCom.ListArticles_Family(lvContent, PublicVariables.EpCom.SelectedFamily.Id)

@@ -58,7 +58,7 @@ Partial Public Class frmMain
                     PublicVariables.EpCom.UpdateTares(lvContent.SelectedItems(0).Tag)
                     If PublicVariables.EpCom.OK Then PublicVariables.EpCom.ListTares(lvContent)
                 End If
-            Case "PLU"
+            Case "PLU", "PLUC"
                 ' UpdateArticle takes no id, so SelectedArticle.Id must be set from the chosen row
                 ' before it is called. If no row is selected in the chosen list, nothing is
                 ' updated.

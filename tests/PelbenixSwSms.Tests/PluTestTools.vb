@@ -1,0 +1,128 @@
+Imports Xunit
+Imports Pelbenix.Sw.Sms
+
+''' <summary>
+''' What the PLU tests share: records of their own, the navigator selection, and answers for
+''' frmPlu and the file dialogs.
+''' </summary>
+Friend Module PluTestTools
+
+
+    ''' <summary>
+    ''' The program's main window: the default instance that its code reaches as frmMain.
+    ''' </summary>
+    Friend ReadOnly Property Main As frmMain
+        Get
+            Return Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' A shop with a section and a scale of the test's own (127.0.0.1), with the scale's family 0,
+    ''' stored as AddSection and AddScale store them. A common scale is the section's own.
+    ''' </summary>
+    Friend Function NewScale(ByVal ScaleType As cScale.ScaleType, Optional ByVal Common As Boolean = False) As cScale
+        Dim Shop As New cShop With {.Name = "PLU " & Guid.NewGuid.ToString("N").Substring(0, 8)}
+        DataStore.AddShop(Shop)
+        Dim Section As New cSection With {.Name = "Oddelenie", .ShopId = Shop.Id, .Number = 1, .IP = "127.000.000.001", .Port = "6000"}
+        DataStore.AddSection(Section)
+        Dim Scale As New cScale With {.Name = "Vaha", .Type = ScaleType, .ShopID = Shop.Id, .Number = 1, .IpAdress = "127.000.000.001", .Port = "6000", .IsCommonScale = Common}
+        Scale.Section = Section
+        DataStore.AddScale(Scale)
+        Dim Family As New cFamily With {.Number = "0", .Name = "NONE", .ShopID = Shop.Id, .Scale = Scale}
+        DataStore.AddFamily(Family)
+        Return Scale
+    End Function
+
+    ''' <summary>
+    ''' A family of the scale, as AddFamily stores it.
+    ''' </summary>
+    Friend Function NewFamily(ByVal Scale As cScale, ByVal Number As String) As cFamily
+        Dim Family As New cFamily With {.Number = Number, .Name = "FAM " & Number, .ShopID = Scale.ShopID, .Scale = Scale}
+        DataStore.AddFamily(Family)
+        Return Family
+    End Function
+
+    ''' <summary>
+    ''' The selection a click on a navigator node makes (frmMain.HandleNavigatorSelection): the
+    ''' scale's PLU node ("PLU", or "PLUC" on a common scale) leaves the family empty, a family
+    ''' node ("PLU") chooses it.
+    ''' </summary>
+    Friend Sub SelectNode(ByVal Scale As cScale, ByVal Type As String, Optional ByVal FamilyId As Long = 0)
+        EpCom.SelectedShop = New cShop
+        EpCom.SelectedShop.Id = Scale.ShopID
+        EpCom.SelectedSection = New cSection
+        EpCom.SelectedSection.Id = Scale.Section.Id
+        EpCom.SelectedScale = New cScale
+        EpCom.SelectedScale.Id = Scale.Id
+        EpCom.SelectedFamily = New cFamily
+        If FamilyId <> 0 Then EpCom.SelectedFamily.Id = FamilyId
+        EpCom.SelectedType = Type
+        ' Mono's ListView keeps a selection only once it has its window, as it has on screen.
+        Main.lvContent.Handle.ToString()
+    End Sub
+
+    ''' <summary>
+    ''' The frmPlu that FillPlu answered last, to read what it marked.
+    ''' </summary>
+    Friend LastPlu As frmPlu
+
+    ''' <summary>
+    ''' Fills frmPlu and presses Save; a form still open after that (refused) is cancelled.
+    ''' </summary>
+    Friend Function FillPlu(ByVal Name As String, ByVal PluNumber As String, ByVal Code As String, ByVal Price As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   Dim Plu As frmPlu = CType(f, frmPlu)
+                   LastPlu = Plu
+                   Plu.txtName.Text = Name
+                   If PluNumber.Length > 0 Then Plu.txtPluNumber.Text = PluNumber
+                   Plu.txtCode.Text = Code
+                   Plu.txtPrice.Text = Price
+                   Press(Plu, Plu.btnOk, Plu.btnCancel)
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' Presses a dialog's button after its answer has returned, so that a message box or dialog
+    ''' the button opens is answered too (the answers' timer does not tick inside its own tick).
+    ''' The buttons are pressed in turn while the dialog is open.
+    ''' </summary>
+    Friend Sub Press(ByVal f As Form, ByVal ParamArray Buttons() As Button)
+        f.BeginInvoke(New MethodInvoker(Sub()
+                                            For Each Button As Button In Buttons
+                                                If f.Visible Then Button.PerformClick()
+                                            Next
+                                        End Sub))
+    End Sub
+
+    ''' <summary>
+    ''' Answers an open or save file dialog with FilePath.
+    ''' </summary>
+    Friend Function FileNamed(ByVal FilePath As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FilePath
+                   CType(f.AcceptButton, IButtonControl).PerformClick()
+               End Sub
+    End Function
+
+    Friend Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ''' <summary>
+    ''' The rows of a query on the program's database.
+    ''' </summary>
+    Friend Function Rows(ByVal Sql As String) As DataRowCollection
+        Return DataStore.GetQueryDataset(Sql, "Rows").Tables(0).Rows
+    End Function
+
+    Friend Function ScaleArticles(ByVal Scale As cScale) As DataRowCollection
+        Return Rows("SELECT * FROM Articles WHERE ID IN (SELECT ArticleID FROM ScalesPLU WHERE ScaleID = " & Scale.Id & ") ORDER BY PLU")
+    End Function
+
+    Friend Function ListedNames() As List(Of String)
+        Return Main.lvContent.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text).ToList()
+    End Function
+
+
+End Module
