@@ -232,7 +232,8 @@ Partial Public Class cDatabase
                                         .PluNumber = GetNextFreePLUNumber(.Scale.Id)
 
                                     Case 1
-                                        'nothing to do
+                                        ' Don't import: the PLU number is used, so nothing is inserted.
+                                        Return 0
 
                                     Case 2
                                         .PluNumber = GetNextFreePLUNumber(.Scale.Id)
@@ -248,8 +249,8 @@ Partial Public Class cDatabase
                                         + " WHERE PLU = " + .PluNumber.ToString _
                                         + " AND ID IN (SELECT ArticleId FROM ScalesPLU WHERE ScaleID = " + .Scale.Id.ToString + ")"
                                         .Id = EpCom_OleDBCommand.ExecuteScalar
-                                        UpdateArticle(Article)
-                                        Exit Try
+                                        ' The existing PLU is overwritten and no second one is inserted.
+                                        Return UpdateArticle(Article)
                                 End Select
 
                             Catch ex As Exception

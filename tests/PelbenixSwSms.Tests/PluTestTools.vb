@@ -78,22 +78,31 @@ Friend Module PluTestTools
                    If PluNumber.Length > 0 Then Plu.txtPluNumber.Text = PluNumber
                    Plu.txtCode.Text = Code
                    Plu.txtPrice.Text = Price
-                   Press(Plu, Plu.btnOk, Plu.btnCancel)
+                   Press(Plu, AddressOf Plu.btnOk.PerformClick, AddressOf Plu.btnCancel.PerformClick)
                End Sub
     End Function
 
     ''' <summary>
     ''' Presses a dialog's button after its answer has returned, so that a message box or dialog
     ''' the button opens is answered too (the answers' timer does not tick inside its own tick).
-    ''' The buttons are pressed in turn while the dialog is open.
+    ''' The steps (button clicks) run in turn while the dialog is open.
     ''' </summary>
-    Friend Sub Press(ByVal f As Form, ByVal ParamArray Buttons() As Button)
+    Friend Sub Press(ByVal f As Form, ByVal ParamArray Steps() As Action)
         f.BeginInvoke(New MethodInvoker(Sub()
-                                            For Each Button As Button In Buttons
-                                                If f.Visible Then Button.PerformClick()
+                                            For Each [Step] As Action In Steps
+                                                If f.Visible Then [Step]()
                                             Next
                                         End Sub))
     End Sub
+
+    ''' <summary>
+    ''' A PLU of the scale, stored as DataStore.AddArticle stores an imported one.
+    ''' </summary>
+    Friend Function NewPlu(ByVal Scale As cScale, ByVal Name As String, ByVal PluNumber As Long, ByVal Code As Long, ByVal Price As Decimal) As cArticle
+        Dim Article As New cArticle With {.Name = Name, .PluNumber = PluNumber, .Code = Code, .Price = Price, .ShopID = Scale.ShopID, .Scale = Scale, .Section = Scale.Section}
+        DataStore.AddArticle(Article, False)
+        Return Article
+    End Function
 
     ''' <summary>
     ''' Answers an open or save file dialog with FilePath.

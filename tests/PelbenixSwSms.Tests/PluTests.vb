@@ -58,12 +58,12 @@ Public Class PluTests
                                     Plu.txtName.Text = "Losos"
                                     Plu.txtCode.Text = "301"
                                     Plu.tabPlu.SelectedTab = Plu.tpLocation
-                                    Press(Plu, Plu.btnFamily, Plu.btnOk)
+                                    Press(Plu, AddressOf Plu.btnFamily.PerformClick, AddressOf Plu.btnOk.PerformClick)
                                 End Sub,
                                 Sub(f As Form)
                                     Dim List As frmFamiliesList = CType(f, frmFamiliesList)
                                     List.lvFamilies.Items.Cast(Of ListViewItem).First(Function(i) CLng(i.Tag) = Fish.Id).Selected = True
-                                    Press(List, List.btnOk)
+                                    Press(List, AddressOf List.btnOk.PerformClick)
                                 End Sub)
             Main.tsBtnAddPLU.PerformClick()
         End Using
