@@ -388,8 +388,9 @@ Public Class ExportPlusForm
             If chkTare.Checked Then
                 fields.Add("TARE")
             End If
-            For i = 1 To 5
-                fields.Add("Text_" & (i).ToString("00"))
+            ' One header per text column that the rows below write.
+            For i = 1 To 40
+                If ChkTextsList(i - 1).Checked Then fields.Add("Text_" & (i).ToString("00"))
             Next
             If chkLongText.Checked Then
                 fields.Add("LONG_TEXT")
@@ -437,9 +438,9 @@ Public Class ExportPlusForm
                 End If
                 If chkUnitPrice.Checked Then
                     ' Price is held as an integer scaled by PriceDecimalPoints. For example, Price
-                    ' 1234 with 2 decimal points gives 1234 / 10^2 = 12.34. The comma replace
-                    ' turns a comma decimal separator into a dot.
-                    lineString &= FormatNumber((CInt(Artikl.Price.ToString) / (10 ^ EpCom.Settings.PriceDecimalPoints)), EpCom.Settings.PriceDecimalPoints, TriState.True).Replace(",", ".") & separator
+                    ' 1234 with 2 decimal points gives 1234 / 10^2 = 12.34. Digits are not grouped,
+                    ' and the comma replace turns a comma decimal separator into a dot.
+                    lineString &= FormatNumber((CInt(Artikl.Price.ToString) / (10 ^ EpCom.Settings.PriceDecimalPoints)), EpCom.Settings.PriceDecimalPoints, TriState.True, TriState.UseDefault, TriState.False).Replace(",", ".") & separator
                 End If
                 If chkEan13.Checked Then
                     lineString &= """" & Artikl.EAN13 & """" & separator
@@ -451,7 +452,7 @@ Public Class ExportPlusForm
                     lineString &= If(Artikl.Weighed, "W", "U") & separator
                 End If
                 If chkExpiry.Checked Then
-                    lineString &= Artikl.Expiration.ToString & separator
+                    lineString &= Artikl.Shelf.ToString & separator
                 End If
                 If chkBestBefore.Checked Then
                     lineString &= Artikl.BestBefore.ToString & separator

@@ -161,7 +161,7 @@ Public Class ReadArticlesForm
         LI.SubItems.Add(If(Item.Family.Number, ""))
         LI.SubItems.Add(Item.VAT.ToString)
         If Item.Weighed Then LI.SubItems.Add(EpCom.MUI.UiText(1199)) Else LI.SubItems.Add(EpCom.MUI.UiText(1200))
-        LI.SubItems.Add(Item.Expiration.ToString)
+        LI.SubItems.Add(Item.Shelf.ToString)
         LI.SubItems.Add(Item.BestBefore.ToString)
         LI.SubItems.Add(Item.Tare.ToString)
         For i As Integer = 1 To 9

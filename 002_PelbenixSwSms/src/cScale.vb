@@ -1171,7 +1171,7 @@ Public Class cScale
                         itemfamilycode = mQueryData.Substring(15, 4) : If IsNumeric(itemfamilycode) Then Item.Family.Number = itemfamilycode
                         itemdescr = mQueryData.Substring(19, 25) : Item.Name = itemdescr
                         itemPrice = mQueryData.Substring(44, 7) : If IsNumeric(itemPrice) Then Item.Price = CDec(itemPrice)
-                        itemexpirationdate = mQueryData.Substring(51, 3) : If IsNumeric(itemexpirationdate) Then Item.Expiration = itemexpirationdate
+                        itemexpirationdate = mQueryData.Substring(51, 3) : If IsNumeric(itemexpirationdate) Then Item.Shelf = itemexpirationdate
                         itemtarevalue = mQueryData.Substring(54, 5) : If IsNumeric(itemtarevalue) Then Item.Tare = CDec(itemtarevalue)
                         itembestbefore = mQueryData.Substring(59, 3) : If IsNumeric(itembestbefore) Then Item.BestBefore = itembestbefore
                         itemdefteareccode = mQueryData.Substring(62, 1) : If IsNumeric(itemdefteareccode) Then Item.VAT = itemdefteareccode
