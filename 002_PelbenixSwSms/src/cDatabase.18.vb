@@ -667,8 +667,10 @@ Partial Public Class cDatabase
 
 #End Region
 
-                                ' An empty result leaves the row unchanged and still selected.
-                                If CodiceTotale.Length = 0 Then
+                                ' A code without the chosen PLU part (it ends before the part
+                                ' does) leaves the row unchanged and still selected, as the dialog
+                                ' refuses such a sample.
+                                If CodiceSegmento2.Length = 0 Then
                                     'non fare
                                 Else
                                     EpCom_OleDBCommand = New OleDbCommand

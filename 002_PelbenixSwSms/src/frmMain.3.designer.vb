@@ -122,6 +122,7 @@ Partial Class frmMain
         Me.panelAgenda.Controls.Add(Me.tsAgenda)
         Me.panelAgenda.Controls.Add(Me.panelPackingData)
         Me.panelAgenda.Controls.Add(Me.panelDirectKeysEuroscale)
+        Me.panelAgenda.Controls.Add(Me.panelDirectKeysPelravio)
         Me.panelAgenda.Location = New System.Drawing.Point(19, 41)
         Me.panelAgenda.Name = "panelAgenda"
         Me.panelAgenda.Size = New System.Drawing.Size(633, 570)

@@ -21,7 +21,7 @@ Partial Public Class frmMain
             ' panel is not shown.
             EpCom.ListArticles_DirectKeys(lvArticlesDirectKeys, EpCom.SelectedScale.Id)
 
-            ' Keys 1 to 31 map to the label with the same number. Element 0 of DirectKeys is never
+            ' Keys 1 to 32 map to the label with the same number. Element 0 of DirectKeys is never
             ' read.
             With EpCom.Pelravio
                 ' A value of 0 marks an unassigned key and gives a blank label instead of showing
@@ -187,6 +187,11 @@ Partial Public Class frmMain
                     lblPelravioKey31.Text = "PLU" & vbNewLine & .DirectKeys(31)
                 Else
                     lblPelravioKey31.Text = ""
+                End If
+                If .DirectKeys(32) <> 0 Then
+                    lblPelravioKey32.Text = "PLU" & vbNewLine & .DirectKeys(32)
+                Else
+                    lblPelravioKey32.Text = ""
                 End If
                 ' The panel is shown only after every label is set, so it never appears half
                 ' filled. BringToFront puts it over sibling controls that share its area.

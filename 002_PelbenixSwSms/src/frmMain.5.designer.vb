@@ -1035,7 +1035,6 @@ Partial Class frmMain
         '
         Me.panelLastTickets.Controls.Add(Me.lvPdaTickets)
         Me.panelLastTickets.Controls.Add(Me.lvLastTickets)
-        Me.panelLastTickets.Controls.Add(Me.panelDirectKeysPelravio)
         Me.panelLastTickets.Dock = System.Windows.Forms.DockStyle.Fill
         Me.panelLastTickets.Location = New System.Drawing.Point(0, 100)
         Me.panelLastTickets.Name = "panelLastTickets"

@@ -134,4 +134,91 @@ Public Class PluTests
         Assert.Equal(1, ScaleArticles(Scale).Count)
     End Sub
 
+    <Fact>
+    Public Sub TheSelectedPlusCodesGetANewPrefix()
+        Dim Scale As cScale = NewScale(cScale.ScaleType.EuroScale)
+        Dim Codes As New Dictionary(Of Long, Long) From {{12345, 77345}, {12399, 77399}, {555, 555}}
+        For Each Code As Long In Codes.Keys
+            NewPlu(Scale, "Kod " & Code, 0, Code, 100)
+        Next
+        SelectNode(Scale, "PLU")
+        EpCom.ListArticles_Scale(Main.lvContent, Scale.Id)
+        Main.lvContent.Items(0).Checked = True
+        Main.lvContent.Items(1).Checked = True
+        Main.lvContent.Items(0).Selected = True
+
+        ' The code part from position 3, 3 digits long, stays; the part before it becomes 77.
+        Using New DialogAnswers(Sub(f As Form)
+                                    Dim Batch As BatchPLUCodeForm = CType(f, BatchPLUCodeForm)
+                                    Batch.txtActualCodeStart.Text = "3"
+                                    Batch.txtActualCodeLength.Text = "3"
+                                    Batch.chkPrefix.Checked = True
+                                    Batch.rbPrefixChange.Checked = True
+                                    Batch.txtPrefix.Text = "77"
+                                    Press(Batch, AddressOf Batch.btnOk.PerformClick)
+                                End Sub)
+            Main.tsmiBatchPluCode.PerformClick()
+        End Using
+        For Each Row As DataRow In ScaleArticles(Scale)
+            Assert.Equal(Codes(CLng(Row("Name").ToString.Substring(4))), CLng(Row("Code")))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A selected PLU whose code ends before the code part chosen (from 3, 5 long) ends keeps its code.
+    ''' </summary>
+    <Fact>
+    Public Sub ACodeThatEndsBeforeTheChosenPartKeepsItsCode()
+        Dim Scale As cScale = NewScale(cScale.ScaleType.EuroScale)
+        NewPlu(Scale, "Kratky", 1, 281234, 100)
+        SelectNode(Scale, "PLU")
+        EpCom.ListArticles_Scale(Main.lvContent, Scale.Id)
+        Main.lvContent.Items(0).Checked = True
+        Dim Batch As New BatchOperation With {.ScaleId = Scale.Id, .PluCodeStart = 3, .PluCodeLength = 5, .ChangePrefix = True, .ChangeTypePrefix = BatchOperation.ChangeTypes.Change, .Prefix = "29", .Suffix = ""}
+        DataStore.ChangeArticleCode(Batch)
+        Assert.Equal(281234L, CLng(ScaleArticles(Scale)(0)("Code")))
+    End Sub
+
+    <Fact>
+    Public Sub ResettingPluNumbersKeepsTheNumberAsTheCodeWhereThereIsNone()
+        Dim Scale As cScale = NewScale(cScale.ScaleType.EuroScale)
+        NewPlu(Scale, "Bez kodu", 42, 0, 100)
+        NewPlu(Scale, "S kodom", 43, 7, 100)
+        NewPlu(Scale, "Neoznaceny", 44, 8, 100)
+        SelectNode(Scale, "PLU")
+        EpCom.ListArticles_Scale(Main.lvContent, Scale.Id)
+        Main.lvContent.Items(0).Checked = True
+        Main.lvContent.Items(1).Checked = True
+
+        Main.tsmiBatchPluNumber.PerformClick()
+        Assert.Equal({"0 42 Bez kodu", "0 7 S kodom", "44 8 Neoznaceny"}, ScaleArticles(Scale).Cast(Of DataRow).Select(Function(r) r("PLU").ToString & " " & r("Code").ToString & " " & r("Name").ToString).OrderBy(Function(s) s).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub APluDroppedOnAPelravioKeyIsStoredAndListed()
+        Dim Scale As cScale = NewScale(cScale.ScaleType.Pelravio)
+        NewPlu(Scale, "Rozky", 1, 11, 10)
+        NewPlu(Scale, "Chlieb", 2, 12, 120)
+        Dim Other As cScale = NewScale(cScale.ScaleType.Pelravio)
+        ' The Direct Keys node shows the keyboard panel in the agenda, with the scale's PLUs.
+        SelectNode(Scale, "KEY")
+        Main.ListPelravioDirectKeys()
+        Assert.Same(Main.panelAgenda, Main.panelDirectKeysPelravio.Parent)
+        Assert.Equal(2, Main.lvArticlesDirectKeys.Items.Count)
+
+        ' Dragging a row reads its PLU into EpCom.SelectedArticle; the key takes it when dropped.
+        EpCom.SelectedArticle.Id = CLng(Main.lvArticlesDirectKeys.Items(1).Tag)
+        EpCom.ReadArticle()
+        Dim Drop As New DragEventArgs(New DataObject(EpCom.SelectedArticle), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.panelPelravioKey32, {Drop})
+        Assert.Equal(32L, CLng(Rows("SELECT KeyNumber FROM Articles WHERE Name = 'Chlieb' AND ID IN (SELECT ArticleID FROM ScalesPLU WHERE ScaleID = " & Scale.Id & ")")(0)(0)))
+
+        SelectNode(Other, "KEY")
+        Main.ListPelravioDirectKeys()
+        Assert.Equal("", Main.lblPelravioKey32.Text)
+        SelectNode(Scale, "KEY")
+        Main.ListPelravioDirectKeys()
+        Assert.Equal("PLU" & vbNewLine & "2", Main.lblPelravioKey32.Text)
+    End Sub
+
 End Class
