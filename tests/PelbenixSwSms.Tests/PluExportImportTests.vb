@@ -11,7 +11,9 @@ Imports Pelbenix.Sw.Sms
 Public Class PluExportImportTests
 
     Private Shared Function NewFile(ByVal Extension As String) As String
-        Return Path.Combine(ProgramFixture.Folder, "plu_" & Guid.NewGuid.ToString("N").Substring(0, 8) & Extension)
+        ' The export folder, which the next run's fixture empties.
+        Directory.CreateDirectory(Path.Combine(ProgramFixture.Folder, "export"))
+        Return Path.Combine(ProgramFixture.Folder, "export", "plu_" & Guid.NewGuid.ToString("N").Substring(0, 8) & Extension)
     End Function
 
     ''' <summary>
@@ -199,6 +201,9 @@ Public Class PluExportImportTests
         EpCom.Settings.ExportPath = ""
         EpCom.Settings.ExportUser = "exportuser"
         EpCom.Settings.ExportPassword = "heslo"
+        ' The export saves the settings; the file is put back afterwards for the next run's start.
+        Dim SettingsFile As String = Path.Combine(ProgramFixture.Folder, "Config", "settings.xml")
+        Dim Settings() As Byte = File.ReadAllBytes(SettingsFile)
         Dim Port As Integer
         Dim Server As Process = StartFtpServer(Root, "exportuser", "heslo", Port)
         Try
@@ -225,7 +230,7 @@ Public Class PluExportImportTests
             Server.Kill()
             Server.WaitForExit()
             EpCom.Settings.ExportPath = ""
-            EpCom.SaveSettings()
+            File.WriteAllBytes(SettingsFile, Settings)
         End Try
     End Sub
 

@@ -17,6 +17,15 @@ Public Class ProgramFixture
             If Directory.Exists(Path.Combine(Folder, SubFolder)) Then Directory.Delete(Path.Combine(Folder, SubFolder), True)
         Next
         StartProgram()
+        ' The program's own trial check shows its message 5 s after the start (ActivationTimer):
+        ' it is answered here, so that it takes no answer meant for a test's dialog.
+        Using New DialogAnswers(DialogResult.OK)
+            Dim Until As Date = Now.AddSeconds(6)
+            Do While Now < Until
+                System.Windows.Forms.Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+        End Using
     End Sub
 
     ''' <summary>
