@@ -379,7 +379,9 @@ Partial Public Class cApplication
       mArticle.ShopID = mSelectedShop.Id
       mArticle.Section = mSelectedSection
       mArticle.Scale = mSelectedScale
-      mArticle.Family = mSelectedFamily
+      ' A family of its own, loaded by the selected one's Id: picking another family in the
+      ' editor must not change the family the tree shows.
+      mArticle.Family = New cFamily With {.Id = mSelectedFamily.Id}
 
       If mSelectedScale.Type = cScale.ScaleType.DallazaArgeo Then
         mArticle.Ingredients = mSelectedScale.Ingredients

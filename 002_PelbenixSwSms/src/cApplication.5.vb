@@ -62,7 +62,9 @@ Partial Public Class cApplication
 
                 mArticle.Section = mSelectedSection
                 mArticle.Scale = mSelectedScale
-                mArticle.Family = mSelectedFamily
+                ' A family of its own, as in AddArticle: GetArticle loads the article's own
+                ' family into it, which must not change the family the tree shows.
+                mArticle.Family = New cFamily With {.Id = mSelectedFamily.Id}
 
                 PublicVariables.DataStore.GetArticle(mArticle)
 

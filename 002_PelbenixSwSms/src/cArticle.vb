@@ -1073,14 +1073,10 @@ Public Class cArticle
 
     Public Function SelectFamily() As Int64
         Try
-            ' The pick goes into a family of its own: the article's family may be the object
-            ' EpCom.SelectedFamily holds, which must stay the family the tree shows.
-            Dim Family As New cFamily
-            Family.SelectFromList()
-            If Family.OK Then mFamily = Family
+            mFamily.SelectFromList()
             ' The family dialog result is copied to this article's OK, so callers test OK on
             ' the article.
-            mOk = Family.OK
+            mOk = mFamily.OK
         Catch ex As Exception
             iLog.SaveErrLog("cScale.vb", "SelectFamily", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1

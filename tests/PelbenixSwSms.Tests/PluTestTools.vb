@@ -98,8 +98,9 @@ Friend Module PluTestTools
     ''' <summary>
     ''' A PLU of the scale, stored as DataStore.AddArticle stores an imported one.
     ''' </summary>
-    Friend Function NewPlu(ByVal Scale As cScale, ByVal Name As String, ByVal PluNumber As Long, ByVal Code As Long, ByVal Price As Decimal) As cArticle
+    Friend Function NewPlu(ByVal Scale As cScale, ByVal Name As String, ByVal PluNumber As Long, ByVal Code As Long, ByVal Price As Decimal, Optional ByVal Family As cFamily = Nothing) As cArticle
         Dim Article As New cArticle With {.Name = Name, .PluNumber = PluNumber, .Code = Code, .Price = Price, .ShopID = Scale.ShopID, .Scale = Scale, .Section = Scale.Section}
+        If Family IsNot Nothing Then Article.Family = Family
         DataStore.AddArticle(Article, False)
         Return Article
     End Function

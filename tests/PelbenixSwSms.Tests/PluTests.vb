@@ -11,24 +11,22 @@ Public Class PluTests
     <Fact>
     Public Sub AddEditAndDeleteAPluOfAScale()
         Dim Scale As cScale = NewScale(cScale.ScaleType.EuroScale)
+        NewPlu(Scale, "Hrusky", 7, 107, 200, NewFamily(Scale, "1"))
         Dim Other As cScale = NewScale(cScale.ScaleType.EuroScale)
-        SelectNode(Other, "PLU")
-        Using New DialogAnswers(FillPlu("Hrusky", "", "7", "2"))
-            Main.tsBtnAddPLU.PerformClick()
-        End Using
+        NewPlu(Other, "Slivky", 1, 900, 99)
 
         SelectNode(Scale, "PLU")
         Using New DialogAnswers(FillPlu("Jablka", "", "101", "1,25"))
             Main.tsBtnAddPLU.PerformClick()
         End Using
-        Dim Row As DataRow = ScaleArticles(Scale)(0)
+        Dim Row As DataRow = ScaleArticles(Scale)(1)
         Assert.Equal("Jablka", Row("Name"))
-        Assert.Equal(1L, CLng(Row("PLU")))
+        Assert.Equal(8L, CLng(Row("PLU")))
         Assert.Equal(125.0, CDbl(Row("Price")))
-        ' The list shows the scale's own PLUs after the add.
-        Assert.Equal({"Jablka"}, ListedNames())
+        ' The list shows the scale's own PLUs after the add, of every family.
+        Assert.Equal({"Hrusky", "Jablka"}, ListedNames())
 
-        Main.lvContent.Items(0).Selected = True
+        Main.lvContent.Items(1).Selected = True
         Using New DialogAnswers(FillPlu("Jablka cervene", "5", "101", "1234.5"))
             Main.tsBtnEdit.PerformClick()
         End Using
@@ -36,15 +34,16 @@ Public Class PluTests
         Assert.Equal("Jablka cervene", Row("Name"))
         Assert.Equal(5L, CLng(Row("PLU")))
         Assert.Equal(123450.0, CDbl(Row("Price")))
-        Assert.Equal({"Jablka cervene"}, ListedNames())
+        Assert.Equal({"Jablka cervene", "Hrusky"}, ListedNames())
+        Assert.Equal(0L, EpCom.SelectedFamily.Id)
 
         Main.lvContent.Items(0).Selected = True
         Using New DialogAnswers(DialogResult.Yes)
             Main.tsBtnDelete.PerformClick()
         End Using
-        Assert.Equal(0, ScaleArticles(Scale).Count)
+        Assert.Equal(1, ScaleArticles(Scale).Count)
         Assert.Equal(1, ScaleArticles(Other).Count)
-        Assert.Empty(ListedNames())
+        Assert.Equal({"Hrusky"}, ListedNames())
     End Sub
 
     <Fact>
