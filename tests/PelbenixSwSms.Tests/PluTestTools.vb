@@ -1,4 +1,3 @@
-Imports Xunit
 Imports Pelbenix.Sw.Sms
 
 ''' <summary>
@@ -6,7 +5,6 @@ Imports Pelbenix.Sw.Sms
 ''' frmPlu and the file dialogs.
 ''' </summary>
 Friend Module PluTestTools
-
 
     ''' <summary>
     ''' The program's main window: the default instance that its code reaches as frmMain.
@@ -44,9 +42,9 @@ Friend Module PluTestTools
     End Function
 
     ''' <summary>
-    ''' The selection a click on a navigator node makes (frmMain.HandleNavigatorSelection): the
-    ''' scale's PLU node ("PLU", or "PLUC" on a common scale) leaves the family empty, a family
-    ''' node ("PLU") chooses it.
+    ''' The selection a click on a scale's navigator node makes (frmMain.HandleNavigatorSelection),
+    ''' with the Type it gives ("PLU", "PLUC" on a common scale, "KEY"): a family node chooses
+    ''' its family, the others leave it empty.
     ''' </summary>
     Friend Sub SelectNode(ByVal Scale As cScale, ByVal Type As String, Optional ByVal FamilyId As Long = 0)
         EpCom.SelectedShop = New cShop
