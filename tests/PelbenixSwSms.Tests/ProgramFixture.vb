@@ -4,7 +4,7 @@ Imports Pelbenix.Sw.Sms
 
 ''' <summary>
 ''' The program as mMain.Main builds it, once for all tests: a fresh program folder (the tests' own
-''' bin folder) without Data, Language, mui and Tickets, then EpCom (settings, language file, the
+''' bin folder) without Data, Language, mui and Tickets and with the shipped settings, then EpCom (settings, language file, the
 ''' database) and EpCom.Start (the shop tree). The licence stand-in enables no option: a test sets
 ''' the EpCom.Eo... options it needs itself.
 ''' </summary>
@@ -16,6 +16,7 @@ Public Class ProgramFixture
         For Each SubFolder As String In {"Data", "Language", "mui", "Tickets", "EuroScale", "export"}
             If Directory.Exists(Path.Combine(Folder, SubFolder)) Then Directory.Delete(Path.Combine(Folder, SubFolder), True)
         Next
+        File.Copy(Path.Combine(Folder, "Config", "settings.shipped.xml"), Path.Combine(Folder, "Config", "settings.xml"), True)
         StartProgram()
         ' The program's own trial check shows its message 5 s after the start (ActivationTimer):
         ' it is answered here, so that it takes no answer meant for a test's dialog.
