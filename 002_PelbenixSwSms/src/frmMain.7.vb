@@ -384,7 +384,7 @@ Partial Public Class frmMain
         PublicVariables.EpCom.SendScalesCustomersToScale(cApplication.PluToSend.Selected, False, PublicVariables.EpCom.SelectedScale)
     End Sub
 
-    Private Sub tsBtnSendTraceabilityAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsBtnSendCustomersAll.Click, tsBtnSendTraceabilityAll.Click
+    Private Sub tsBtnSendTraceabilityAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsBtnSendTraceabilityAll.Click
         PublicVariables.EpCom.SendScalesTraceabilityToScale(cApplication.PluToSend.All, False, PublicVariables.EpCom.SelectedScale)
     End Sub
 

@@ -5,8 +5,8 @@ Imports Pelbenix.Sw.Sms
 ''' <summary>
 ''' The program as mMain.Main builds it, once for all tests: a fresh program folder (the tests' own
 ''' bin folder) without Data, Language, mui and Tickets, then EpCom (settings, language file, the
-''' database) and EpCom.Start (the shop tree). The licence stand-in enables no option: a test sets
-''' the EpCom.Eo... options it needs itself.
+''' database), EpCom.Start (the shop tree) and the main window (frmMain). The licence stand-in
+''' enables no option: a test sets the EpCom.Eo... options it needs itself.
 ''' </summary>
 Public Class ProgramFixture
 
@@ -26,6 +26,7 @@ Public Class ProgramFixture
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)>
     Private Shared Sub StartProgram()
         EpCom.Start()
+        Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain.Show()
     End Sub
 
 End Class

@@ -1,0 +1,335 @@
+Imports System.IO
+Imports Xunit
+Imports Pelbenix.Sw.Sms
+
+''' <summary>
+''' Sending to a EuroScale and reading its tickets, through the driver stand-in ElbeNix.Garrenia.
+''' Each test makes its own shop, section and scale at 127.000.000.001 on a port of its own, so
+''' each has a stand-in scale of its own.
+''' </summary>
+<Collection("Program")>
+Public Class EuroScaleTests
+
+    Private Shared NextPort As Integer = 7100
+
+#Region "Helpers"
+    ''' <summary>The program's main window, as the test project reaches its default instance.</summary>
+    Private Shared ReadOnly Property Main As frmMain
+        Get
+            Return Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' A new shop and section at 127.000.000.001 (its common scale on port P), made through their
+    ''' dialogs and selected as the navigator selects them; its scales get ports P+1, P+2...
+    ''' </summary>
+    Private Shared Function NewSection() As cSection
+        EpCom.EoEuroscale = True
+        NextPort += 10
+        Dim Port As String = NextPort.ToString
+        Using New DialogAnswers(Sub(f As Form)
+                                    CType(f, frmShop).txtShopName.Text = "Shop " & Port
+                                    CType(f, frmShop).btnOk.PerformClick()
+                                End Sub)
+            EpCom.AddShop()
+        End Using
+        EpCom.SelectedShop = New cShop
+        EpCom.SelectedShop.Id = EpCom.Shop.Id
+        Using New DialogAnswers(Sub(f As Form)
+                                    Dim s As frmSection = CType(f, frmSection)
+                                    s.txtSectionName.Text = "Section " & Port
+                                    s.txtSectionNumber.Text = "1"
+                                    s.txtSectionIpAdress.Text = "127.000.000.001"
+                                    s.txtSectionPort.Text = Port
+                                    s.btnOk.PerformClick()
+                                End Sub)
+            EpCom.AddSection()
+        End Using
+        Dim Section As cSection = Nothing
+        For Each x As cSection In EpCom.Shops(EpCom.SelectedShop.Id.ToString).Sections
+            If x.Name = "Section " & Port Then Section = x
+        Next
+        EpCom.SelectedSection = New cSection
+        EpCom.SelectedSection.Id = Section.Id
+        Return Section
+    End Function
+
+    ''' <summary>
+    ''' A new EuroScale in the selected section, made through its dialog (Fill sets more of it before
+    ''' its OK) and then selected; the returned scale is the one the shop tree holds.
+    ''' </summary>
+    Private Shared Function AddEuroScale(ByVal Section As cSection, Optional ByVal Fill As Action(Of frmScale) = Nothing) As cScale
+        Dim Port As String = (CInt(Section.Port) + Section.Scales.Count).ToString
+        Using New DialogAnswers(Sub(f As Form)
+                                    Dim s As frmScale = CType(f, frmScale)
+                                    s.cboDeviceType.SelectedIndex = 0
+                                    s.txtScaleName.Text = "Scale " & Port
+                                    s.txtScaleIpAdress.Text = "127.000.000.001"
+                                    s.txtScalePort.Text = Port
+                                    If Fill IsNot Nothing Then Fill(s)
+                                    s.btnOk.PerformClick()
+                                End Sub)
+            EpCom.AddScale()
+        End Using
+        Dim Scale As cScale = Nothing
+        For Each x As cScale In Section.Scales
+            If x.Name = "Scale " & Port Then Scale = x
+        Next
+        SelectScale(Scale)
+        Return Scale
+    End Function
+
+    Private Shared Function NewEuroScale(Optional ByVal Fill As Action(Of frmScale) = Nothing) As cScale
+        Return AddEuroScale(NewSection(), Fill)
+    End Function
+
+    Private Shared Sub SelectScale(ByVal Scale As cScale)
+        EpCom.SelectedScale = New cScale
+        EpCom.SelectedScale.Id = Scale.Id
+        EpCom.SelectedFamily = New cFamily
+    End Sub
+
+    ''' <summary>
+    ''' What the stand-in scale at the scale's address holds (ElbeNix.Garrenia.Scale): the name
+    ''' Garrenia stands both in 002 (the stand-in) and in 001 (the interop), so it is reached by reflection.
+    ''' </summary>
+    Private Shared Function Held(ByVal Scale As cScale) As Object
+        Return GetType(cScale).Assembly.GetType("ElbeNix.Garrenia").GetMethod("Scale").Invoke(Nothing, {Scale.IpAdress & ":" & Scale.Port})
+    End Function
+
+    Private Shared Function HeldItems(ByVal Scale As cScale) As SortedDictionary(Of Integer, ElbeNix.Garrenia_FullItem)
+        Return CType(Held(Scale).Items, SortedDictionary(Of Integer, ElbeNix.Garrenia_FullItem))
+    End Function
+
+    ''' <summary>A PLU added to the selected scale through the PLU dialog (new PLUs are marked modified).</summary>
+    Private Shared Function AddArticle(ByVal Plu As Integer, ByVal Code As Integer, ByVal Name As String, Optional ByVal ToSection As Boolean = False) As cArticle
+        Using New DialogAnswers(Sub(f As Form)
+                                    Dim p As frmPlu = CType(f, frmPlu)
+                                    p.txtPluNumber.Text = Plu.ToString
+                                    p.txtCode.Text = Code.ToString
+                                    p.txtName.Text = Name
+                                    p.txtPrice.Text = "1.25"
+                                    p.btnOk.PerformClick()
+                                End Sub)
+            EpCom.AddArticle(True, ToSection)
+        End Using
+        Return EpCom.Article
+    End Function
+
+    ''' <summary>Lets the program's timers and workers run until Condition holds (at most 20 s).</summary>
+    Private Shared Function WaitFor(ByVal Condition As Func(Of Boolean)) As Boolean
+        Dim Until As Date = Now.AddSeconds(20)
+        While Not Condition() AndAlso Now < Until
+            System.Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return Condition()
+    End Function
+
+    ''' <summary>A ticket file put in the stand-in scale's ticket folder, as the scale's header describes.</summary>
+    Private Shared Sub PutTicket(ByVal Scale As cScale, ByVal Name As String, ByVal ParamArray Lines() As String)
+        Directory.CreateDirectory(CStr(Held(Scale).TicketFolder))
+        File.WriteAllLines(Path.Combine(CStr(Held(Scale).TicketFolder), Name), Lines)
+    End Sub
+
+    ''' <summary>The ticket scale of the tree with its own ticket folder, saved as the scale panel saves it.</summary>
+    Private Shared Function TicketScale(ByVal Scale As cScale, ByVal FileType As cScale.TextFileTypes) As String
+        Dim Folder As String = Path.Combine(ProgramFixture.Folder, "Tickets", Scale.Port)
+        Directory.CreateDirectory(Folder)
+        Scale.FolderPath = Folder
+        Scale.TextFileType = FileType
+        DataStore.UpdateScale(Scale)
+        SelectScale(Scale)
+        Return Folder
+    End Function
+
+    Private Shared Function Query(ByVal Sql As String) As DataTable
+        Dim Table As New DataTable
+        Using Connection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(ProgramFixture.Folder, "Data", "EpCom.mdb"))
+            Connection.Open()
+            Using Adapter As New Mono.Data.Sqlite.SqliteDataAdapter(Sql, Connection)
+                Adapter.Fill(Table)
+            End Using
+        End Using
+        Return Table
+    End Function
+#End Region
+
+#Region "PLUs"
+    <Fact>
+    Public Sub SendAllPlusErasesTheScaleAndSendsEveryPlu()
+        Dim Scale As cScale = NewEuroScale()
+        AddArticle(1, 101, "Salami")
+        AddArticle(2, 102, "Ham")
+        HeldItems(Scale)(999) = New ElbeNix.Garrenia_FullItem With {.Code = 999}
+
+        EpCom.SendScalesPluToScale(cApplication.PluToSend.All, False, EpCom.SelectedScale)
+
+        Assert.Equal({101, 102}, HeldItems(Scale).Keys.ToArray())
+        Assert.Equal("HAM", HeldItems(Scale)(102).Text)
+        Assert.Equal(2, HeldItems(Scale)(102).Plu)
+        Assert.Equal(125, HeldItems(Scale)(102).Price)
+    End Sub
+
+    <Fact>
+    Public Sub SendModifiedPlusSendsOnlyWhatChangedSinceTheLastSendAndKeepsTheRest()
+        Dim Scale As cScale = NewEuroScale()
+        HeldItems(Scale)(999) = New ElbeNix.Garrenia_FullItem With {.Code = 999}
+        AddArticle(1, 101, "Salami")
+        EpCom.SendScalesPluToScale(cApplication.PluToSend.Modified, False, EpCom.SelectedScale)
+        Dim Sent As ElbeNix.Garrenia_FullItem = HeldItems(Scale)(101)
+        Sent.Text = "AS SENT BEFORE"
+        HeldItems(Scale)(101) = Sent
+
+        AddArticle(2, 102, "Ham")
+        EpCom.SendScalesPluToScale(cApplication.PluToSend.Modified, False, EpCom.SelectedScale)
+
+        Assert.Equal({101, 102, 999}, HeldItems(Scale).Keys.ToArray())
+        Assert.Equal("AS SENT BEFORE", HeldItems(Scale)(101).Text)
+    End Sub
+
+    <Fact>
+    Public Sub SendSelectedPlusSendsTheCheckedOnes()
+        Dim Scale As cScale = NewEuroScale()
+        AddArticle(1, 101, "Salami")
+        Dim Ham As cArticle = AddArticle(2, 102, "Ham")
+        EpCom.SelectedArticle.Id = Ham.Id
+        EpCom.SelectArticle(True)
+
+        EpCom.SendScalesPluToScale(cApplication.PluToSend.Selected, False, EpCom.SelectedScale)
+
+        Assert.Equal({102}, HeldItems(Scale).Keys.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub CheckItemBeforeSendQueriesTheScaleAndLogsWhatItSends()
+        Dim Scale As cScale = NewEuroScale()
+        Assert.True(EpCom.SelectedScale.CheckItemBeforSend)
+        HeldItems(Scale)(101) = New ElbeNix.Garrenia_FullItem With {.Code = 101, .Plu = 7}
+        AddArticle(1, 101, "Salami")
+
+        EpCom.SendScalesPluToScale(cApplication.PluToSend.Modified, False, EpCom.SelectedScale)
+
+        Assert.Equal(1, HeldItems(Scale)(101).Plu)
+        Assert.StartsWith("PLU 0001 | PLU neexistuje - odoslané", Pelbenix.Sw.Sms.My.MyProject.Forms.PLUSendForm.txtStatus.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AScaleThatRefusesItsAddressGetsNothingAndTheProgressListSaysWhy()
+        Dim Scale As cScale = NewEuroScale(Sub(f) f.txtScaleIpAdress.Text = "127.000.000.999")
+        AddArticle(1, 101, "Salami")
+
+        EpCom.SendScalesPluToScale(cApplication.PluToSend.All, False, EpCom.SelectedScale)
+
+        Assert.False(EpCom.OK)
+        Assert.Equal(EpCom.ErrorDescription(103), Main.lvProgress.Items(0).SubItems(2).Text)
+        Assert.Null(Held(Scale))
+    End Sub
+#End Region
+
+#Region "Other data"
+    <Fact>
+    Public Sub CustomersAllSendsTheCustomersAndNotTheTraceability()
+        Dim Scale As cScale = NewEuroScale()
+        EpCom.ListTraceability(Main.lvContent)
+        Using New DialogAnswers(Sub(f As Form)
+                                    Dim c As frmCustomer = CType(f, frmCustomer)
+                                    c.txtNumber.Text = "5"
+                                    c.txtName.Text = "Jana"
+                                    c.txtData1.Text = "Street 1"
+                                    c.btnOk.PerformClick()
+                                End Sub)
+            EpCom.AddCustomer(True, False)
+        End Using
+
+        Main.tsBtnSendCustomersAll.PerformClick()
+
+        Assert.Equal({"Jana", "Street 1"}, CType(Held(Scale).Clients(5), String()).Take(2).ToArray())
+        Assert.Empty(Held(Scale).Traceabilities)
+    End Sub
+
+    <Fact>
+    Public Sub TraceabilityAllSendsEveryTraceabilityOfTheScale()
+        Dim Scale As cScale = NewEuroScale()
+        EpCom.ListTraceability(Main.lvContent)
+
+        Main.tsBtnSendTraceabilityAll.PerformClick()
+
+        Assert.Equal(250, Held(Scale).Traceabilities.Count)
+        Assert.Equal(41, CType(Held(Scale).Traceabilities(250), ElbeNix.Trazabilidad).DescTraza.Length)
+    End Sub
+
+    <Fact>
+    Public Sub SendAllToOneScaleSendsPlusBarcodesHeadingsOffersAndVat()
+        Dim Scale As cScale = NewEuroScale()
+        AddArticle(1, 101, "Salami")
+        Dim s As cScale = EpCom.SelectedScale
+        DataStore.GetBarcodes(s.Barcodes) : s.Barcodes.NetworkSale = "21CCCCCPPPPP" : DataStore.UpdateBarcodes(s.Barcodes)
+        DataStore.GetHeadingsLegends(s.HeadingsLegends) : s.HeadingsLegends(1) = "WELCOME" : DataStore.UpdateHeadingsLegends(s.HeadingsLegends)
+        DataStore.GetOffers(s.Offers) : s.Offers.Banner = "SALE" : s.Offers(1) = "HAM -20%" : DataStore.UpdateOffers(s.Offers)
+        DataStore.GetVATs(s.VATs) : s.VATs(1) = 2000 : DataStore.UpdateVATs(s.VATs)
+
+        Main.cmsiScaleSendAll.PerformClick()
+
+        Assert.Equal({101}, HeldItems(Scale).Keys.ToArray())
+        Assert.Equal("21CCCCCPPPPP", Held(Scale).BarCode.Net_Sale)
+        Assert.Equal("WELCOME", Held(Scale).HeadingLegend.Heading1)
+        Assert.Equal("SALE", Held(Scale).Banners.Banner)
+        Assert.Equal("HAM -20%", Held(Scale).Banners.Offers(1))
+        Assert.Equal(2000, Held(Scale).Vat.type1)
+    End Sub
+
+    <Fact>
+    Public Sub SendFreeTextsSendsTheScalesOwnTexts()
+        Dim Scale As cScale = NewEuroScale()
+        Dim s As cScale = EpCom.SelectedScale
+        DataStore.GetFreeTexts(s.FreeTexts) : s.FreeTexts(1) = "FRESH" : s.FreeTexts(6) = "DAILY" : DataStore.UpdateFreeTexts(s.FreeTexts)
+
+        Main.tsBtnSendFTX.PerformClick()
+
+        Assert.Equal(1, Held(Scale).FreeText.Mode)
+        Assert.Equal("FRESH", Held(Scale).FreeText.Heading1)
+        Assert.Equal("DAILY", Held(Scale).FreeText.Legend1)
+    End Sub
+#End Region
+
+#Region "Sections"
+    <Fact>
+    Public Sub SectionSendsGoToTheSelectedScalesOrToEveryScale()
+        Dim Section As cSection = NewSection()
+        Dim First As cScale = AddEuroScale(Section)
+        Dim Second As cScale = AddEuroScale(Section)
+        EpCom.SelectScale(True)
+
+        Main.cmsiSectionSendSSHel.PerformClick()
+        Assert.Equal({0, 1}, {Held(First).HeadingLegend.Mode, Held(Second).HeadingLegend.Mode})
+
+        Main.cmsiSectionSendESHel.PerformClick()
+        Assert.Equal({1, 1}, {Held(First).HeadingLegend.Mode, Held(Second).HeadingLegend.Mode})
+    End Sub
+
+    <Fact>
+    Public Sub TheCommonScalesPlusGoToEveryScaleOfTheSectionButNotToItself()
+        Dim Section As cSection = NewSection()
+        Dim Common As cScale = Nothing
+        For Each x As cScale In Section.Scales
+            ' Read again from the store, as the program reads its scales at start.
+            x.Id = x.Id
+            Common = x
+        Next
+        Assert.True(Common.IsCommonScale)
+        SelectScale(Common)
+        AddArticle(1, 301, "Common", True)
+        Dim First As cScale = AddEuroScale(Section)
+        Dim Second As cScale = AddEuroScale(Section)
+
+        Main.cmsiCommonSendPluAllToEveryScale.PerformClick()
+
+        Assert.Equal({301}, HeldItems(First).Keys.ToArray())
+        Assert.Equal({301}, HeldItems(Second).Keys.ToArray())
+        Assert.Empty(HeldItems(Common))
+    End Sub
+#End Region
+
+End Class
