@@ -261,7 +261,7 @@ Partial Public Class cApplication
                 Select Case Scale.Type
                     Case cScale.ScaleType.EuroScale
                         BlockResult = 1
-                        iRes = EuroScale.Erase_Item(0, 10001)
+                        iRes = EuroScale.Erase_Item(0, Item)
                     Case cScale.ScaleType.Pelravio
                     Case Else
                 End Select
@@ -310,7 +310,7 @@ Partial Public Class cApplication
                 Article.Id = ArticleID
                 DataStore.GetArticle(Article)
                 Debug.Print(Article.Code)
-                iRes = EuroScale.Erase_Item(1, 262) 'mazanie
+                iRes = EuroScale.Erase_Item(1, CInt(Article.Code)) 'mazanie
                 Debug.Print(iRes)
             End If
             Return 0

@@ -226,6 +226,59 @@ Public Class EuroScaleTests
         Assert.Equal(EpCom.ErrorDescription(103), Main.lvProgress.Items(0).SubItems(2).Text)
         Assert.Null(Held(Scale))
     End Sub
+
+    <Fact>
+    Public Sub AutoContinueTimerConfiguresTheScaleAgainAfterFiveTicksOfAQuery()
+        Dim Scale As cScale = NewEuroScale()
+        Dim Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim Driver As Object = GetType(cApplication).GetProperty("EuroScale", Flags).GetValue(EpCom)
+        Dim Tick As Reflection.MethodInfo = GetType(cApplication).GetMethod("AutoContinueTimer_Tick", Flags)
+        Driver.Reset()
+        GetType(cApplication).GetField("StartQuerying", Flags).SetValue(EpCom, True)
+        Try
+            For i As Integer = 1 To 4
+                Tick.Invoke(EpCom, {Nothing, EventArgs.Empty})
+            Next
+            Assert.Equal(1004, Driver.Send_Vat(New ElbeNix.Garrenia_Vat With {.type1 = 1}))
+            Tick.Invoke(EpCom, {Nothing, EventArgs.Empty})
+            Assert.Equal(0, Driver.Send_Vat(New ElbeNix.Garrenia_Vat With {.type1 = 5}))
+            Assert.Equal(5, Held(Scale).Vat.type1)
+        Finally
+            GetType(cApplication).GetField("StartQuerying", Flags).SetValue(EpCom, False)
+            Driver.Reset()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClearAllPlusEmptiesTheScaleOnlyWhenConfirmed()
+        Dim Scale As cScale = NewEuroScale()
+        AddArticle(1, 101, "Salami")
+        EpCom.SendScalesPluToScale(cApplication.PluToSend.All, False, EpCom.SelectedScale)
+
+        Using New DialogAnswers(DialogResult.Cancel)
+            Main.tsBtnClearAllPLUs.PerformClick()
+        End Using
+        Assert.Equal({101}, HeldItems(Scale).Keys.ToArray())
+
+        Using New DialogAnswers(DialogResult.OK)
+            Main.tsBtnClearAllPLUs.PerformClick()
+        End Using
+        Assert.Empty(HeldItems(Scale))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteInScaleErasesTheChosenPlu()
+        Dim Scale As cScale = NewEuroScale()
+        AddArticle(1, 101, "Salami")
+        Dim Ham As cArticle = AddArticle(2, 102, "Ham")
+        EpCom.SendScalesPluToScale(cApplication.PluToSend.All, False, EpCom.SelectedScale)
+
+        Using New DialogAnswers(DialogResult.Yes)
+            EpCom.DeleteArticleInEuroScale(Ham.Id)
+        End Using
+
+        Assert.Equal({101}, HeldItems(Scale).Keys.ToArray())
+    End Sub
 #End Region
 
 #Region "Other data"
@@ -329,6 +382,151 @@ Public Class EuroScaleTests
         Assert.Equal({301}, HeldItems(First).Keys.ToArray())
         Assert.Equal({301}, HeldItems(Second).Keys.ToArray())
         Assert.Empty(HeldItems(Common))
+    End Sub
+#End Region
+
+#Region "Tickets"
+    ''' <summary>Ticket NTicket as the stand-in's ticket file holds it: a 31.01.2024 10:15:00 ticket of two lines.</summary>
+    Private Shared Function TicketLines(ByVal Type As Integer, ByVal NTicket As Integer) As String()
+        Return {"T type=" & Type & " NTicket=" & NTicket & " date=310124 Hour=101500 Section=1 Machine=2 Vendor=3 Client=0 amount=2057 Cancelled=0",
+                "L Number=1 Item_Code=101 Item_Pes=1500 Item_Price=823 amount=1234 Weighted=1 positive=1 Cancelled=0 BovineCard=0",
+                "L Number=2 Item_Code=102 Item_Pes=1000 Item_Price=823 amount=823 Weighted=1 positive=1 Cancelled=0 BovineCard=0"}
+    End Function
+
+    ''' <summary>Order and batch numbers entered in the tickets bar and applied, global or for the selected scale.</summary>
+    Private Shared Sub ApplyOrderAndBatch(ByVal UseGlobal As Boolean, ByVal Order As String, ByVal Batch As String)
+        EpCom.Settings.UseGlobalOrderNumber = UseGlobal
+        EpCom.Settings.UseGlobalBatchNumber = UseGlobal
+        If UseGlobal Then
+            Main.tsTxtOrderGlobal.Text = Order
+            Main.tsTxtBatchGlobal.Text = Batch
+        Else
+            Main.tsTxtOrderLocal.Text = Order
+            Main.tsTxtBatchLocal.Text = Batch
+        End If
+        Main.tsBtnApply.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ReadTicketsOnceStoresATicketOfSeveralLinesWritesItsV1FileAndListsIt()
+        EpCom.EoTickets = True
+        Dim Scale As cScale = NewEuroScale()
+        Dim Folder As String = TicketScale(Scale, cScale.TextFileTypes.FileType_V1)
+        Dim Number As Integer = CInt(Scale.Port)
+        ApplyOrderAndBatch(True, "O" & Number, "B1")
+        Assert.Equal("O" & Number, EpCom.Settings.LastGlobalOrderNumber)
+        PutTicket(Scale, "1.txt", TicketLines(2, Number))
+
+        Main.tsBtnManualReadTickets2.PerformClick()
+        Assert.True(WaitFor(Function() Main.tsBtnManualReadTickets2.Enabled))
+
+        Dim Tickets As DataTable = Query("SELECT ID, TicketLines, OrderNumber, BatchNumber FROM Tickets WHERE TicketNumber = " & Number)
+        Assert.Equal(1, Tickets.Rows.Count)
+        Assert.Equal({2L, "O" & Number, "B1"}, {CLng(Tickets.Rows(0)("TicketLines")), Tickets.Rows(0)("OrderNumber"), Tickets.Rows(0)("BatchNumber")})
+        Dim Items As DataTable = Query("SELECT ProductCode FROM TicketItems WHERE TicketId = " & Tickets.Rows(0)("ID").ToString & " ORDER BY ItemNumber")
+        Assert.Equal({101L, 102L}, Items.Rows.Cast(Of DataRow).Select(Function(r) CLng(r("ProductCode"))).ToArray())
+        Assert.Equal({"O" & Number & ";B1;240131" & Number.ToString("000000") & ";240131;101500;000101;0001500;0000823;000001234",
+                      "O" & Number & ";B1;240131" & Number.ToString("000000") & ";240131;101500;000102;0001000;0000823;000000823"},
+                     File.ReadAllLines(Path.Combine(Folder, "O" & Number & ".txt")))
+        Assert.True(File.Exists(Path.Combine(CStr(Held(Scale).TicketFolder), "1.txt.read")))
+        Assert.True(WaitFor(Function() Main.lvLastTickets.Items.Cast(Of ListViewItem).Count(Function(i) i.SubItems(1).Text = "240131" & Number.ToString("000000")) = 2))
+    End Sub
+
+    <Fact>
+    Public Sub ReadTicketsWritesEachSaleTicketToItsPdaFileAndListsIt()
+        EpCom.EoTickets = True
+        EpCom.EoTicketsPda = True
+        Dim Scale As cScale = NewEuroScale()
+        AddArticle(1, 101, "Salami")
+        Dim Folder As String = TicketScale(Scale, cScale.TextFileTypes.FileType_PDA)
+        Dim Number As Integer = CInt(Scale.Port)
+        PutTicket(Scale, "1.txt", TicketLines(0, Number))
+
+        Main.tsBtnManualReadTickets2.PerformClick()
+        Assert.True(WaitFor(Function() Main.tsBtnManualReadTickets2.Enabled))
+
+        Dim Pda() As String = Directory.GetFiles(Folder, "*#" & Number.ToString("000000") & ".pda")
+        Assert.Single(Pda)
+        Assert.Equal({"A001" & "Salami      " & "0000000000101" & "001500" & "0000823" & "00000000" & "00000" & Space(20) & "01",
+                      "A001" & "????????????" & "0000000000102" & "001000" & "0000823" & "00000000" & "00000" & Space(20) & "01"}, File.ReadAllLines(Pda(0)))
+        Assert.True(WaitFor(Function() Main.lvPdaTickets.Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems(3).Text = Number.ToString("000000"))))
+    End Sub
+
+    <Fact>
+    Public Sub ATicketTheScaleCannotReadEndsTheReadingAndStaysOnTheScale()
+        EpCom.EoTickets = True
+        Dim Scale As cScale = NewEuroScale()
+        TicketScale(Scale, cScale.TextFileTypes.FileType_V1)
+        PutTicket(Scale, "1.txt", "T type=2 NTicket=oops")
+
+        Main.tsBtnManualReadTickets2.PerformClick()
+        Assert.True(WaitFor(Function() Main.tsBtnManualReadTickets2.Enabled))
+
+        Assert.True(File.Exists(Path.Combine(CStr(Held(Scale).TicketFolder), "1.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ClearTicketsReadsThemFirstAndThenErasesTheScalesTickets()
+        EpCom.EoTickets = True
+        Dim Scale As cScale = NewEuroScale()
+        TicketScale(Scale, cScale.TextFileTypes.FileType_V1)
+        Dim Number As Integer = CInt(Scale.Port)
+        PutTicket(Scale, "1.txt", TicketLines(2, Number))
+
+        Using New DialogAnswers(DialogResult.Yes)
+            Main.tsBtnManualClearTickets2.PerformClick()
+            Assert.True(WaitFor(Function() Main.tsBtnManualClearTickets2.Enabled AndAlso Not Directory.EnumerateFiles(CStr(Held(Scale).TicketFolder)).Any()))
+        End Using
+
+        Assert.Equal(1, Query("SELECT ID, TicketLines, OrderNumber, BatchNumber FROM Tickets WHERE TicketNumber = " & Number).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AutomaticReadingReadsTheScaleUntilStoppedWithItsOwnOrderAndBatch()
+        EpCom.EoTickets = True
+        Dim Scale As cScale = NewEuroScale(Sub(f) f.chkAutomaticTicketReading.Checked = True)
+        TicketScale(Scale, cScale.TextFileTypes.FileType_V1)
+        ApplyOrderAndBatch(False, "L1", "LB")
+        Dim Number As Integer = CInt(Scale.Port)
+        PutTicket(Scale, "1.txt", TicketLines(2, Number))
+
+        Main.tsBtnStartAutomaticTicketReading2.PerformClick()
+        Try
+            Assert.True(WaitFor(Function() Query("SELECT ID, TicketLines, OrderNumber, BatchNumber FROM Tickets WHERE TicketNumber = " & Number).Rows.Count = 1))
+            PutTicket(Scale, "2.txt", TicketLines(2, Number + 1))
+            Assert.True(WaitFor(Function() Query("SELECT ID, TicketLines, OrderNumber, BatchNumber FROM Tickets WHERE TicketNumber = " & Number + 1).Rows.Count = 1))
+        Finally
+            Main.tsBtnStopAutomaticTicketReading2.PerformClick()
+        End Try
+        Assert.True(WaitFor(Function() Main.tsBtnStartAutomaticTicketReading2.Enabled))
+        PutTicket(Scale, "3.txt", TicketLines(2, Number + 2))
+        Threading.Thread.Sleep(500)
+        System.Windows.Forms.Application.DoEvents()
+
+        Assert.Equal("L1", Query("SELECT ID, TicketLines, OrderNumber, BatchNumber FROM Tickets WHERE TicketNumber = " & Number + 1).Rows(0)("OrderNumber"))
+        Assert.True(File.Exists(Path.Combine(CStr(Held(Scale).TicketFolder), "3.txt")))
+    End Sub
+#End Region
+
+#Region "Debug window"
+    <Fact>
+    Public Sub DebugWindowErasesAnItemAndSendsTraceabilityQueriesAnItemAndSendsACard()
+        Dim Scale As cScale = NewEuroScale()
+        AddArticle(1, 101, "Salami")
+        AddArticle(2, 102, "Ham")
+        EpCom.SendScalesPluToScale(cApplication.PluToSend.All, False, EpCom.SelectedScale)
+        Using Window As New DebugForm
+            Window.Show()
+            Window.txtEraseItemMode.Text = "1"
+            Window.txtEraseItemNumber.Text = "102"
+            Window.btnEraseItem.PerformClick()
+            Assert.Equal({101}, HeldItems(Scale).Keys.ToArray())
+
+            Window.Button1.PerformClick()
+            Assert.Equal("Trazabilidad ID", CType(Held(Scale).Traceabilities(1), ElbeNix.Trazabilidad).Id)
+            Assert.Equal(2, CType(Held(Scale).Cards(1), ElbeNix.Garrenia_Card).Age)
+            Assert.Contains("RESULT Query_Item_GA : 0001010001", Window.txtResults.Text)
+        End Using
     End Sub
 #End Region
 

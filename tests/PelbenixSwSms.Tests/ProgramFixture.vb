@@ -5,7 +5,8 @@ Imports Pelbenix.Sw.Sms
 ''' <summary>
 ''' The program as mMain.Main builds it, once for all tests: a fresh program folder (the tests' own
 ''' bin folder) without Data, Language, mui and Tickets, then EpCom (settings, language file, the
-''' database), EpCom.Start (the shop tree) and the main window (frmMain). The licence stand-in
+''' database), the splash with the licence check, EpCom.Start (the shop tree) and the main window
+''' (frmMain). The licence stand-in
 ''' enables no option: a test sets the EpCom.Eo... options it needs itself.
 ''' </summary>
 Public Class ProgramFixture
@@ -25,6 +26,11 @@ Public Class ProgramFixture
     ''' </summary>
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)>
     Private Shared Sub StartProgram()
+        ' The splash stays until the licence check closes it (5 s); the check's trial message is answered.
+        Using New DialogAnswers(Sub(f As Form)
+                                End Sub, DialogResult.OK)
+            Pelbenix.Sw.Sms.My.MyProject.Forms.SplashScreen1.ShowDialog()
+        End Using
         EpCom.Start()
         Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain.Show()
     End Sub
