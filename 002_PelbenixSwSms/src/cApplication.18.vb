@@ -223,11 +223,11 @@ Partial Public Class cApplication
                             ' The weight is scaled by DecimalPlaceWeight and cut down with Int,
                             ' then padded to at least seven digits. For example, 1.235 with three
                             ' places gives 1235, written as "0001235".
-                            mWeight = Int(mItem.Weight * 10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlaceWeight).ToString("0000000")
-                            mPrice = Int(mItem.UnitPrice * 10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlacePrice).ToString("0000000")
+                            mWeight = Int(mItem.Weight * CDec(10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlaceWeight)).ToString("0000000")
+                            mPrice = Int(mItem.UnitPrice * CDec(10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlacePrice)).ToString("0000000")
                             ' mDecimalPoint holds the line total, not a decimal mark. It is scaled
                             ' by DecimalPlacePrice and padded to at least nine digits.
-                            mDecimalPoint = Int((mItem.TotalPrice * 10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlacePrice)).ToString("000000000")
+                            mDecimalPoint = Int((mItem.TotalPrice * CDec(10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlacePrice))).ToString("000000000")
                             Dim mRecord As String = mOrderNumber & mFieldSeparator
                             mRecord &= mBatchNumber & mFieldSeparator
                             mRecord &= mTicketNumber & mFieldSeparator
@@ -427,7 +427,7 @@ Partial Public Class cApplication
                             If mItem.Weighed = True Then
                                 ' For a weighed item, 0.750 with three weight places gives 750,
                                 ' written as "000750". PadLeft never shortens a longer value.
-                                mWeight = Int(mItem.Weight * 10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlaceWeight).ToString.PadLeft(6, "0")
+                                mWeight = Int(mItem.Weight * CDec(10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlaceWeight)).ToString.PadLeft(6, "0")
                                 Try
                                     ' CStr uses the current culture, so the decimal mark follows
                                     ' the system settings.
@@ -438,7 +438,7 @@ Partial Public Class cApplication
                                 ' A counted item is scaled and then multiplied by 1000. With
                                 ' DecimalPlaceWeight 0, a count of 2 gives 2000, written as
                                 ' "002000".
-                                mWeight = (Int(mItem.Weight * 10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlaceWeight) * 1000).ToString.PadLeft(6, "0")
+                                mWeight = (Int(mItem.Weight * CDec(10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlaceWeight)) * 1000).ToString.PadLeft(6, "0")
                                 Try
                                     ' The quantity text is read back from the padded string, so
                                     ' "002000" gives 2 and "2 ks".
@@ -446,8 +446,8 @@ Partial Public Class cApplication
                                 Catch
                                 End Try
                             End If
-                            mPrice = Int(mItem.UnitPrice * 10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlacePrice).ToString("0000000")
-                            mTotalAmount = Int(mItem.TotalPrice * 10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlacePrice).ToString("000000000")
+                            mPrice = Int(mItem.UnitPrice * CDec(10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlacePrice)).ToString("0000000")
+                            mTotalAmount = Int(mItem.TotalPrice * CDec(10 ^ mShops(ShopID).Sections(SectionID).Scales(ScaleID).DecimalPlacePrice)).ToString("000000000")
 
                             Dim objArticle As New cArticle
                             objArticle.ShopID = ShopID

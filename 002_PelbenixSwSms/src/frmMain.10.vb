@@ -389,6 +389,11 @@ Partial Public Class frmMain
                 Scale.EraseTotals = chkResetTotals.Checked
                 Scale.UseOnlyCodeNumbers = chkUseOnlyCodeNumbers.Checked
                 Scale.CheckItemBeforSend = chkCheckItemBeforeSend.Checked
+                ' Ticket reading and its files work on this scale, so it takes the new file type and check
+                ' digits at once.
+                Scale.TextFileType = EpCom.SelectedScale.TextFileType
+                Scale.CheckDigits = txtCheckDigits.Text
+                Scale.ApplyCheckDigits = chkUseCheckDigits.Checked
                 Scale.DefaultScale = chkDefaultScale.Checked
                 ' This only drops the local reference; the scale stays in the Shops tree.
                 Scale = Nothing

@@ -45,6 +45,8 @@ Partial Class frmMain
         Me.tsTxtOrderGlobal.Font = New System.Drawing.Font("Segoe UI", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.tsTxtOrderGlobal.Name = "tsTxtOrderGlobal"
         Me.tsTxtOrderGlobal.Size = New System.Drawing.Size(110, 50)
+        ' Mono gives an empty ToolStripTextBox no width: the designed width is kept as its minimum.
+        Me.tsTxtOrderGlobal.TextBox.MinimumSize = New System.Drawing.Size(110, 0)
         Me.tsTxtOrderGlobal.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'tsBtnClearOrderGlobal
@@ -70,6 +72,7 @@ Partial Class frmMain
         Me.tsTxtOrderLocal.Font = New System.Drawing.Font("Segoe UI", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.tsTxtOrderLocal.Name = "tsTxtOrderLocal"
         Me.tsTxtOrderLocal.Size = New System.Drawing.Size(110, 50)
+        Me.tsTxtOrderLocal.TextBox.MinimumSize = New System.Drawing.Size(110, 0)
         Me.tsTxtOrderLocal.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'tsBtnClearOrderLocal
@@ -104,6 +107,7 @@ Partial Class frmMain
         Me.tsTxtBatchGlobal.Font = New System.Drawing.Font("Segoe UI", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.tsTxtBatchGlobal.Name = "tsTxtBatchGlobal"
         Me.tsTxtBatchGlobal.Size = New System.Drawing.Size(150, 50)
+        Me.tsTxtBatchGlobal.TextBox.MinimumSize = New System.Drawing.Size(150, 0)
         Me.tsTxtBatchGlobal.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'tsBtnClearBatchGlobal
@@ -129,6 +133,7 @@ Partial Class frmMain
         Me.tsTxtBatchLocal.Font = New System.Drawing.Font("Segoe UI", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.tsTxtBatchLocal.Name = "tsTxtBatchLocal"
         Me.tsTxtBatchLocal.Size = New System.Drawing.Size(150, 50)
+        Me.tsTxtBatchLocal.TextBox.MinimumSize = New System.Drawing.Size(150, 0)
         Me.tsTxtBatchLocal.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'tsBtnClearBatchLocal

@@ -386,11 +386,11 @@ Public Class EuroScaleTests
 #End Region
 
 #Region "Tickets"
-    ''' <summary>Ticket NTicket as the stand-in's ticket file holds it: a 31.01.2024 10:15:00 ticket of two lines.</summary>
+    ''' <summary>Ticket NTicket as the stand-in's ticket file holds it: a 31.01.2024 10:15:00 ticket of two lines (4.10 is a price that a float cut to a whole number turns into 409).</summary>
     Private Shared Function TicketLines(ByVal Type As Integer, ByVal NTicket As Integer) As String()
-        Return {"T type=" & Type & " NTicket=" & NTicket & " date=310124 Hour=101500 Section=1 Machine=2 Vendor=3 Client=0 amount=2057 Cancelled=0",
+        Return {"T type=" & Type & " NTicket=" & NTicket & " date=310124 Hour=101500 Section=1 Machine=2 Vendor=3 Client=0 amount=1644 Cancelled=0",
                 "L Number=1 Item_Code=101 Item_Pes=1500 Item_Price=823 amount=1234 Weighted=1 positive=1 Cancelled=0 BovineCard=0",
-                "L Number=2 Item_Code=102 Item_Pes=1000 Item_Price=823 amount=823 Weighted=1 positive=1 Cancelled=0 BovineCard=0"}
+                "L Number=2 Item_Code=102 Item_Pes=1000 Item_Price=410 amount=410 Weighted=1 positive=1 Cancelled=0 BovineCard=0"}
     End Function
 
     ''' <summary>Order and batch numbers entered in the tickets bar and applied, global or for the selected scale.</summary>
@@ -426,7 +426,7 @@ Public Class EuroScaleTests
         Dim Items As DataTable = Query("SELECT ProductCode FROM TicketItems WHERE TicketId = " & Tickets.Rows(0)("ID").ToString & " ORDER BY ItemNumber")
         Assert.Equal({101L, 102L}, Items.Rows.Cast(Of DataRow).Select(Function(r) CLng(r("ProductCode"))).ToArray())
         Assert.Equal({"O" & Number & ";B1;240131" & Number.ToString("000000") & ";240131;101500;000101;0001500;0000823;000001234",
-                      "O" & Number & ";B1;240131" & Number.ToString("000000") & ";240131;101500;000102;0001000;0000823;000000823"},
+                      "O" & Number & ";B1;240131" & Number.ToString("000000") & ";240131;101500;000102;0001000;0000410;000000410"},
                      File.ReadAllLines(Path.Combine(Folder, "O" & Number & ".txt")))
         Assert.True(File.Exists(Path.Combine(CStr(Held(Scale).TicketFolder), "1.txt.read")))
         Assert.True(WaitFor(Function() Main.lvLastTickets.Items.Cast(Of ListViewItem).Count(Function(i) i.SubItems(1).Text = "240131" & Number.ToString("000000")) = 2))
@@ -438,7 +438,13 @@ Public Class EuroScaleTests
         EpCom.EoTicketsPda = True
         Dim Scale As cScale = NewEuroScale()
         AddArticle(1, 101, "Salami")
-        Dim Folder As String = TicketScale(Scale, cScale.TextFileTypes.FileType_PDA)
+        ' The file type and folder are chosen in the scale's settings panel, as a user does.
+        Dim Folder As String = Path.Combine(ProgramFixture.Folder, "Tickets", Scale.Port)
+        Directory.CreateDirectory(Folder)
+        Main.tvNavigator.SelectedNode = Scale.Node
+        Main.txtTicketFolder.Text = Folder
+        Main.rbTextFileType_PDA.Checked = True
+        Main.btnOk.PerformClick()
         Dim Number As Integer = CInt(Scale.Port)
         PutTicket(Scale, "1.txt", TicketLines(0, Number))
 
@@ -448,7 +454,7 @@ Public Class EuroScaleTests
         Dim Pda() As String = Directory.GetFiles(Folder, "*#" & Number.ToString("000000") & ".pda")
         Assert.Single(Pda)
         Assert.Equal({"A001" & "Salami      " & "0000000000101" & "001500" & "0000823" & "00000000" & "00000" & Space(20) & "01",
-                      "A001" & "????????????" & "0000000000102" & "001000" & "0000823" & "00000000" & "00000" & Space(20) & "01"}, File.ReadAllLines(Pda(0)))
+                      "A001" & "????????????" & "0000000000102" & "001000" & "0000410" & "00000000" & "00000" & Space(20) & "01"}, File.ReadAllLines(Pda(0)))
         Assert.True(WaitFor(Function() Main.lvPdaTickets.Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems(3).Text = Number.ToString("000000"))))
     End Sub
 
