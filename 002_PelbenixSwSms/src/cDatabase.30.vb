@@ -314,7 +314,8 @@ Partial Public Class cDatabase
                                     ' Only the four known scale types are kept, and each depends
                                     ' on its enabling flag. CT12 is gated by EoEuroscale, the same
                                     ' flag as EuroScale. A skipped scale is not added and its
-                                    ' families are not read.
+                                    ' families are not read. The section's common scale, of no
+                                    ' type, is kept too.
                                     R_Scale.Type = row_scale.Item("ScaleType")
                                     If R_Scale.Type = cScale.ScaleType.EuroScale Then
                                         If EpCom.EoEuroscale = False Then Continue For
@@ -324,7 +325,7 @@ Partial Public Class cDatabase
                                         If EpCom.EoDallazaArgeo = False Then Continue For
                                     ElseIf R_Scale.Type = cScale.ScaleType.CT12 Then
                                         If EpCom.EoEuroscale = False Then Continue For
-                                    Else
+                                    ElseIf Not CBool(row_scale.Item("CommonScale")) Then
                                         Continue For
                                     End If
                                     ' Nullable columns keep the cScale defaults when they are

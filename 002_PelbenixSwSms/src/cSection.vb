@@ -488,8 +488,9 @@ Public Class cSection
             Node.ContextMenuStrip = frmMain.cmsScaleLabels
         End If
         Scale.Node.Nodes.Add(Node)
-        ' A common scale gets its full subtree but is never attached under this section's node.
+        ' A common scale's node goes first under the section, before the section's scales.
         If Scale.IsCommonScale Then
+            Me.Node.Nodes.Insert(0, Scale.Node)
         Else
             Me.Node.Nodes.Add(Scale.Node)
         End If

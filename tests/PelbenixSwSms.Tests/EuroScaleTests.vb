@@ -367,11 +367,15 @@ Public Class EuroScaleTests
         Dim Section As cSection = NewSection()
         Dim Common As cScale = Nothing
         For Each x As cScale In Section.Scales
-            ' Read again from the store, as the program reads its scales at start.
-            x.Id = x.Id
             Common = x
         Next
-        Assert.True(Common.IsCommonScale)
+        Assert.Same(Common.Node, Section.Node.Nodes(0))
+        ' The program's next start reads the common scale (of no type) back into its tree.
+        Dim Restarted As New cShops
+        Restarted.Start()
+        Assert.True(Restarted(Section.ShopId.ToString).Sections(Section.Id.ToString).Scales(Common.Id.ToString).IsCommonScale)
+        ' Here it is read again from the store in the same way.
+        Common.Id = Common.Id
         SelectScale(Common)
         AddArticle(1, 301, "Common", True)
         Dim First As cScale = AddEuroScale(Section)
