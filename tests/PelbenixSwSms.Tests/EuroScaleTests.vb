@@ -507,6 +507,8 @@ Public Class EuroScaleTests
             Assert.True(WaitFor(Function() Query("SELECT ID, TicketLines, OrderNumber, BatchNumber FROM Tickets WHERE TicketNumber = " & Number + 1).Rows.Count = 1))
         Finally
             Main.tsBtnStopAutomaticTicketReading2.PerformClick()
+            EpCom.Settings.UseGlobalOrderNumber = True
+            EpCom.Settings.UseGlobalBatchNumber = True
         End Try
         Assert.True(WaitFor(Function() Main.tsBtnStartAutomaticTicketReading2.Enabled))
         PutTicket(Scale, "3.txt", TicketLines(2, Number + 2))
