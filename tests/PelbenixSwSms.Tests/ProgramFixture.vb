@@ -4,8 +4,9 @@ Imports Pelbenix.Sw.Sms
 
 ''' <summary>
 ''' The program as mMain.Main builds it, once for all tests: a fresh program folder (the tests' own
-''' bin folder) without Data, Language, mui and Tickets and with the shipped settings, then EpCom (settings, language file, the
-''' database) and EpCom.Start (the shop tree). The licence stand-in enables no option: a test sets
+''' bin folder) without Data, Language, mui and Tickets and with the shipped settings, then EpCom
+''' (settings, language file, the database), the splash with the licence check, EpCom.Start (the
+''' shop tree) and the main window (frmMain). The licence stand-in enables no option: a test sets
 ''' the EpCom.Eo... options it needs itself.
 ''' </summary>
 Public Class ProgramFixture
@@ -18,15 +19,6 @@ Public Class ProgramFixture
         Next
         File.Copy(Path.Combine(Folder, "Config", "settings.shipped.xml"), Path.Combine(Folder, "Config", "settings.xml"), True)
         StartProgram()
-        ' The program's own trial check shows its message 5 s after the start (ActivationTimer):
-        ' it is answered here, so that it takes no answer meant for a test's dialog.
-        Using New DialogAnswers(DialogResult.OK)
-            Dim Until As Date = Now.AddSeconds(6)
-            Do While Now < Until
-                System.Windows.Forms.Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
-        End Using
     End Sub
 
     ''' <summary>
@@ -35,7 +27,13 @@ Public Class ProgramFixture
     ''' </summary>
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)>
     Private Shared Sub StartProgram()
+        ' The splash stays until the licence check closes it (5 s); the check's trial message is answered.
+        Using New DialogAnswers(Sub(f As Form)
+                                End Sub, DialogResult.OK)
+            Pelbenix.Sw.Sms.My.MyProject.Forms.SplashScreen1.ShowDialog()
+        End Using
         EpCom.Start()
+        Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain.Show()
     End Sub
 
 End Class
