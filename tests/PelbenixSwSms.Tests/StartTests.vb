@@ -19,6 +19,22 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub DemoShopAddsTheDefaultShopAgainAndRebuildsTheTree()
+        Dim shopNodes As Integer = EpCom.Shops.Node.Nodes.Count
+        Dim lv As New ListView
+        EpCom.ListShops(lv)
+        Dim shopRows As Integer = lv.Items.Count
+
+        EpCom.CreateDemoShop()
+
+        Assert.True(EpCom.OK)
+        EpCom.ListShops(lv)
+        Assert.Equal(shopRows + 1, lv.Items.Count)
+        Assert.Equal(shopNodes + 1, EpCom.Shops.Node.Nodes.Count)
+        Assert.Equal(2, EpCom.Shops.Node.Nodes.Cast(Of TreeNode).Count(Function(n) n.Text.Trim() = "Obchod" OrElse n.Text.Trim() = "Obchod [New]"))
+    End Sub
+
+    <Fact>
     Public Sub TrialWithinItsDaysGoesOnWithNoOptionEnabled()
         Dim options() As String = {"EoEuroscale", "EoPelravio", "EoDallazaArgeo", "EoTickets", "EoTicketsPda"}
         Dim saved As Boolean() = options.Select(Function(o) CBool(CallByName(EpCom, o, CallType.Get))).ToArray()
