@@ -217,6 +217,7 @@ Public Class frmTares
             ' equal.
             RemoveEventHandlers()
             panelHeaders.Controls.Clear()
+            iDataCsv.ActualCsvData.Clear()
 
             ' ********* FILL CSV HEADER COLUMNS *********
             '   as many as necessary
@@ -419,9 +420,9 @@ Public Class frmTares
             maxRow = SelectedLines.Count - 1
 
             ' Both tare sets are new objects on every import, so values from an earlier send are
-            ' not carried over.
-            csvTares = New cTare(CInt(maxRow))
-            PublicVariables.EpCom.Dallaza.Tares = New cTare(CInt(maxRow))
+            ' not carried over. They hold tares 1 to the number of lines.
+            csvTares = New cTare(SelectedLines.Count)
+            PublicVariables.EpCom.Dallaza.Tares = New cTare(SelectedLines.Count)
 
             For i = 0 To maxRow
 
