@@ -372,6 +372,7 @@ Partial Public Class cDatabase
                     LI = LV.Items.Add(dr("TraceabilityID").ToString)
                     LI.SubItems.Add(Trim(dr("TraceabilityName")))
                     LI.Tag = dr("ID")
+                    If dr("Selected") = True Then LI.Checked = True
                 End If
             Next
 
