@@ -38,16 +38,6 @@ Public Class ScaleItemsTests
         If Not Main.Visible Then Main.Show()
         If mEuroScale IsNot Nothing Then Return
 
-        ' mMain.Main shows the splash screen for these seconds; the licence check runs in them and
-        ' shows its trial message.
-        Using trial As New DialogAnswers(DialogResult.OK)
-            Dim Until As Date = Now.AddSeconds(6)
-            While Now < Until
-                System.Windows.Forms.Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            End While
-        End Using
-
         ShowNode(EpCom.Shops.Node)
         Using answers As New DialogAnswers(Sub(f As Form)
                                                CType(f, frmShop).txtShopName.Text = "J11 shop"
@@ -195,9 +185,9 @@ Public Class ScaleItemsTests
 
         Assert.True(digitTaken)
         Assert.False(letterTaken)
-        ' frmVAT, then its message box (OK).
+        ' frmVAT, then its message box.
         Assert.Equal(2, answers.Texts.Count)
-        Assert.EndsWith(": OK", answers.Texts(1))
+        Assert.Contains("VATs are enterred incorrectly", answers.Texts(1))
         Assert.Equal(before, Cell(ShowData(mEuroScale, "VAT"), 1, 1))
     End Sub
 
@@ -465,9 +455,9 @@ Public Class ScaleItemsTests
             Main.tsBtnAddCustomer.PerformClick()
         End Using
 
-        ' frmCustomer, then its message box (OK).
+        ' frmCustomer, then its message box.
         Assert.Equal(2, answers.Texts.Count)
-        Assert.EndsWith(": OK", answers.Texts(1))
+        Assert.Contains(EpCom.MUI.UiText(1489), answers.Texts(1))
         Assert.Equal(count, ShowData(mEuroScale, "CLI").Items.Count)
     End Sub
 
