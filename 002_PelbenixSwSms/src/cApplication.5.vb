@@ -414,18 +414,19 @@ Partial Public Class cApplication
 
 	End Function
     Public Function DeleteScale(ScaleID As Long) As Long
-        ' This check reads mScale as it stands before ScaleID is assigned below, so it tests the
-        ' previously held scale; when it is common, the function leaves with the default 0,
-        ' without a prompt or any logging.
-        If mScale.IsCommonScale Then
-            Exit Function
-        End If
         Try
             frmMain.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            ' A new object takes the scale to delete, so that the tree's scales keep their own.
+            mScale = New cScale
             mScale.Id = ScaleID
+            ' A section's common scale is never deleted: the function leaves with the default 0,
+            ' without a prompt or any logging.
+            If mScale.IsCommonScale Then
+                Exit Function
+            End If
             mScale.Section.Id = mSelectedSection.Id
 
-            Dim msgresult As MsgBoxResult = MsgBox(PublicVariables.EpCom.MUI.UiText(1267) & vbCrLf & mSelectedScale.Name & " ?", MsgBoxStyle.YesNo, mSelectedSection.Name)
+            Dim msgresult As MsgBoxResult = MsgBox(PublicVariables.EpCom.MUI.UiText(1267) & vbCrLf & mScale.Name & " ?", MsgBoxStyle.YesNo, mSelectedSection.Name)
 
             If msgresult = MsgBoxResult.Yes Then
                 PublicVariables.DataStore.DeleteScale(mScale)
@@ -434,7 +435,7 @@ Partial Public Class cApplication
                 If mOk Then
                     ' The tree node is removed only after the database delete reports OK. Nodes
                     ' are keyed by Id as text, for example scale Id 12 becomes key "12".
-                    mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).Scales(mSelectedScale.Id.ToString).Node.Remove()
+                    mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).Scales(mScale.Id.ToString).Node.Remove()
                 End If
 
             End If
@@ -485,6 +486,8 @@ Partial Public Class cApplication
         End If
         Try
             frmMain.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            ' A new object takes the family to delete, so that the tree's families keep their own.
+            mFamily = New cFamily
             mFamily.Id = FamilyID
 
             Dim msgresult As MsgBoxResult = MsgBox(PublicVariables.EpCom.MUI.UiText(1282) & vbCrLf & mSelectedFamily.Name & " ?", MsgBoxStyle.YesNo, mSelectedScale.Name)
@@ -525,10 +528,11 @@ Partial Public Class cApplication
     Public Function DeleteSection(SectionID As Long) As Long
         Try
             frmMain.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            'Transfer ID to Section object
+            'Transfer ID to Section object; a new one, so that the tree's sections keep their own
+            mSection = New cSection
             mSection.Id = SectionID
 
-            Dim msgresult As MsgBoxResult = MsgBox(PublicVariables.EpCom.MUI.UiText(1268) & vbCrLf & mSelectedSection.Name & " ?", MsgBoxStyle.YesNo, mSelectedShop.Name)
+            Dim msgresult As MsgBoxResult = MsgBox(PublicVariables.EpCom.MUI.UiText(1268) & vbCrLf & mSection.Name & " ?", MsgBoxStyle.YesNo, mSelectedShop.Name)
 
             If msgresult = MsgBoxResult.Yes Then
                 PublicVariables.DataStore.DeleteSection(mSection)

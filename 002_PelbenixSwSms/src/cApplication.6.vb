@@ -25,10 +25,12 @@ Partial Public Class cApplication
             ' The Finally block restores the cursor on every path, including a declined prompt and
             ' an exception.
             frmMain.Cursor = Cursors.WaitCursor
+            ' A new object takes the shop to delete, so that the tree's shops keep their own.
+            mShop = New cShop
             mShop.Id = ShopID
             ' Nothing is deleted unless the user answers Yes. A No answer still returns 0 and
             ' leaves mOk as it was.
-            Dim _Answer As MsgBoxResult = MsgBox(EpCom.MUI.UiText(1269) & vbNewLine & mSelectedShop.Name & " ?", MsgBoxStyle.YesNo, EpCom.MUI.UiText(1001))
+            Dim _Answer As MsgBoxResult = MsgBox(EpCom.MUI.UiText(1269) & vbNewLine & mShop.Name & " ?", MsgBoxStyle.YesNo, EpCom.MUI.UiText(1001))
             If (_Answer = MsgBoxResult.Yes) Then
                 DataStore.DeleteShop(mShop)
                 mOk = mShop.OK
@@ -242,9 +244,9 @@ Partial Public Class cApplication
             mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).Scales(mSelectedScale.Id.ToString).Update()
             If mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).Scales(mSelectedScale.Id.ToString).OK Then
                 DataStore.UpdateScale(mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).Scales(mSelectedScale.Id.ToString))
-                ' Reassigning the WithEvents field points later events at the instance held in the
-                ' tree.
-                mSelectedScale = mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).Scales(mSelectedScale.Id.ToString)
+                ' Reloads the selection from the store, so later calls see the saved scale. The
+                ' selection stays apart from the tree's scale: a row chosen later loads into it.
+                mSelectedScale.Id = mSelectedScale.Id
                 mOk = True
             Else
                 mOk = False

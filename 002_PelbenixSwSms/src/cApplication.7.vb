@@ -257,9 +257,9 @@ Partial Public Class cApplication
             ' The store is written only when Update leaves OK True.
             If mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).OK Then
                 DataStore.UpdateSection(mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString))
-                ' Re-points the selection at the collection entry just saved, so later calls see
-                ' the updated object.
-                mSelectedSection = mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString)
+                ' Reloads the selection from the store, so later calls see the saved section; it
+                ' stays apart from the tree's section, which a row chosen later must not change.
+                mSelectedSection.Id = mSelectedSection.Id
                 mOk = True
             Else
                 mOk = False
@@ -287,8 +287,9 @@ Partial Public Class cApplication
             mShops(mSelectedShop.Id.ToString).Update()
             If mShops(mSelectedShop.Id.ToString).OK Then
                 DataStore.UpdateShop(mShops(mSelectedShop.Id.ToString))
-                ' Re-points the selection at the stored shop after a successful save.
-                mSelectedShop = mShops(mSelectedShop.Id.ToString)
+                ' Reloads the selection from the store after a successful save; it stays apart
+                ' from the tree's shop, which a row chosen later must not change.
+                mSelectedShop.Id = mSelectedShop.Id
                 mOk = True
             Else
                 mOk = False
@@ -371,8 +372,8 @@ Partial Public Class cApplication
     Public Function AddFamily(Optional ByVal ExternalFamily As cFamily = Nothing) As Long
         Try
 
-            ' Without an external family, a new cFamily is used and Add is not called. mOk then
-            ' takes whatever OK the new object holds.
+            ' Without an external family, a new cFamily is filled in the family dialog; an external
+            ' family is stored as it is.
             If IsNothing(ExternalFamily) Then
                 mFamily = New cFamily
             Else
@@ -390,6 +391,8 @@ Partial Public Class cApplication
             Dim _Invalid As Boolean = False
             If Not IsNothing(ExternalFamily) Then
                 mFamily.Add(_Invalid)
+            Else
+                mFamily.Add()
             End If
             mOk = mFamily.OK
             If mOk Then
@@ -453,8 +456,9 @@ Partial Public Class cApplication
             mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).Scales(mSelectedScale.Id.ToString).Families(mSelectedFamily.Id.ToString).Update()
             If mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).Scales(mSelectedScale.Id.ToString).Families(mSelectedFamily.Id.ToString).OK Then
                 DataStore.UpdateFamily(mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).Scales(mSelectedScale.Id.ToString).Families(mSelectedFamily.Id.ToString))
-                ' After a successful save, the selection points at the stored family.
-                mSelectedFamily = mShops(mSelectedShop.Id.ToString).Sections(mSelectedSection.Id.ToString).Scales(mSelectedScale.Id.ToString).Families(mSelectedFamily.Id.ToString)
+                ' After a successful save, the selection is reloaded from the store; it stays
+                ' apart from the tree's family.
+                mSelectedFamily.Id = mSelectedFamily.Id
                 mOk = True
             Else
                 mOk = False

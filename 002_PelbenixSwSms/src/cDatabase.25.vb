@@ -409,10 +409,10 @@ Partial Public Class cDatabase
                         ' USB scales add no connection subitems, so the fourth and fifth columns
                         ' stay empty.
                         Case 0 '<----USB---->
-                        Case 1 '<----Ethernet---->
+                        Case 1, 4 '<----Ethernet: EuroScale, CT12---->
                             LVitem.SubItems.Add(Trim(R("Adress")))
                             LVitem.SubItems.Add(Trim(R("Port")))
-                        Case 2 '<----SERIAL---->
+                        Case 2, 3 '<----SERIAL: Pelravio, Dallaza Argeo---->
                             ' Placeholder so the serial port name lines up in the fifth column
                             ' with the Ethernet port.
                             LVitem.SubItems.Add(" ")

@@ -565,7 +565,7 @@ Partial Public Class frmMain
                     ' TypeOfObject = "SHO"
 
                     'Do zatvorky si posunem
-                    sIndexOfObject = Trim(HandledObject.Substring(x + 1, y - x))
+                    sIndexOfObject = Trim(HandledObject.Substring(x + 1, y - x - 1))
                     ' ExpandStatus is 1 after expand and 0 after collapse, so CBool gives True or
                     ' False.
                     PublicVariables.EpCom.Shops(sIndexOfObject).NodeExpanded = CBool(ExpandStatus)
@@ -574,15 +574,15 @@ Partial Public Class frmMain
                     ' ======================================================================================================================
                     ' TypeOfObject = "SEC"
 
-                    sIndexOfObject = Trim(HandledObject.Substring(x + 1, y - x))
-                    PublicVariables.EpCom.Shops(sIndexOfObject).Sections(sIndexOfObject).NodeExpanded = CBool(ExpandStatus)
+                    sIndexOfObject = Trim(HandledObject.Substring(x + 1, y - x - 1))
+                    PublicVariables.EpCom.Shops(NavigatorNodeId(HandledObject, "SHO").ToString).Sections(sIndexOfObject).NodeExpanded = CBool(ExpandStatus)
 
                 Case "SCA"
                     ' ======================================================================================================================
                     ' TypeOfObject = "SCA"
 
-                    sIndexOfObject = Trim(HandledObject.Substring(x + 1, y - x))
-                    PublicVariables.EpCom.Shops(sIndexOfObject).Sections(sIndexOfObject).Scales(sIndexOfObject).NodeExpanded = CBool(ExpandStatus)
+                    sIndexOfObject = Trim(HandledObject.Substring(x + 1, y - x - 1))
+                    PublicVariables.EpCom.Shops(NavigatorNodeId(HandledObject, "SHO").ToString).Sections(NavigatorNodeId(HandledObject, "SEC").ToString).Scales(sIndexOfObject).NodeExpanded = CBool(ExpandStatus)
 
             End Select
         Catch ex As Exception

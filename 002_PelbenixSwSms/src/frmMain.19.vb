@@ -75,6 +75,10 @@ Partial Public Class frmMain
 			tsBtnAddLabel.Enabled = ScaleSelected
 			tsBtnAddPLU.Enabled = (SelectedType = "PLU" Or SelectedType = "PLUC")
 			tsBtnSend.Enabled = ScaleSelected
+			' The list is filled anew with no item selected; Edit and Delete act on the item
+			' selected next (lvContent_SelectedIndexChanged).
+			tsBtnEdit.Enabled = False
+			tsBtnDelete.Enabled = False
 
 			' The list's copy item that fits its rows; Paste reads the scale items VAT, BAR, HEL,
 			' OFF, LAB and CLI.

@@ -198,26 +198,28 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Shop, section and scale deletions use the node selected in the tree. Labels, customers and
-    ''' articles use the selected list item.
+    ''' Deletes the selected list item, as the list's own Delete does: the button is enabled only
+    ''' while one item is selected.
     ''' </summary>
     Private Sub tsBtnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsBtnDelete.Click
 
+        ' A list filled anew keeps the button enabled with no item selected.
+        If lvContent.SelectedItems.Count = 0 Then Exit Sub
         Select Case PublicVariables.EpCom.SelectedType
             Case "SHP"
 
             Case "SHO"
                 Me.Cursor = Cursors.WaitCursor
-                PublicVariables.EpCom.DeleteShop(PublicVariables.EpCom.SelectedShop.Id)
+                PublicVariables.EpCom.DeleteShop(lvContent.SelectedItems.Item(0).Tag)
                 PublicVariables.EpCom.ListShops(lvContent)
                 Me.Cursor = Cursors.Default
 
             Case "SEC"
-                PublicVariables.EpCom.DeleteSection(PublicVariables.EpCom.SelectedSection.Id)
+                PublicVariables.EpCom.DeleteSection(lvContent.SelectedItems.Item(0).Tag)
                 PublicVariables.EpCom.ListSections(lvContent)
 
             Case "SCA"
-                PublicVariables.EpCom.DeleteScale(PublicVariables.EpCom.SelectedScale.Id)
+                PublicVariables.EpCom.DeleteScale(lvContent.SelectedItems.Item(0).Tag)
                 PublicVariables.EpCom.ListScales(lvContent)
 
             Case "FAM"
@@ -376,7 +378,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub tsBtnEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsBtnEdit.Click
-        Edit(False)
+        ' As in the list's own Edit: the SCA, SEC, SHO and FAM branches need a selected item.
+        If lvContent.SelectedItems.Count > 0 Then Edit(False)
     End Sub
 
     Private Sub cmsiScaleEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmsiScaleEdit.Click

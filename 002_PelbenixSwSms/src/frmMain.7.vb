@@ -115,19 +115,19 @@ Partial Public Class frmMain
                 PublicVariables.EpCom.SelectActualScale(CInt(lvContent.SelectedItems(0).Tag))
                 PublicVariables.EpCom.UpdateScale()
                 If PublicVariables.EpCom.OK Then
-                    lvContent.SelectedItems(0).SubItems(1).Text = PublicVariables.EpCom.SelectedScale.Name
-                    lvContent.SelectedItems(0).SubItems(2).Text = PublicVariables.EpCom.SelectedScale.IpAdress
-                    lvContent.SelectedItems(0).SubItems(3).Text = PublicVariables.EpCom.SelectedScale.Port
+                    lvContent.SelectedItems(0).SubItems(2).Text = PublicVariables.EpCom.SelectedScale.Name
+                    lvContent.SelectedItems(0).SubItems(3).Text = PublicVariables.EpCom.SelectedScale.IpAdress
+                    lvContent.SelectedItems(0).SubItems(4).Text = PublicVariables.EpCom.SelectedScale.Port
                 End If
             Case "SEC"
                 PublicVariables.EpCom.SelectedSection.Id = lvContent.SelectedItems(0).Tag
                 PublicVariables.EpCom.UpdateSection()
                 If PublicVariables.EpCom.OK Then
-                    ' Only columns 2 to 4 of a section row are rewritten; column 1 is left as it
-                    ' was.
-                    lvContent.SelectedItems(0).SubItems(2).Text = PublicVariables.EpCom.SelectedSection.Name
-                    lvContent.SelectedItems(0).SubItems(3).Text = PublicVariables.EpCom.SelectedSection.IP
-                    lvContent.SelectedItems(0).SubItems(4).Text = PublicVariables.EpCom.SelectedSection.Port
+                    ' Only the name, address and port of a section row are rewritten; its number
+                    ' is left as it was.
+                    lvContent.SelectedItems(0).SubItems(1).Text = PublicVariables.EpCom.SelectedSection.Name
+                    lvContent.SelectedItems(0).SubItems(2).Text = PublicVariables.EpCom.SelectedSection.IP
+                    lvContent.SelectedItems(0).SubItems(3).Text = PublicVariables.EpCom.SelectedSection.Port
                 End If
             Case "SHO"
                 PublicVariables.EpCom.SelectedShop.Id = lvContent.SelectedItems(0).Tag

@@ -74,7 +74,7 @@ Module mMain
     Public Sub ExitProgram()
         ' Settings are saved before EpCom is cleared, since it cannot be reached afterwards.
         EpCom.SaveSettings()
-        frmMain.Close()
+        frmMain.Dispose()
         EpCom = Nothing
         ' Hiding the icon before exiting removes it from the tray at once.
         mainNotifyIcon.Visible = False
