@@ -362,13 +362,16 @@ Partial Public Class frmMain
                 'update list view scale
                 Dim Scale As cScale
 
-                ' The scale in the Shops tree is found by shop, section and scale id. Its fields
+                ' The scale in the Shops tree is found by shop, section and scale id; the section
+                ' is the tree's, which a scale moved to another section here has left. Its fields
                 ' are set so the list view shows the new values.
-                Scale = EpCom.Shops(EpCom.SelectedScale.ShopID).Sections(EpCom.SelectedScale.Section.id).Scales(EpCom.SelectedScale.id)
+                Scale = EpCom.Shops(EpCom.SelectedScale.ShopID).Sections(EpCom.SelectedSection.Id).Scales(EpCom.SelectedScale.id)
 
-                'For updating list view selected scale fields
-                Scale.Name = txtScaleName.Text
+                'For updating list view selected scale fields; the tree's node shows the new
+                'number and name, as UpdateNode asks above of the selection, which is apart
                 Scale.Number = Val(txtScaleNumber.Text)
+                Scale.UpdateNode = True
+                Scale.Name = txtScaleName.Text
                 Scale.IpAdress = txtScaleIpAdress.Text
                 Scale.Port = txtScalePort.Text
                 Scale.AutoTicketReading = chkAutomaticTicketReading.Checked
