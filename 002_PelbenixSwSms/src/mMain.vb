@@ -74,6 +74,8 @@ Module mMain
     Public Sub ExitProgram()
         ' Settings are saved before EpCom is cleared, since it cannot be reached afterwards.
         EpCom.SaveSettings()
+        ' Dispose, not Close: frmMain_Closing cancels every close and would start the wait again,
+        ' and Application.Exit would then stop at it.
         frmMain.Dispose()
         EpCom = Nothing
         ' Hiding the icon before exiting removes it from the tray at once.
