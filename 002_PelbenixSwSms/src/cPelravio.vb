@@ -254,12 +254,13 @@ Partial Public Class cPelravio
                         Instring = ""
 
                         ' On a match, a 14-character Response gives the 10 characters from index
-                        ' 1, skipping STX and the last three characters. On a mismatch
-                        ' mScaleVersion keeps its previous value and the method still returns 0.
+                        ' 2, skipping STX and the command letter and leaving out NUL and ETX, as
+                        ' RequestScale reads its answer. On a mismatch mScaleVersion keeps its
+                        ' previous value and the method still returns 0.
                         If Asc(ResponseChecksum) = Checksum(Response) Then
                             'Accept the command 
                             'mScaleVer = CHAR * 10 MV = Versione 
-                            mScaleVersion = Response.Substring(1, Response.Length - 4)
+                            mScaleVersion = Response.Substring(2, Response.Length - 4)
                         End If
                     Else
                         'no CR yet
