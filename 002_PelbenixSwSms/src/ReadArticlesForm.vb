@@ -110,8 +110,8 @@ Public Class ReadArticlesForm
             mArticles.Clear()
             lvArticles.Items.Clear()
 
-            ' Only the EuroScale driver can read articles back (cScale.QueryItem).
-            If Scale.Type <> cScale.ScaleType.EuroScale Then
+            ' Only the EuroScale and Pelravio drivers can read articles back (cScale.QueryItem).
+            If Scale.Type <> cScale.ScaleType.EuroScale AndAlso Scale.Type <> cScale.ScaleType.Pelravio Then
                 MsgBox(EpCom.MUI.UiText(1364), MsgBoxStyle.Exclamation)
                 Return 0
             End If

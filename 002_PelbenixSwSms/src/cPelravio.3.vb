@@ -18,6 +18,9 @@ Partial Public Class cPelravio
     '                                name (25), price (7), shelf days (3), tare (5), best before
     '                                days (3), VAT (1), W or U (1), label (3), EAN13 (12): the
     '                                record that cScale.QueryItem reads; then texts 1 to 10 (25 each)
+    ' "52"  R     ReadArticle        code (6); answered with the "41" record of that code or of
+    '                                the next one the scale holds, or with the code alone when
+    '                                there is none
     ' "42"  B     WriteBarcodes      formats Pelravio1, Pelravio2, Pelravio3 (12 each)
     ' "48"  H     WriteHeading       headings 1 to 5 (25) each with its font (2), then legends
     '                                1 to 5 (25) each with its font (2)
@@ -35,6 +38,7 @@ Partial Public Class cPelravio
     Private Const CmdDateTime As String = "4F"
     Private Const CmdPackingDate As String = "50"
     Private Const CmdArticle As String = "41"
+    Private Const CmdReadArticle As String = "52"
     Private Const CmdBarcodes As String = "42"
     Private Const CmdHeadingsLegends As String = "48"
     Private Const CmdHeadingTexts As String = "49"
@@ -64,9 +68,10 @@ Partial Public Class cPelravio
     ''' Sends one frame and reads the answer as RequestScale does. Returns the answer's number
     ''' (0 = done), -1 when the port does not open or no answer comes within ErrorTime, and 1001
     ''' (ErrorDescription: checksum error) when the answer's checksum is wrong. A non-numeric
-    ''' answer throws, for the calling method to log.
+    ''' answer throws, for the calling method to log; a read (ArticleBasicRead) returns 0 and its
+    ''' answer in Answer.
     ''' </summary>
-    Private Function SendFrame(ByVal Code As String, ByVal Data As String, ByVal Kind As DataType) As Long
+    Private Function SendFrame(ByVal Code As String, ByVal Data As String, ByVal Kind As DataType, Optional ByRef Answer As String = Nothing) As Long
         Command = STX & Code & mScaleNumber & Data & NULL & ETX
         CommandChecksum = Chr(Checksum(Command))
         Command = Command & CommandChecksum & CR
@@ -114,6 +119,10 @@ Partial Public Class cPelravio
         If Asc(ResponseChecksum) <> Checksum(Response) Then Return 1001
 
         mERR = Response.Substring(2, Response.Length - 4)
+        If Kind = DataType.ArticleBasicRead Then
+            Answer = mERR
+            Return 0
+        End If
         Return CLng(mERR)
     End Function
 #End Region
@@ -174,6 +183,25 @@ Partial Public Class cPelravio
             mOk = False
             iLog.SaveErrLog("cPelravio.vb", "WriteArticle", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The article with the code, or the next one the scale holds, as the record WriteArticle
+    ''' writes, filled with blanks to the length of the record that cScale.QueryItem reads (texts
+    ''' 11 to 20 blank); the code alone (6 characters) when the scale holds none from that code on,
+    ''' and "" when it does not answer.
+    ''' </summary>
+    Public Function ReadArticle(ByVal Code As Long) As String
+        Try
+            Dim Answer As String = ""
+            If SendFrame(CmdReadArticle, NumField(Code, 6), DataType.ArticleBasicRead, Answer) <> 0 Then Return ""
+            If Answer.Length > 6 Then Answer = Answer.PadRight(79 + 20 * 25)
+            Return Answer
+        Catch ex As Exception
+            mOk = False
+            iLog.SaveErrLog("cPelravio.vb", "ReadArticle", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
+            Return ""
         End Try
     End Function
 

@@ -1113,12 +1113,31 @@ Public Class cScale
                     End If
 
                 Case ScaleType.Pelravio
+                    If Connect Then
+                        mPelravio.PortName = RS232PortName
+                        mPelravio.BaudRate = RS232BaudRate
+                        mPelravio.Parity = RS232Parity
+                        mPelravio.DataBits = RS232DataBits
+                        mPelravio.StopBits = RS232StopBits
+                        mPelravio.ScaleNumber = mNumber.ToString.PadLeft(2, "0"c)
+                        lRetval = mPelravio.RequestScale
+                        If lRetval <> 0 Then
+                            Me.mOk = False
+                            Return lRetval
+                        End If
+                        lRetval = lRetval + 100
+                    End If
             End Select
 
             Select Case mType
-                Case ScaleType.EuroScale
+                Case ScaleType.EuroScale, ScaleType.Pelravio
+                    ' Pelravio answers with the same record (cPelravio.ReadArticle).
                     Dim mQueryData As String
-                    mQueryData = EuroScale.Query_Item_GA(Item.Code, 1)
+                    If mType = ScaleType.Pelravio Then
+                        mQueryData = mPelravio.ReadArticle(Item.Code)
+                    Else
+                        mQueryData = EuroScale.Query_Item_GA(Item.Code, 1)
+                    End If
                     Dim itemcode As String = ""
                     Dim itemplunumber As String = ""
                     Dim itempluetiqnumber As String = ""
@@ -1235,13 +1254,13 @@ Public Class cScale
 
                         Item.OK = True
                     End If
-
-                Case ScaleType.Pelravio
             End Select
 
             Select Case mType
                 Case ScaleType.EuroScale
                 Case ScaleType.Pelravio
+                    ' The reading ends at the first code the scale has no article for.
+                    If Not Item.OK Then mPelravio.CloseScale()
             End Select
             Me.mOk = True
             Return lRetval

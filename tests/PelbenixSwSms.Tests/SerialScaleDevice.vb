@@ -1,4 +1,5 @@
 Imports System.IO
+Imports Xunit
 Imports Pelbenix.Sw.Sms
 
 ''' <summary>
@@ -39,7 +40,8 @@ Public Class SerialScaleDevice
     End Sub
 
     ''' <summary>
-    ''' The program's start checks the trial on the fifth tick of its activation timer, while
+    ''' The main window, shown as mMain.Main shows it after the start: the jobs report in its
+    ''' progress list. The start checks the trial on the fifth tick of its activation timer, while
     ''' messages are pumped after it, and shows its trial message then: that is let happen and
     ''' answered once, before a job's wait loop pumps messages.
     ''' </summary>
@@ -47,6 +49,7 @@ Public Class SerialScaleDevice
         If Settled Then Return
         Settled = True
         Using answers As New DialogAnswers(DialogResult.OK)
+            If Not Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain.Visible Then Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain.Show()
             Dim Until As Date = Now.AddSeconds(7)
             Do Until answers.Texts.Count > 0 OrElse Now > Until
                 System.Windows.Forms.Application.DoEvents()
@@ -121,6 +124,24 @@ Public Class SerialScaleDevice
         DataStore.UpdateScale(Scale)
         EpCom.SelectedScale = Scale
         Return Scale
+    End Function
+
+    ''' <summary>
+    ''' A PLU of the scale, stored as the program stores one it imports.
+    ''' </summary>
+    Public Shared Function AddArticle(ByVal Scale As cScale, ByVal Code As Long, ByVal Name As String, Optional ByVal LongText As String = "") As cArticle
+        Dim Article As New cArticle With {.Code = Code, .PluNumber = Code, .Name = Name, .Price = 1234, .Weighed = True}
+        Article.ShopID = Scale.ShopID
+        Article.Section = Scale.Section
+        Article.Scale = Scale
+        Article.Texts(1) = Name & " text"
+        If LongText <> "" Then
+            Article.UseLongText = True
+            Article.LongText = LongText
+        End If
+        DataStore.AddArticle(Article, True)
+        Assert.True(Article.OK)
+        Return Article
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
