@@ -569,7 +569,7 @@ Public Class DallazaScale
                     ElapsedTime = TimeTwo - TimeOne
                     If ElapsedTime > ErrorTime Then Return -1
 
-                    Instring &= Port.ReadExisting()
+                    If Port.BytesToRead > 0 Then Instring &= Port.ReadExisting()
 
                     CRpos = InStr(Instring, CR & LF)
                     If CRpos > 0 Then
@@ -781,7 +781,7 @@ Public Class DallazaScale
                                 GoTo L_ERR
                             End If
 
-                            Instring &= Port.ReadExisting()
+                            If Port.BytesToRead > 0 Then Instring &= Port.ReadExisting()
 
                             CRpos = InStr(Instring, CR & LF)
                             If CRpos > 0 Then
@@ -970,7 +970,7 @@ L_ERR:
                                 Exit Do
                             End If
 
-                            Instring &= Port.ReadExisting()
+                            If Port.BytesToRead > 0 Then Instring &= Port.ReadExisting()
 
                             CRpos = InStr(Instring, CR & LF)
                             If CRpos > 0 Then
@@ -1159,7 +1159,7 @@ L_ERR:
                                 Exit Do
                             End If
 
-                            Instring &= Port.ReadExisting()
+                            If Port.BytesToRead > 0 Then Instring &= Port.ReadExisting()
 
                             CRpos = InStr(Instring, CR & LF)
                             If CRpos > 0 Then
@@ -1462,7 +1462,7 @@ L_ERR:
                             Exit Do
                         End If
 
-                        Instring &= Port.ReadExisting()
+                        If Port.BytesToRead > 0 Then Instring &= Port.ReadExisting()
 
                         CRpos = InStr(Instring, CR & LF)
                         If CRpos > 0 Then
@@ -1616,7 +1616,7 @@ L_ERR:
                                         Exit Do
                                     End If
 
-                                    Instring &= Port.ReadExisting()
+                                    If Port.BytesToRead > 0 Then Instring &= Port.ReadExisting()
 
                                     CRpos = InStr(Instring, CR & LF)
                                     If CRpos > 0 Then
@@ -1847,7 +1847,7 @@ L_ERR:
                             Exit Do
                         End If
 
-                        Instring &= Port.ReadExisting()
+                        If Port.BytesToRead > 0 Then Instring &= Port.ReadExisting()
 
                         CRpos = InStr(Instring, CR & LF)
                         If CRpos > 0 Then

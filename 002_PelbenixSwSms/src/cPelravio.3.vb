@@ -103,7 +103,7 @@ Partial Public Class cPelravio
             ElapsedTime = TimeTwo - TimeOne
             If ElapsedTime > ErrorTime Then Return -1
 
-            Instring += Port.ReadExisting()
+            If Port.BytesToRead > 0 Then Instring += Port.ReadExisting()
             CRpos = InStr(Instring, CR)
             If CRpos > 0 Then Exit Do
 

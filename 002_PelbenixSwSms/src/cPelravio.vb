@@ -234,9 +234,10 @@ Partial Public Class cPelravio
                         Return -1
                     End If
 
-                    ' ReadExisting returns only what is already buffered and does not block. A
-                    ' reply may arrive over several passes, so it is accumulated in Instring.
-                    Instring += Port.ReadExisting()
+                    ' Only what is already buffered is read, so the loop never blocks (Mono's
+                    ' ReadExisting waits for data when none is buffered). A reply may arrive over
+                    ' several passes, so it is accumulated in Instring.
+                    If Port.BytesToRead > 0 Then Instring += Port.ReadExisting()
 
                     CRpos = InStr(Instring, CR)
                     If CRpos > 0 Then
@@ -326,7 +327,7 @@ Partial Public Class cPelravio
                         Return -1
                     End If
 
-                    Instring += Port.ReadExisting()
+                    If Port.BytesToRead > 0 Then Instring += Port.ReadExisting()
 
                     CRpos = InStr(Instring, CR)
                     If CRpos > 0 Then
@@ -412,7 +413,7 @@ Partial Public Class cPelravio
                         Return -1
                     End If
 
-                    Instring += Port.ReadExisting()
+                    If Port.BytesToRead > 0 Then Instring += Port.ReadExisting()
 
                     CRpos = InStr(Instring, CR)
                     If CRpos > 0 Then
