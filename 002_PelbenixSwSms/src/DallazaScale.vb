@@ -545,8 +545,10 @@ Public Class DallazaScale
             Writing = DataType.RequestScale
 
 
-            ' Port settings are applied only when the port is closed. Changing PortName or
-            ' BaudRate while it is open takes effect only after some method closes it.
+            ' Port settings are applied only when the port is closed. Changing BaudRate while it
+            ' is open takes effect only after some method closes it; a job for a scale on another
+            ' port closes it here.
+            If Port.IsOpen AndAlso Port.PortName <> mPortName Then Port.Close()
             If Not Port.IsOpen Then
                 Port.PortName = mPortName
                 Port.BaudRate = mBaudRate
@@ -599,14 +601,13 @@ Public Class DallazaScale
 
                             If UCase(tmpSplitArray(0)) = "VER" Then
 
-                                mConnectedIndicator = New IndicatorTemplate
-
                                 ' SelectIndicatorType returns Nothing for an unknown firmware
-                                ' name, which leaves mConnectedIndicator as Nothing. The loops
-                                ' over DatabasesAvailable in this class need it to be set.
-                                mConnectedIndicator = SelectIndicatorType(Trim(tmpSplitArray(2)))
+                                ' name; the template stays as it was then, since the loops over
+                                ' DatabasesAvailable in this class need one.
+                                Dim Indicator As IndicatorTemplate = SelectIndicatorType(Trim(tmpSplitArray(2)))
 
-                                If Not IsNothing(mConnectedIndicator) Then
+                                If Not IsNothing(Indicator) Then
+                                    mConnectedIndicator = Indicator
                                     mERR = "0"
                                 Else
                                     mERR = "200"
@@ -1246,7 +1247,8 @@ L_ERR:
 
     ''' <summary>
     ''' Sends one product to PRODUCTS_DB at slot Article.PluNumber, then each linked ingredient to
-    ''' INGREDIENTS_DB at the ingredient's own Index. The port is left open afterwards.
+    ''' INGREDIENTS_DB at the ingredient's own Index. The port is left open afterwards. Returns 0,
+    ''' 201 when an acknowledgement is not the slot just written, -1 when one does not come.
     ''' </summary>
     Public Function SendArticle(ByVal Scale As cScale, ByVal Article As cArticle) As Long
 
@@ -1458,7 +1460,7 @@ L_ERR:
 
                         ElapsedTime = TimeTwo - TimeOne
                         If ElapsedTime > ErrorTime Then
-                            SendArticle = -1
+                            mERR = "-1"
                             Exit Do
                         End If
 
@@ -1509,7 +1511,6 @@ L_ERR:
                     Loop While CRpos <= 0
 
 
-                    mERR = "0"
 
                     ' tutti gli ingreedienti
                     Dim tmpDBIngred As String = ""
@@ -1612,7 +1613,7 @@ L_ERR:
 
                                     ElapsedTime = TimeTwo - TimeOne
                                     If ElapsedTime > ErrorTime Then
-                                        SendArticle = -1
+                                        mERR = "-1"
                                         Exit Do
                                     End If
 
@@ -1642,7 +1643,7 @@ L_ERR:
 
                                             If UCase(tmpSplitArray(0)) = "WREC" Then
 
-                                                If UCase(tmpSplitArray(2)) = Article.PluNumber.ToString("0000") Then
+                                                If UCase(tmpSplitArray(2)) = singleArtIng.Index.ToString("0000") Then
                                                 Else
                                                     mERR = "201"
                                                 End If

@@ -92,7 +92,7 @@ Partial Public Class cApplication
 
                     If iResult <> 0 Then '         error configure
                         ' Error codes are offset into ErrorDescription by scale type: EuroScale
-                        ' and PelravioHold add 100 and DallazaArgeo adds 200. For example, Configure
+                        ' and Pelravio add 100 and DallazaArgeo adds 200. For example, Configure
                         ' returning 3 shows text 103.
                         lvi.SubItems(2).Text = ErrorDescription(100 + iResult)
                         frmMain.Cursor = Cursors.Default
@@ -422,7 +422,7 @@ Partial Public Class cApplication
 
                         If mArticle.UseNameAsTexts Then
 
-                            ' The width argument is 25 for EuroScale and PelravioHold and 30 for
+                            ' The width argument is 25 for EuroScale and Pelravio and 30 for
                             ' DallazaArgeo. Any other type skips the split.
                             Select Case Scale.Type
                                 Case cScale.ScaleType.EuroScale, cScale.ScaleType.Pelravio
@@ -690,7 +690,7 @@ Partial Public Class cApplication
 
                     Next Row
 
-                    ' The link is closed after the last row: EuroScale is reset and PelravioHold is
+                    ' The link is closed after the last row: EuroScale is reset and Pelravio is
                     ' closed. DallazaArgeo has no step here because its articles were sent earlier.
                     Select Case Scale.Type '            scale type
 

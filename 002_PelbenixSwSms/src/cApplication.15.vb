@@ -343,15 +343,13 @@ Partial Public Class cApplication
                 Select Case Scale.Type
                     Case cScale.ScaleType.EuroScale
                         li.SubItems.Add(Scale.IpAdress)
-                    Case cScale.ScaleType.Pelravio
+                    Case cScale.ScaleType.DallazaArgeo
                         li.SubItems.Add(Scale.RS232PortName)
-                        ' The Pelravio serial settings are copied from the scale before any mDallaza
-                        ' call uses mPelravio.
-                        mPelravio.PortName = Scale.RS232PortName
-                        mPelravio.BaudRate = Scale.RS232BaudRate
-                        mPelravio.Parity = Scale.RS232Parity
-                        mPelravio.DataBits = Scale.RS232DataBits
-                        mPelravio.StopBits = Scale.RS232StopBits
+                        mDallaza.PortName = Scale.RS232PortName
+                        mDallaza.BaudRate = Scale.RS232BaudRate
+                        mDallaza.Parity = Scale.RS232Parity
+                        mDallaza.DataBits = Scale.RS232DataBits
+                        mDallaza.StopBits = Scale.RS232StopBits
                 End Select
                 li.SubItems.Add(MUI.UiText(1325) & " ....")
                 li.EnsureVisible()
@@ -384,7 +382,7 @@ Partial Public Class cApplication
 
                         End Select
 
-                    Case cScale.ScaleType.Pelravio
+                    Case cScale.ScaleType.DallazaArgeo
                         rc = mDallaza.RequestScale
                         li.SubItems.Add(MUI.UiText(1325) & " ....")
                         frmMain.Cursor = Cursors.Default

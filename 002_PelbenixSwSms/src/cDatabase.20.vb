@@ -74,6 +74,9 @@ Partial Public Class cDatabase
                 Article.VAT = .Item("VAT")
                 Article.EAN13 = .Item("EAN13")
 
+                ' Texts(0) has no column: it only holds the first line of a long text, which the
+                ' allocation of the ingredients fills in.
+                Article.Texts(0) = ""
                 Article.Texts(1) = .Item("Description01")
                 Article.Texts(2) = .Item("Description02")
                 Article.Texts(3) = .Item("Description03")

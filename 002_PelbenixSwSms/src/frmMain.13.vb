@@ -243,7 +243,10 @@ Partial Public Class frmMain
                 End If
 
                 ' Counts articles whose needed lines exceed IngredientsPerPlu; this figure is
-                ' shown as the text-over total.
+                ' shown as the text-over total, and those articles are listed as oversized.
+                For Each ArticleStatus As DallazaArticleMemoryStatus In EpCom.SelectedScale.DallazaMemoryStatus.ArticleMemoryStatuses
+                    ArticleStatus.Error_LongTextOversize = ArticleStatus.IngredientsLinesNeeded > IngredientsPerPlu
+                Next
                 TextOver = EpCom.SelectedScale.DallazaMemoryStatus.ArticleMemoryStatuses.Where(Function(x) x.IngredientsLinesNeeded > IngredientsPerPlu).ToList.Count
             End If
 

@@ -122,8 +122,18 @@ Public Class SerialScaleDevice
         Next
         Scale.RS232PortName = PortName
         DataStore.UpdateScale(Scale)
-        EpCom.SelectedScale = Scale
-        Return Scale
+        Return SelectScale(Scale)
+    End Function
+
+    ''' <summary>
+    ''' Selects the scale as a click on its node in the main window's tree does: a new cScale loaded
+    ''' from the database by its Id.
+    ''' </summary>
+    Public Shared Function SelectScale(ByVal Scale As cScale) As cScale
+        EpCom.SelectedScale = New cScale
+        EpCom.SelectedScale.Id = Scale.Id
+        EpCom.SelectedFamily = New cFamily
+        Return EpCom.SelectedScale
     End Function
 
     ''' <summary>
