@@ -248,8 +248,8 @@ Partial Public Class cApplication
 
                 lvi.SubItems(2).Text = String.Concat(qty.ToString, " ", MUI.UiText(1273), " ", MUI.UiText(1324)) ' plu odoslanych ...
 
+                ' SendScalesPluToScale releases the bar after the send.
                 SendPluProgressBar.Visible = False
-                SendPluProgressBar = Nothing
 
             Else
                 SendAriclesToScale = True

@@ -175,4 +175,19 @@ Public Class DallazaTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ExtendedTareSendWritesTheIndicatorsThreeHundredTares()
+        Using Device As New SerialScaleDevice()
+            Dim Scale As cScale = NewScale(Device, DallazaScale.MemoryAllocationModes.ProductsOnly)
+            ' As frmTares does: the indicator version chosen, the tares read from the CSV file.
+            EpCom.Dallaza.ChangeIndicatorType("EGT-AF05")
+            EpCom.Dallaza.Tares(1) = 500
+            EpCom.Dallaza.Tares(300) = 2000
+            EpCom.SendScalesTaresToScale(False, Scale, True)
+            Assert.Equal("0.500;", Device.Held("D3,0001"))
+            Assert.Equal("2.000;", Device.Held("D3,0300"))
+            Assert.Equal(300, Device.HeldKeys().Where(Function(k) k.StartsWith("D3,")).Count())
+        End Using
+    End Sub
+
 End Class
