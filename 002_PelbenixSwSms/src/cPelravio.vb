@@ -234,9 +234,10 @@ Partial Public Class cPelravio
                         Return -1
                     End If
 
-                    ' ReadExisting returns only what is already buffered and does not block. A
-                    ' reply may arrive over several passes, so it is accumulated in Instring.
-                    Instring += Port.ReadExisting()
+                    ' Only what is already buffered is read, so the loop never blocks (Mono's
+                    ' ReadExisting waits for data when none is buffered). A reply may arrive over
+                    ' several passes, so it is accumulated in Instring.
+                    If Port.BytesToRead > 0 Then Instring += Port.ReadExisting()
 
                     CRpos = InStr(Instring, CR)
                     If CRpos > 0 Then
@@ -254,12 +255,13 @@ Partial Public Class cPelravio
                         Instring = ""
 
                         ' On a match, a 14-character Response gives the 10 characters from index
-                        ' 1, skipping STX and the last three characters. On a mismatch
-                        ' mScaleVersion keeps its previous value and the method still returns 0.
+                        ' 2, skipping STX and the command letter and leaving out NUL and ETX, as
+                        ' RequestScale reads its answer. On a mismatch mScaleVersion keeps its
+                        ' previous value and the method still returns 0.
                         If Asc(ResponseChecksum) = Checksum(Response) Then
                             'Accept the command 
                             'mScaleVer = CHAR * 10 MV = Versione 
-                            mScaleVersion = Response.Substring(1, Response.Length - 4)
+                            mScaleVersion = Response.Substring(2, Response.Length - 4)
                         End If
                     Else
                         'no CR yet
@@ -325,7 +327,7 @@ Partial Public Class cPelravio
                         Return -1
                     End If
 
-                    Instring += Port.ReadExisting()
+                    If Port.BytesToRead > 0 Then Instring += Port.ReadExisting()
 
                     CRpos = InStr(Instring, CR)
                     If CRpos > 0 Then
@@ -411,7 +413,7 @@ Partial Public Class cPelravio
                         Return -1
                     End If
 
-                    Instring += Port.ReadExisting()
+                    If Port.BytesToRead > 0 Then Instring += Port.ReadExisting()
 
                     CRpos = InStr(Instring, CR)
                     If CRpos > 0 Then
