@@ -181,6 +181,7 @@ Public Class DallazaTests
             Dim Scale As cScale = NewScale(Device, DallazaScale.MemoryAllocationModes.ProductsOnly)
             ' As frmTares does: the indicator version chosen, the tares read from the CSV file.
             EpCom.Dallaza.ChangeIndicatorType("EGT-AF05")
+            EpCom.Dallaza.Tares = New cTare(300)
             EpCom.Dallaza.Tares(1) = 500
             EpCom.Dallaza.Tares(300) = 2000
             EpCom.SendScalesTaresToScale(False, Scale, True)

@@ -1,3 +1,4 @@
+Imports Xunit
 Imports Pelbenix.Sw.Sms
 
 ''' <summary>
@@ -42,22 +43,16 @@ Friend Module PluTestTools
     End Function
 
     ''' <summary>
-    ''' The selection a click on a scale's navigator node makes (frmMain.HandleNavigatorSelection),
-    ''' with the Type it gives ("PLU", "PLUC" on a common scale, "KEY"): a family node chooses
-    ''' its family, the others leave it empty.
+    ''' A click on a scale's navigator node: its data node (Type "PLU", "PLUC" on a common scale,
+    ''' "KEY") or, with FamilyId, the family node, handed to frmMain.HandleNavigatorSelection.
     ''' </summary>
     Friend Sub SelectNode(ByVal Scale As cScale, ByVal Type As String, Optional ByVal FamilyId As Long = 0)
-        EpCom.SelectedShop = New cShop
-        EpCom.SelectedShop.Id = Scale.ShopID
-        EpCom.SelectedSection = New cSection
-        EpCom.SelectedSection.Id = Scale.Section.Id
-        EpCom.SelectedScale = New cScale
-        EpCom.SelectedScale.Id = Scale.Id
-        EpCom.SelectedFamily = New cFamily
-        If FamilyId <> 0 Then EpCom.SelectedFamily.Id = FamilyId
-        EpCom.SelectedType = Type
+        Dim Key As String = "SCA<" & Scale.Id & ">SEC<" & Scale.Section.Id & ">SHO<" & Scale.ShopID & ">"
+        Dim Node As New TreeNode With {.Name = If(FamilyId <> 0, "FAM<" & FamilyId & ">" & Key, Key & "DTA<" & If(Type = "PLUC", "PLU", Type) & ">")}
         ' Mono's ListView keeps a selection only once it has its window, as it has on screen.
         Main.lvContent.Handle.ToString()
+        GetType(frmMain).GetMethod("HandleNavigatorSelection", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main, {Node})
+        Assert.Equal(Type, EpCom.SelectedType)
     End Sub
 
     ''' <summary>

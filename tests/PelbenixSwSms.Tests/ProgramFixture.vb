@@ -18,6 +18,8 @@ Public Class ProgramFixture
             If Directory.Exists(Path.Combine(Folder, SubFolder)) Then Directory.Delete(Path.Combine(Folder, SubFolder), True)
         Next
         File.Copy(Path.Combine(Folder, "Config", "settings.shipped.xml"), Path.Combine(Folder, "Config", "settings.xml"), True)
+        ' Mono's file dialogs open on the user's Desktop folder and stop with a message where it is missing.
+        Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "Desktop"))
         StartProgram()
     End Sub
 

@@ -432,7 +432,7 @@ Public Class ScaleItemsTests
         lv.Items(row).Selected = True
         Using answers As New DialogAnswers(DialogResult.Yes)
             Main.tsmiListViewDelete.PerformClick()
-            Assert.Equal("J11 euro: Yes No", Assert.Single(answers.Texts))
+            Assert.StartsWith("J11 euro: " & EpCom.MUI.UiText(1444) & vbCrLf & "Hotel Tatra II ?", Assert.Single(answers.Texts))
         End Using
         lv = ShowData(mEuroScale, "CLI")
         Assert.Equal(count - 1, lv.Items.Count)
