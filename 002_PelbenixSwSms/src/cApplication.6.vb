@@ -358,9 +358,6 @@ Partial Public Class cApplication
                 mOk = mScale.OK
                 If mOk Then
                     mShops(mSection.ShopId.ToString).Sections(mSection.Id.ToString).Scales.Add(mScale)
-                    ' IsCommonScale is True only while the scale is stored and added to the
-                    ' section. It is cleared afterwards on this object.
-                    mScale.IsCommonScale = False
 
                     ' The default family number 0 is created only when the common scale was stored
                     ' successfully.
