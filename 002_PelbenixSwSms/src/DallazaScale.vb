@@ -1060,8 +1060,8 @@ L_ERR:
     End Function
 
     ''' <summary>
-    ''' Works like ClearAllPlusInScale, but over slots 1 to Scale.MAXIngredientsCount of
-    ''' INGREDIENTS_DB.
+    ''' Works like ClearAllPlusInScale, but over slots 0 to Scale.MAXIngredientsCount - 1 of
+    ''' INGREDIENTS_DB, the slots that the ingredients are allocated to.
     ''' </summary>
     Public Function ClearAllIngredientsInScale(ByVal Scale As cScale, ByVal itemX As ListViewItem) As Long
 
@@ -1107,7 +1107,7 @@ L_ERR:
 
 
             If isDb_INGREDIENTS_DB_Found Then
-                For Ing = 1 To Scale.MAXIngredientsCount
+                For Ing = 0 To Scale.MAXIngredientsCount - 1
 
                     Progress = Progress + 1
                     frmMain.tsSlItems.Text = Progress.ToString

@@ -110,18 +110,19 @@ Public Class DallazaTests
     <Fact>
     Public Sub ClearAllPLUsEmptiesProductsAndIngredients()
         Using Device As New SerialScaleDevice()
-            Dim Scale As cScale = NewScale(Device, DallazaScale.MemoryAllocationModes.ProductsOnly)
+            Dim Scale As cScale = NewScale(Device, DallazaScale.MemoryAllocationModes.Dynamic, -1)
             SerialScaleDevice.AddArticle(Scale, 41, "Cheese")
             Using answers As New DialogAnswers(DialogResult.No)
                 Main.tsBtnSendPLUsAll.PerformClick()
             End Using
-            Assert.NotEmpty(Device.HeldKeys())
+            ' The ingredients are allocated from slot 0: the product's first line is there.
+            Assert.Equal({"D0,0001", "D1,0000", "D1,0001"}, Device.HeldKeys())
             Using answers As New DialogAnswers(DialogResult.OK)
                 EpCom.ClearAllPlusInScale(Scale)
             End Using
             Assert.Empty(Device.HeldKeys())
             Assert.Contains("WREC,0,1000,NULL,3B", Device.Log)
-            Assert.Contains("WREC,1,1000,NULL,3B", Device.Log)
+            Assert.Contains("WREC,1,0999,NULL,3B", Device.Log)
         End Using
     End Sub
 
