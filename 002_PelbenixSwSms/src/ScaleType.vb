@@ -94,6 +94,23 @@ Public Class ScaleType
         Return mName
     End Function
 
+    ''' <summary>
+    ''' The position in a device type list of the item with this Value, or -1 if the list does
+    ''' not hold it. The lists drop the types whose licence option is off, so a type's position
+    ''' varies with the options.
+    ''' </summary>
+    Public Shared Function IndexOf(ByVal Items As IList, ByVal Value As Integer) As Integer
+        Try
+            For i As Integer = 0 To Items.Count - 1
+                If CType(Items(i), ScaleType).Value = Value Then Return i
+            Next
+            Return -1
+        Catch ex As Exception
+            Call iLog.SaveErrLog("ScaleType.vb", "IndexOf", My.Computer.Name, My.User.Name, "0", "0", ex.Source, ex.Message, Nothing)
+            Return -1
+        End Try
+    End Function
+
     Public Function Copy() As ScaleType
         Try
             Return CType(Me.MemberwiseClone(), ScaleType)

@@ -58,7 +58,7 @@ Partial Public Class frmMain
         Dim t As Integer = 0
         Dim IpError As Boolean = False
 
-        If cboDeviceType.SelectedIndex = 0 Then 'Euro38
+        If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.EuroScale Then 'Euro38
             EpCom.SelectedScale.Type = cScale.ScaleType.EuroScale
             t = InStr(t + 1, txtScaleIpAdress.Text, ".")
             If t = 4 Then
@@ -78,14 +78,14 @@ Partial Public Class frmMain
             Else
                 IpError = True
             End If
-        ElseIf cboDeviceType.SelectedIndex = 1 Then 'Pelravio
+        ElseIf CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.Pelravio Then 'Pelravio
             EpCom.SelectedScale.Type = cScale.ScaleType.Pelravio
             ' Pelravio, Dallaza Argeo and CT12 make the port box read-only.
             txtScalePort.ReadOnly = True
-        ElseIf cboDeviceType.SelectedIndex = 2 Then 'Dallaza Argeo
+        ElseIf CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.DallazaArgeo Then 'Dallaza Argeo
             EpCom.SelectedScale.Type = cScale.ScaleType.DallazaArgeo
             txtScalePort.ReadOnly = True
-        ElseIf cboDeviceType.SelectedIndex = 3 Then 'CT12
+        ElseIf CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.CT12 Then 'CT12
             EpCom.SelectedScale.Type = cScale.ScaleType.CT12
             txtScalePort.ReadOnly = True
             ' Same fixed-width address rule as for EuroScale.
@@ -111,7 +111,7 @@ Partial Public Class frmMain
 
         Dim TextBoxError As Boolean = False
 
-        If cboDeviceType.SelectedIndex = 0 Then
+        If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.EuroScale Then
 
             ' EuroScale needs name, number, port, section and address. Interval and file settings
             ' are required only when automatic reading is on.
@@ -182,14 +182,14 @@ Partial Public Class frmMain
             chkCheckItemBeforeSend.Checked = False
         End If
 
-        If cboDeviceType.SelectedIndex = 1 Then 'Pelravio
+        If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.Pelravio Then 'Pelravio
             If txtScaleName.Text = "" Or txtScaleNumber.Text = "" Or txtScaleSection.Text = "" Or txtScalePort.Text = "" _
             Then
                 TextBoxError = True
             End If
         End If
 
-        If cboDeviceType.SelectedIndex = 2 Then 'Dallaza Argeo
+        If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.DallazaArgeo Then 'Dallaza Argeo
 
             ' At least one memory mode must be chosen, and both counts must be filled in.
             If Not rbDallazaMemoryProductsOnly.Checked _
@@ -214,7 +214,7 @@ Partial Public Class frmMain
 
         End If
 
-        If cboDeviceType.SelectedIndex = 3 Then 'CT12
+        If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.CT12 Then 'CT12
             If txtScaleName.Text = "" Or txtScaleNumber.Text = "" Or txtScaleSection.Text = "" Or txtScaleIpAdress.Text = "" _
             Then
                 TextBoxError = True
@@ -239,7 +239,7 @@ Partial Public Class frmMain
                 EpCom.SelectedScale.Port = txtScalePort.Text
             End If
 
-            If cboDeviceType.SelectedIndex = 0 Then
+            If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.EuroScale Then
                 EpCom.SelectedScale.RemoveNationalCharacters = chkRemoveChars.Checked
                 EpCom.SelectedScale.RemoveOnlyCharacters_Dlzne = chkRemoveChars_Dlzne.Checked
                 EpCom.SelectedScale.RemoveOnlyCharacters_Makcene = chkRemoveChars_Makcene.Checked
@@ -278,7 +278,7 @@ Partial Public Class frmMain
                 EpCom.SelectedScale.ApplyCheckDigits = chkUseCheckDigits.Checked
             End If
 
-            If cboDeviceType.SelectedIndex = 1 Then
+            If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.Pelravio Then
                 EpCom.SelectedScale.RemoveNationalCharacters = True
                 EpCom.SelectedScale.RemoveOnlyCharacters_Dlzne = False
                 EpCom.SelectedScale.RemoveOnlyCharacters_Makcene = False
@@ -302,7 +302,7 @@ Partial Public Class frmMain
                 EpCom.SelectedScale.MemoryMode = DallazaScale.MemoryAllocationModes.Dynamic
             End If
 
-            If cboDeviceType.SelectedIndex = 2 Then
+            If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.DallazaArgeo Then
                 EpCom.SelectedScale.RemoveOnlyCharacters_Dlzne = chkRemoveChars_Dlzne.Checked
                 EpCom.SelectedScale.RemoveOnlyCharacters_Makcene = chkRemoveChars_Makcene.Checked
 
@@ -341,7 +341,7 @@ Partial Public Class frmMain
                 EpCom.SelectedScale.ReAssignPluNumbers = chkReassignPluNumbers.Checked
             End If
 
-            If cboDeviceType.SelectedIndex = 3 Then ' CT12
+            If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.CT12 Then ' CT12
                 EpCom.SelectedScale.RemoveNationalCharacters = False
                 EpCom.SelectedScale.RemoveOnlyCharacters_Dlzne = False
                 EpCom.SelectedScale.RemoveOnlyCharacters_Makcene = False
@@ -358,7 +358,7 @@ Partial Public Class frmMain
             ' update below only runs for EuroScale.
             DataStore.UpdateScale(EpCom.SelectedScale)
 
-            If cboDeviceType.SelectedIndex = 0 Then
+            If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.EuroScale Then
                 'update list view scale
                 Dim Scale As cScale
 

@@ -674,7 +674,7 @@ Partial Public Class frmMain
         txtScaleName.Text = PublicVariables.EpCom.SelectedScale.Name
         txtScaleSection.Text = PublicVariables.EpCom.SelectedScale.Section.Name & "   [" & PublicVariables.EpCom.SelectedScale.Section.Number & "]"
         txtScaleNumber.Text = PublicVariables.EpCom.SelectedScale.Number.ToString
-        If cboDeviceType.SelectedIndex = 1 Then
+        If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.Pelravio Then
 
             ' Builds "port baud, parity, databits, stopbits". For example, COM1 at 9600 baud with
             ' no parity, 8 data bits and one stop bit gives "COM1 9600, N, 8, 1".
@@ -760,7 +760,7 @@ Partial Public Class frmMain
             txtScaleName.Text = PublicVariables.EpCom.SelectedScale.Name
             txtScaleSection.Text = PublicVariables.EpCom.SelectedScale.Section.Name & "   [" & PublicVariables.EpCom.SelectedScale.Section.Number & "]"
             txtScaleNumber.Text = PublicVariables.EpCom.SelectedScale.Number.ToString
-            If cboDeviceType.SelectedIndex = 0 Then
+            If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.EuroScale Then
                 txtScaleIpAdress.Text = PublicVariables.EpCom.SelectedScale.IpAdress
                 txtScalePort.Text = PublicVariables.EpCom.SelectedScale.Port
             Else

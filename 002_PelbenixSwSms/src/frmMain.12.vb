@@ -27,9 +27,9 @@ Partial Public Class frmMain
         Me.txtScaleName.Text = PublicVariables.EpCom.SelectedScale.Name
         Me.txtScaleSection.Text = PublicVariables.EpCom.SelectedScale.Section.Name & "   [" & PublicVariables.EpCom.SelectedScale.Section.Number & "]"
         Me.txtScaleNumber.Text = PublicVariables.EpCom.SelectedScale.Number.ToString
-        ' Index 1 shows the RS232 settings as a one-line summary; any other index shows the
-        ' network address and port.
-        If Me.cboDeviceType.SelectedIndex = 1 Then
+        ' Dallaza Argeo, a serial scale, shows the RS232 settings as a one-line summary; any other
+        ' type shows the network address and port.
+        If CInt(Me.cboDeviceType.SelectedItem.Value) = ScaleTypes.DallazaArgeo Then
             Me.txtScalePort.Text = PublicVariables.EpCom.SelectedScale.RS232PortName & " "
             Me.txtScalePort.Text = Me.txtScalePort.Text & PublicVariables.EpCom.SelectedScale.RS232BaudRate.ToString & ", "
             ' Parity names start with distinct letters, so one letter is enough: None, Odd, Even,

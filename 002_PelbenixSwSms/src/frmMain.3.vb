@@ -259,10 +259,9 @@ Partial Public Class frmMain
 				cboDeviceType.Items.Add(oScale)
 			Next
 			If Not PublicVariables.EpCom.EoDallazaArgeo Then
-				' Items are removed by position, and each RemoveAt shifts the later entries down
-				' by one. The fixed indexes in the selection below therefore refer to the list
-				' after these removals.
-				cboDeviceType.Items.RemoveAt(2)
+				' Items are removed by their Value, as each RemoveAt shifts the later entries down
+				' by one, and the selection below finds its entry by Value too.
+				cboDeviceType.Items.RemoveAt(ScaleType.IndexOf(cboDeviceType.Items, PublicVariables.ScaleTypes.DallazaArgeo))
 			End If
 			If PublicVariables.EpCom.EoEuroscale And PublicVariables.EpCom.EoPelravio Then 'Both eoEuroScale and eoPelravio
 				If PublicVariables.EpCom.EoTickets Then
@@ -276,9 +275,13 @@ Partial Public Class frmMain
 					chkAutomaticTicketReading.Checked = False
 				End If
 			Else
-				If PublicVariables.EpCom.EoPelravio And Not PublicVariables.EpCom.EoEuroscale Then cboDeviceType.Items.RemoveAt(0)
+				' CT12 goes with EuroScale, whose option also gates it in GetShopStructure.
+				If PublicVariables.EpCom.EoPelravio And Not PublicVariables.EpCom.EoEuroscale Then
+					cboDeviceType.Items.RemoveAt(ScaleType.IndexOf(cboDeviceType.Items, PublicVariables.ScaleTypes.EuroScale))
+					cboDeviceType.Items.RemoveAt(ScaleType.IndexOf(cboDeviceType.Items, PublicVariables.ScaleTypes.CT12))
+				End If
 				If PublicVariables.EpCom.EoEuroscale And Not PublicVariables.EpCom.EoPelravio Then
-					cboDeviceType.Items.RemoveAt(1)
+					cboDeviceType.Items.RemoveAt(ScaleType.IndexOf(cboDeviceType.Items, PublicVariables.ScaleTypes.Pelravio))
 					If PublicVariables.EpCom.EoTickets Then
 						If Not PublicVariables.EpCom.EoTicketsPda Then
 							rbTextFileType_V1.Checked = True
@@ -294,13 +297,13 @@ Partial Public Class frmMain
 			' Any other type falls back to the first entry.
 			Select Case PublicVariables.EpCom.SelectedScale.Type
 				Case cScale.ScaleType.EuroScale
-					cboDeviceType.SelectedIndex = 0
+					cboDeviceType.SelectedIndex = ScaleType.IndexOf(cboDeviceType.Items, PublicVariables.ScaleTypes.EuroScale)
 				Case cScale.ScaleType.Pelravio
-					cboDeviceType.SelectedIndex = 1
+					cboDeviceType.SelectedIndex = ScaleType.IndexOf(cboDeviceType.Items, PublicVariables.ScaleTypes.Pelravio)
 				Case cScale.ScaleType.DallazaArgeo
-					cboDeviceType.SelectedIndex = 2
+					cboDeviceType.SelectedIndex = ScaleType.IndexOf(cboDeviceType.Items, PublicVariables.ScaleTypes.DallazaArgeo)
 				Case cScale.ScaleType.CT12
-					cboDeviceType.SelectedIndex = 3
+					cboDeviceType.SelectedIndex = ScaleType.IndexOf(cboDeviceType.Items, PublicVariables.ScaleTypes.CT12)
 				Case Else
 					cboDeviceType.SelectedIndex = 0
 			End Select

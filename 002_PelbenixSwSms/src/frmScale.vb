@@ -176,24 +176,23 @@ Public Class frmScale
                 cboDeviceType.Items.Add(oScaleType)
             End If
         Next
-        ' Both options on keeps both types. With only one on, the other's entry is dropped.
+        ' Both options on keeps both types. With only one on, the other's entry is dropped; CT12
+        ' goes with EuroScale, whose option also gates it in GetShopStructure. Items are removed by
+        ' their Value, as a removal shifts every later item down by one.
         If EpCom.EoEuroscale = True And EpCom.EoPelravio = True Then
 
         Else
             If EpCom.EoPelravio = True And EpCom.EoEuroscale = False Then
-                ' Items are removed by position, so these indexes depend on the order in which the
-                ' loop above added them. A removal shifts every later item down by one.
-                cboDeviceType.Items.RemoveAt(0)
+                cboDeviceType.Items.RemoveAt(ScaleType.IndexOf(cboDeviceType.Items, ScaleTypes.EuroScale))
+                cboDeviceType.Items.RemoveAt(ScaleType.IndexOf(cboDeviceType.Items, ScaleTypes.CT12))
             Else
                 If EpCom.EoEuroscale = True And EpCom.EoPelravio = False Then
-                    cboDeviceType.Items.RemoveAt(1)
+                    cboDeviceType.Items.RemoveAt(ScaleType.IndexOf(cboDeviceType.Items, ScaleTypes.Pelravio))
                 End If
             End If
         End If
-        ' Dallaza Argeo is removed by position as well, so its index is counted after any earlier
-        ' removal.
         If EpCom.EoDallazaArgeo = False Then
-            cboDeviceType.Items.RemoveAt(2)
+            cboDeviceType.Items.RemoveAt(ScaleType.IndexOf(cboDeviceType.Items, ScaleTypes.DallazaArgeo))
         End If
 
         ' Only "ADD" fills in defaults. "UPDATE" and any other value keep what mScale already
@@ -223,8 +222,8 @@ Public Class frmScale
         txtScaleNumber.Text = mScale.Number.ToString
         txtScaleIpAdress.Text = mScale.IpAdress
 
-        ' Only when exactly one of the two options is on does this force mScale.Type, overriding
-        ' the stored type.
+        ' Only when exactly one of the two options is on does this force mScale.Type, and only
+        ' over a type the list does not offer (a new scale's Pelravio with EuroScale alone).
         If (EpCom.EoEuroscale = True And EpCom.EoPelravio = True) Then
             If EpCom.EoTickets Then
                 If EpCom.EoTicketsPda Then
@@ -234,10 +233,10 @@ Public Class frmScale
             End If
         Else
             If (EpCom.EoPelravio = True And EpCom.EoEuroscale = False) Then
-                mScale.Type = cScale.ScaleType.Pelravio
+                If ScaleType.IndexOf(cboDeviceType.Items, CInt(mScale.Type)) = -1 Then mScale.Type = cScale.ScaleType.Pelravio
             Else
                 If (EpCom.EoEuroscale = True And EpCom.EoPelravio = False) Then
-                    mScale.Type = cScale.ScaleType.EuroScale
+                    If ScaleType.IndexOf(cboDeviceType.Items, CInt(mScale.Type)) = -1 Then mScale.Type = cScale.ScaleType.EuroScale
                     If EpCom.EoTickets Then
                         If EpCom.EoTicketsPda Then
                         Else
@@ -253,7 +252,7 @@ Public Class frmScale
                 ' Setting SelectedIndex raises cboDeviceType_SelectedIndexChanged. That handler
                 ' resets field visibility and assigns mScale.Type from the chosen item. The lines
                 ' after it then overwrite the port and IP text.
-                cboDeviceType.SelectedIndex = 0
+                cboDeviceType.SelectedIndex = ScaleType.IndexOf(cboDeviceType.Items, ScaleTypes.EuroScale)
 
                 txtScaleIpAdress.Text = mScale.IpAdress
 
@@ -261,7 +260,7 @@ Public Class frmScale
                 gbTicketSettings.Visible = True
 
             Case cScale.ScaleType.Pelravio
-                cboDeviceType.SelectedIndex = 1
+                cboDeviceType.SelectedIndex = ScaleType.IndexOf(cboDeviceType.Items, ScaleTypes.Pelravio)
 
                 ' The serial settings are shown as "<port> baud, parity initial, data bits, stop
                 ' bits". For example, 9600 baud, Parity.None, 8 data bits and StopBits.One give
@@ -280,9 +279,8 @@ Public Class frmScale
                 End Select
 
 
-            ' Index 2 is taken to hold the Dallaza Argeo entry.
             Case cScale.ScaleType.DallazaArgeo
-                cboDeviceType.SelectedIndex = 2
+                cboDeviceType.SelectedIndex = ScaleType.IndexOf(cboDeviceType.Items, ScaleTypes.DallazaArgeo)
                 txtScalePort.Text = mScale.RS232PortName & " "
                 txtScalePort.Text = txtScalePort.Text & mScale.RS232BaudRate.ToString & ", "
                 txtScalePort.Text = txtScalePort.Text & mScale.RS232Parity.ToString.Substring(0, 1) & ", "
@@ -296,10 +294,8 @@ Public Class frmScale
                         txtScalePort.Text = txtScalePort.Text & "2"
                 End Select
 
-            ' No list item is selected here, so the selection handler does not run for CT12 during
-            ' Load.
             Case cScale.ScaleType.CT12
-                Exit Select
+                cboDeviceType.SelectedIndex = ScaleType.IndexOf(cboDeviceType.Items, ScaleTypes.CT12)
 
             Case Else
                 cboDeviceType.SelectedIndex = 0
@@ -402,10 +398,9 @@ Public Class frmScale
         End Select
 
         Dim MyNullText As Boolean = False
-        ' Full validation runs only for whatever item is first in the list after the removals in
-        ' Load. It covers tickets, interval, file settings and local decimal places. Every other
-        ' item checks only name, number, section and port.
-        If cboDeviceType.SelectedIndex = 0 Then
+        ' Full validation runs only for EuroScale. It covers tickets, interval, file settings and
+        ' local decimal places. Every other type checks only name, number, section and port.
+        If CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.EuroScale Then
             If (txtScaleName.Text = "" Or txtScaleNumber.Text = "" Or txtScalePort.Text = "") _
             Or (txtScaleSection.Text = "" Or txtScaleIpAdress.Text = "") Then
                 MyNullText = True
@@ -452,7 +447,8 @@ Public Class frmScale
                 End If
             End If
         Else
-            If (txtScaleName.Text = "" Or txtScaleNumber.Text = "" Or txtScaleSection.Text = "" Or txtScalePort.Text = "") Then
+            ' CT12 hides the port box, so no port is asked of it.
+            If (txtScaleName.Text = "" Or txtScaleNumber.Text = "" Or txtScaleSection.Text = "" Or (txtScalePort.Text = "" And mScale.Type <> cScale.ScaleType.CT12)) Then
                 MyNullText = True
             End If
         End If
@@ -475,7 +471,7 @@ Public Class frmScale
                     mScale.Port = txtScalePort.Text
                 End If
 
-                If (cboDeviceType.SelectedIndex = 0) Then
+                If (CInt(cboDeviceType.SelectedItem.Value) = ScaleTypes.EuroScale) Then
                     mScale.AutoTicketReading = chkAutomaticTicketReading.Checked
                     mScale.UseIntervalForTickets = chkInterval.Checked
                     ' The interval box takes at most two digits, so the stored value is 0 to 99.
