@@ -33,10 +33,6 @@ Public Class ScaleTypeOptionsTests
         Return CType(Types.SelectedItem, ScaleType).Value
     End Function
 
-    Private Shared Function Child(ByVal Parent As TreeNode, ByVal Kind As String, ByVal Text As String) As TreeNode
-        Return ShopSectionScaleTests.FindNode(Parent, Function(n) n.Name.StartsWith(Kind & "<") AndAlso n.Text.Trim().EndsWith(Text))
-    End Function
-
     ''' <summary>
     ''' Adds a scale through the toolbar and frmScale; Type picks the list item of that Value, or,
     ''' when 0, the dialog's own choice is kept. A refusal's message is closed, and so is the dialog.
@@ -65,29 +61,22 @@ Public Class ScaleTypeOptionsTests
         Return Types
     End Function
 
+    ''' <summary>
+    ''' The scale's settings panel offers Types, shows the scale as Type, and its OK stores Type.
+    ''' </summary>
+    Private Shared Sub AppliedInPanel(ByVal Section As TreeNode, ByVal Name As String, ByVal Types() As Integer, ByVal Type As Integer)
+        ShopSectionScaleTests.ShowNode(ShopSectionScaleTests.Node(Section, "SCA", Name))
+        Assert.Equal(Types, Offered(Main.cboDeviceType))
+        Assert.Equal(Type, Shown(Main.cboDeviceType))
+        Main.btnOk.PerformClick()
+        Assert.Equal(CLng(Type), StoredType(Name))
+    End Sub
+
     <Fact>
     Public Sub APartialSetOfOptionsOffersItsTypesAndKeepsEachScalesOwn()
         Dim Saved() As Boolean = {EpCom.EoEuroscale, EpCom.EoPelravio, EpCom.EoDallazaArgeo}
         Try
-            ShopSectionScaleTests.ShowNode(EpCom.Shops.Node)
-            Using answers As New DialogAnswers(Sub(f As Form)
-                                                   CType(f, frmShop).txtShopName.Text = "F1 types shop"
-                                                   CType(f, frmShop).btnOk.PerformClick()
-                                               End Sub)
-                Main.tsBtnAddShop.PerformClick()
-            End Using
-            ShopSectionScaleTests.ShowNode(Child(EpCom.Shops.Node, "SHO", "F1 types shop"))
-            Using answers As New DialogAnswers(Sub(f As Form)
-                                                   Dim s As frmSection = CType(f, frmSection)
-                                                   s.txtSectionName.Text = "F1 types"
-                                                   s.txtSectionNumber.Text = "1"
-                                                   s.txtSectionIpAdress.Text = "127.000.000.001"
-                                                   s.txtSectionPort.Text = "6000"
-                                                   s.btnOk.PerformClick()
-                                               End Sub)
-                Main.tsBtnAddSection.PerformClick()
-            End Using
-            Dim Section As TreeNode = Child(EpCom.Shops.Node, "SEC", "F1 types")
+            Dim Section As TreeNode = ShopSectionScaleTests.AddSection(ShopSectionScaleTests.AddShop("F1 types shop"), "F1 types", "1")
             Dim AtLoad As Integer
 
             ' EuroScale alone offers EuroScale and CT12 (which goes with it). A CT12 scale, whose
@@ -96,9 +85,7 @@ Public Class ScaleTypeOptionsTests
             Assert.Equal({1, 4}, AddScale(Section, ScaleTypes.CT12, "F1 ct12", AtLoad))
             Assert.Equal(4L, StoredType("F1 ct12"))
             ShopSectionScaleTests.ShowNode(Section)
-            For Each Row As ListViewItem In Main.lvContent.Items
-                Row.Selected = Row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(s) s.Text.Trim() = "F1 ct12")
-            Next
+            ShopSectionScaleTests.SelectRow("F1 ct12")
             Using answers As New DialogAnswers(Sub(f As Form)
                                                    AtLoad = Shown(CType(f, frmScale).cboDeviceType)
                                                    CType(f, frmScale).btnOk.PerformClick()
@@ -107,11 +94,7 @@ Public Class ScaleTypeOptionsTests
             End Using
             Assert.Equal(4, AtLoad)
             Assert.Equal(4L, StoredType("F1 ct12"))
-            ShopSectionScaleTests.ShowNode(Child(Section, "SCA", "F1 ct12"))
-            Assert.Equal({1, 4}, Offered(Main.cboDeviceType))
-            Assert.Equal(4, Shown(Main.cboDeviceType))
-            Main.btnOk.PerformClick()
-            Assert.Equal(4L, StoredType("F1 ct12"))
+            AppliedInPanel(Section, "F1 ct12", {1, 4}, 4)
 
             ' Pelravio and Dallaza Argeo offer just those two; a new scale starts as Pelravio, and
             ' its panel shows and applies Pelravio.
@@ -119,11 +102,7 @@ Public Class ScaleTypeOptionsTests
             Assert.Equal({2, 3}, AddScale(Section, 0, "F1 pelravio", AtLoad))
             Assert.Equal(2, AtLoad)
             Assert.Equal(2L, StoredType("F1 pelravio"))
-            ShopSectionScaleTests.ShowNode(Child(Section, "SCA", "F1 pelravio"))
-            Assert.Equal({2, 3}, Offered(Main.cboDeviceType))
-            Assert.Equal(2, Shown(Main.cboDeviceType))
-            Main.btnOk.PerformClick()
-            Assert.Equal(2L, StoredType("F1 pelravio"))
+            AppliedInPanel(Section, "F1 pelravio", {2, 3}, 2)
         Finally
             EpCom.EoEuroscale = Saved(0) : EpCom.EoPelravio = Saved(1) : EpCom.EoDallazaArgeo = Saved(2)
         End Try

@@ -53,12 +53,12 @@ Public Class ShopSectionScaleTests
         Return Nothing
     End Function
 
-    Private Shared Function Node(ByVal Parent As TreeNode, ByVal Kind As String, ByVal Text As String) As TreeNode
+    Friend Shared Function Node(ByVal Parent As TreeNode, ByVal Kind As String, ByVal Text As String) As TreeNode
         Return FindNode(Parent, Function(n) n.Name.StartsWith(Kind & "<") AndAlso n.Text.Trim().EndsWith(Text))
     End Function
 
     ''' <summary>Selects the list row whose columns hold Text, as a click on it does.</summary>
-    Private Shared Function SelectRow(ByVal Text As String) As ListViewItem
+    Friend Shared Function SelectRow(ByVal Text As String) As ListViewItem
         For Each Row As ListViewItem In Main.lvContent.Items
             If Row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(s) s.Text.Trim() = Text) Then
                 Main.lvContent.SelectedItems.Clear()
@@ -103,7 +103,7 @@ Public Class ShopSectionScaleTests
         CType(f, frmShop).btnOk.PerformClick()
     End Sub
 
-    Private Shared Function AddShop(ByVal Name As String) As TreeNode
+    Friend Shared Function AddShop(ByVal Name As String) As TreeNode
         ShowNode(EpCom.Shops.Node)
         Using answers As New DialogAnswers(Sub(f As Form) FillShop(f, Name))
             Main.tsBtnAddShop.PerformClick()
@@ -120,7 +120,7 @@ Public Class ShopSectionScaleTests
         s.btnOk.PerformClick()
     End Sub
 
-    Private Shared Function AddSection(ByVal Shop As TreeNode, ByVal Name As String, ByVal Number As String) As TreeNode
+    Friend Shared Function AddSection(ByVal Shop As TreeNode, ByVal Name As String, ByVal Number As String) As TreeNode
         ShowNode(Shop)
         Using answers As New DialogAnswers(Sub(f As Form) FillSection(f, Name, Number))
             Main.tsBtnAddSection.PerformClick()
