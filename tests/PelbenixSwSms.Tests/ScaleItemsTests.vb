@@ -2,6 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports Xunit
 Imports Pelbenix.Sw.Sms
+Imports Pelbenix.Sw.Sms.Tests.ShopSectionScaleTests
 
 ''' <summary>
 ''' The records each scale keeps (VAT rates, barcodes, headings and legends with their fonts, free
@@ -19,15 +20,6 @@ Public Class ScaleItemsTests
 #Region "Navigator"
 
     ''' <summary>
-    ''' The program's main window, the instance its own code reaches as frmMain.
-    ''' </summary>
-    Private Shared ReadOnly Property Main As frmMain
-        Get
-            Return Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain
-        End Get
-    End Property
-
-    ''' <summary>
     ''' A shop, a section and a EuroScale, a Pelravio and a Dallaza scale in it, added once through
     ''' the toolbar's Add buttons and their dialogs.
     ''' </summary>
@@ -35,29 +27,9 @@ Public Class ScaleItemsTests
         EpCom.EoEuroscale = True
         EpCom.EoPelravio = True
         EpCom.EoDallazaArgeo = True
-        If Not Main.Visible Then Main.Show()
         If mEuroScale IsNot Nothing Then Return
 
-        ShowNode(EpCom.Shops.Node)
-        Using answers As New DialogAnswers(Sub(f As Form)
-                                               CType(f, frmShop).txtShopName.Text = "J11 shop"
-                                               CType(f, frmShop).btnOk.PerformClick()
-                                           End Sub)
-            Main.tsBtnAddShop.PerformClick()
-        End Using
-        Dim shop As TreeNode = FindNode(EpCom.Shops.Node, Function(n) n.Name.StartsWith("SHO<") AndAlso n.Text.Trim() = "J11 shop")
-        ShowNode(shop)
-        Using answers As New DialogAnswers(Sub(f As Form)
-                                               Dim s As frmSection = CType(f, frmSection)
-                                               s.txtSectionName.Text = "J11 section"
-                                               s.txtSectionNumber.Text = "11"
-                                               s.txtSectionIpAdress.Text = "127.000.000.001"
-                                               s.txtSectionPort.Text = "6000"
-                                               s.btnOk.PerformClick()
-                                           End Sub)
-            Main.tsBtnAddSection.PerformClick()
-        End Using
-        Dim section As TreeNode = FindNode(shop, Function(n) n.Name.StartsWith("SEC<"))
+        Dim section As TreeNode = AddSection(AddShop("J11 shop"), "J11 section", "11")
         mEuroScale = AddScale(section, ScaleTypes.EuroScale, "J11 euro", 1)
         mPelravio = AddScale(section, ScaleTypes.Pelravio, "J11 pelravio", 2)
         mDallaza = AddScale(section, ScaleTypes.DallazaArgeo, "J11 dallaza", 3)
@@ -78,14 +50,7 @@ Public Class ScaleItemsTests
                                            End Sub)
             Main.tsBtnAddScale.PerformClick()
         End Using
-        Return FindNode(Section, Function(n) n.Name.StartsWith("SCA<") AndAlso n.Text.EndsWith(Name))
-    End Function
-
-    Private Shared Function FindNode(ByVal Parent As TreeNode, ByVal Match As Func(Of TreeNode, Boolean)) As TreeNode
-        For Each Child As TreeNode In Parent.Nodes
-            If Match(Child) Then Return Child
-        Next
-        Return Nothing
+        Return Node(Section, "SCA", Name)
     End Function
 
     ''' <summary>
@@ -97,11 +62,6 @@ Public Class ScaleItemsTests
         Return Main.lvContent
     End Function
 
-    Private Shared Sub ShowNode(ByVal Node As TreeNode)
-        Main.tvNavigator.SelectedNode = Nothing
-        Main.tvNavigator.SelectedNode = Node
-    End Sub
-
     ''' <summary>
     ''' Edit from the list's context menu on row Row, answering the dialog that opens.
     ''' </summary>
@@ -110,14 +70,6 @@ Public Class ScaleItemsTests
         Using dialogs As New DialogAnswers(Answers)
             Main.tsmiListViewEdit.PerformClick()
         End Using
-    End Sub
-
-    ''' <summary>
-    ''' Presses a dialog's buttons after the answer that filled it has returned, so that the dialogs
-    ''' those buttons open are answered in turn.
-    ''' </summary>
-    Private Shared Sub Later(ByVal Dialog As Form, ByVal Presses As Action)
-        Dialog.BeginInvoke(Presses)
     End Sub
 
     Private Shared Function Cell(ByVal LV As ListView, ByVal Row As Integer, ByVal Column As Integer) As String

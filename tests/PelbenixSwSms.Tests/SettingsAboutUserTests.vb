@@ -1,6 +1,7 @@
 Imports System.Reflection
 Imports Xunit
 Imports Pelbenix.Sw.Sms
+Imports Pelbenix.Sw.Sms.Tests.ShopSectionScaleTests
 
 ''' <summary>
 ''' The program's own settings (frmSettings, saved to Config\settings.xml and read back), the About
@@ -8,10 +9,6 @@ Imports Pelbenix.Sw.Sms
 ''' </summary>
 <Collection("Program")>
 Public Class SettingsAboutUserTests
-
-    Private Shared Sub Later(ByVal f As Form, ByVal Action As Action)
-        f.BeginInvoke(Action)
-    End Sub
 
     <Fact>
     Public Sub SettingsAreSavedToTheFileAndReadBack()

@@ -10,29 +10,12 @@ Imports Pelbenix.Sw.Sms
 <Collection("Program")>
 Public Class ShopSectionScaleTests
 
-    Private Shared mTrialAnswered As Boolean = False
-
 #Region "Navigator"
 
     ''' <summary>The program's main window, the instance its own code reaches as frmMain.</summary>
     Friend Shared ReadOnly Property Main As frmMain
         Get
             If Not Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain.Visible Then Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain.Show()
-            If Not mTrialAnswered Then
-                ' The licence check runs on the fifth tick of EpCom's ActivationTimer while a message
-                ' loop runs, and shows its trial message; it is answered here, before a job's own
-                ' dialogs open.
-                mTrialAnswered = True
-                Dim Timer As Timer = CType(GetType(cApplication).GetField("_ActivationTimer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(EpCom), Timer)
-                Using trial As New DialogAnswers(DialogResult.OK)
-                    Dim Until As Date = Now.AddSeconds(30)
-                    While Timer.Enabled AndAlso Now < Until
-                        System.Windows.Forms.Application.DoEvents()
-                        Threading.Thread.Sleep(20)
-                    End While
-                    System.Windows.Forms.Application.DoEvents()
-                End Using
-            End If
             Return Pelbenix.Sw.Sms.My.MyProject.Forms.frmMain
         End Get
     End Property
@@ -74,7 +57,7 @@ Public Class ShopSectionScaleTests
     ''' Runs Action from the dialog's own message loop, after the answer that opened it: a message
     ''' box it opens then gets the next answer.
     ''' </summary>
-    Private Shared Sub Later(ByVal f As Form, ByVal Action As Action)
+    Friend Shared Sub Later(ByVal f As Form, ByVal Action As Action)
         f.BeginInvoke(Action)
     End Sub
 
