@@ -340,7 +340,7 @@ Public Class cSection
         End Select
         ' Children are added in the order of these blocks, which fixes their order in the tree.
         ' EuroScale gets PLU, VAT, BAR, HEL, FTX, OFF, CLI, TRA, LAB. Pelravio gets PLU, KEY, TAR,
-        ' VAT, BAR, HEL, PKD, CLI, LAB. Dallaza Argeo and CT12 get only PLU and LAB.
+        ' VAT, BAR, HEL, PKD, LAB. Dallaza Argeo gets PLU, TAR, CLI, LAB. CT12 gets only PLU and LAB.
         Select Case Scale.Type
             Case cScale.ScaleType.EuroScale
 
@@ -355,7 +355,7 @@ Public Class cSection
         End Select
         Select Case Scale.Type
             Case cScale.ScaleType.EuroScale
-            Case cScale.ScaleType.Pelravio, cScale.ScaleType.Pelravio
+            Case cScale.ScaleType.Pelravio, cScale.ScaleType.DallazaArgeo
                 Node = New TreeNode
                 Node.Name = "SCA<" & Scale.Id.ToString & ">SEC<" & Id.ToString & ">SHO<" & mShopID.ToString & ">DTA<TAR>"
                 Node.Text = PublicVariables.EpCom.MUI.UiText(1196)
@@ -450,7 +450,7 @@ Public Class cSection
             Case cScale.ScaleType.CT12
         End Select
         Select Case Scale.Type
-            Case cScale.ScaleType.EuroScale, cScale.ScaleType.Pelravio
+            Case cScale.ScaleType.EuroScale, cScale.ScaleType.DallazaArgeo
                 Node = New TreeNode
                 Node.Name = "SCA<" & Scale.Id.ToString & ">SEC<" & Id.ToString & ">SHO<" & mShopID.ToString & ">DTA<CLI>"
                 Node.Text = PublicVariables.EpCom.MUI.UiText(1431)

@@ -1,5 +1,6 @@
 Imports Xunit
 Imports Pelbenix.Sw.Sms
+Imports Pelbenix.Sw.Sms.Tests.ShopSectionScaleTests
 
 ''' <summary>
 ''' Dallaza Argeo indicators over a serial line: the program's jobs, through DallazaScale, against
@@ -79,6 +80,14 @@ Public Class DallazaTests
             Assert.True(Scale.Error_MaxIngredientsReached)
             Assert.Equal(Color.Red, Main.tsLblScaleNameAgenda.ForeColor)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ADallazaScaleHasTaresAndCustomersAndAPelravioScaleNoCustomers()
+        Dim Section As TreeNode = AddSection(AddShop("J18 shop"), "J18 section", "1")
+        Dim DataCodes = Function(Scale As TreeNode) Scale.Nodes.Cast(Of TreeNode).Select(Function(n) n.Name.Substring(n.Name.IndexOf("DTA<") + 4, 3)).ToArray()
+        Assert.Equal({"PLU", "TAR", "CLI", "LAB"}, DataCodes(AddScale(Section, ScaleTypes.DallazaArgeo, "J18 dallaza")))
+        Assert.Equal({"PLU", "KEY", "TAR", "VAT", "BAR", "HEL", "PKD", "LAB"}, DataCodes(AddScale(Section, ScaleTypes.Pelravio, "J18 pelravio")))
     End Sub
 
     <Fact>

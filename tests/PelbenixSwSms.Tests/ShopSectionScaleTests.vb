@@ -123,7 +123,7 @@ Public Class ShopSectionScaleTests
         s.btnOk.PerformClick()
     End Sub
 
-    Private Shared Function AddScale(ByVal Section As TreeNode, ByVal Type As ScaleTypes, ByVal Name As String) As TreeNode
+    Friend Shared Function AddScale(ByVal Section As TreeNode, ByVal Type As ScaleTypes, ByVal Name As String) As TreeNode
         EpCom.EoEuroscale = True
         EpCom.EoPelravio = True
         ShowNode(Section)
