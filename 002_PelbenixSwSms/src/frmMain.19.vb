@@ -2,6 +2,9 @@ Partial Public Class frmMain
 	Inherits System.Windows.Forms.Form
 
 #Region "Navigator"
+	''' <summary>The navigator node that lvContent and the panels show.</summary>
+	Private ListedNode As TreeNode
+
 	''' <summary>
 	''' Shows what a navigator node holds. The node's name carries its own id and its parents' ids:
 	''' "SHP" is the root, then "SHO&lt;shop&gt;", "SEC&lt;section&gt;SHO&lt;shop&gt;",
@@ -15,6 +18,12 @@ Partial Public Class frmMain
 	Private Function HandleNavigatorSelection(ByVal node As TreeNode) As Long
 		Try
 			If node Is Nothing Then Return 0
+			' A right-click on the node whose rows are listed leaves the rows and their selection to
+			' the node's context menu. The click's button is read once: later calls are no clicks.
+			Dim RightClick As Boolean = (MoseButtonClickedTvNavigator = MouseButtons.Right)
+			MoseButtonClickedTvNavigator = MouseButtons.Left
+			If RightClick And node Is ListedNode Then Return 0
+			ListedNode = node
 			Me.Cursor = Cursors.WaitCursor
 
 			Dim NodeKind As String = node.Name.Substring(0, 3)

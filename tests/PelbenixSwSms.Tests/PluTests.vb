@@ -47,6 +47,31 @@ Public Class PluTests
     End Sub
 
     <Fact>
+    Public Sub ARightClickOnThePluNodeKeepsItsSelectedRowsForItsMenusDelete()
+        Dim Scale As cScale = NewScale(cScale.ScaleType.EuroScale)
+        NewPlu(Scale, "Mrkva", 1, 101, 10)
+        NewPlu(Scale, "Cibula", 2, 102, 10)
+        NewPlu(Scale, "Cesnak", 3, 103, 10)
+        Dim Node As New TreeNode With {.Name = "SCA<" & Scale.Id & ">SEC<" & Scale.Section.Id & ">SHO<" & Scale.ShopID & ">DTA<PLU>"}
+        ' A click on the node, and the selection that follows it (which the click's flag lets pass).
+        Dim Click = Sub(Button As MouseButtons)
+                        GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main.tvNavigator, {New TreeNodeMouseClickEventArgs(Node, Button, 1, 0, 0)})
+                        GetType(TreeView).GetMethod("OnAfterSelect", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main.tvNavigator, {New TreeViewEventArgs(Node)})
+                    End Sub
+        Main.lvContent.Handle.ToString()
+        Click(MouseButtons.Left)
+        Main.lvContent.Items(0).Selected = True
+        Main.lvContent.Items(2).Selected = True
+
+        Click(MouseButtons.Right)
+        Using answers As New DialogAnswers(DialogResult.OK)
+            Main.cmsiScalePluSelected.PerformClick()
+            Assert.Contains("(2)", answers.Texts.Single())
+        End Using
+        Assert.Equal({"Cibula"}, ScaleArticles(Scale).Cast(Of DataRow).Select(Function(r) CStr(r("Name"))))
+    End Sub
+
+    <Fact>
     Public Sub APluAddedUnderAFamilyGoesToTheFamilyPickedInTheEditor()
         Dim Scale As cScale = NewScale(cScale.ScaleType.EuroScale)
         Dim Meat As cFamily = NewFamily(Scale, "1")
