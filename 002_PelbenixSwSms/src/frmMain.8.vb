@@ -310,8 +310,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cmsiScaleItemSend_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsiScaleItemSend.Click
-        ' Only barcodes, VAT, headings and legends, offers and tares can be sent from here. Any
-        ' other selected type falls through and sends nothing.
+        ' Only barcodes, VAT, headings and legends, free texts, offers and tares can be sent from
+        ' here. Any other selected type falls through and sends nothing.
         Select Case EpCom.SelectedType
             Case "BAR"
                 EpCom.SendScalesBarcodesToScale(False, EpCom.SelectedScale)
@@ -319,6 +319,8 @@ Partial Public Class frmMain
                 EpCom.SendScalesVATsToScale(False, EpCom.SelectedScale)
             Case "HEL"
                 EpCom.SendScalesHeadingsLegendsToScale(False, EpCom.SelectedScale)
+            Case "FTX"
+                EpCom.SendScalesFreeTextsToScale(False, EpCom.SelectedScale)
             Case "OFF"
                 EpCom.SendScalesOffersToScale(False, EpCom.SelectedScale)
             Case "TAR"

@@ -344,6 +344,12 @@ Public Class EuroScaleTests
         Assert.Equal(1, Held(Scale).FreeText.Mode)
         Assert.Equal("FRESH", Held(Scale).FreeText.Heading1)
         Assert.Equal("DAILY", Held(Scale).FreeText.Legend1)
+
+        ' The Free texts node's own Send sends them as well.
+        DataStore.GetFreeTexts(s.FreeTexts) : s.FreeTexts(1) = "FRESHER" : DataStore.UpdateFreeTexts(s.FreeTexts)
+        ShopSectionScaleTests.ShowNode(Scale.Node.Nodes.Cast(Of TreeNode).Single(Function(n) n.Name.EndsWith("DTA<FTX>")))
+        Main.cmsiScaleItemSend.PerformClick()
+        Assert.Equal("FRESHER", Held(Scale).FreeText.Heading1)
     End Sub
 #End Region
 
