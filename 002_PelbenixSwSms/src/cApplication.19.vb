@@ -120,8 +120,8 @@ exit1:
     End Sub
 
     ''' <summary>
-    ''' Batch and order numbers are always copied from the global settings here, whatever the
-    ''' scale's UseGlobal flags say.
+    ''' Batch and order numbers are copied from the global settings only where the settings use
+    ''' the global ones, as in the automatic reading.
     ''' </summary>
     Private Sub ManualTicketReaderTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManualTicketReaderTimer.Tick
 
@@ -142,8 +142,8 @@ exit1:
                 Else
                     Debug.Print("Manual TicketsReading B")
                     mShops(mSelectedScale.ShopID).Sections(mSelectedScale.Section.Id).Scales(mSelectedScale.Id).ManualTicketReading = True
-                    mShops(mSelectedScale.ShopID).Sections(mSelectedScale.Section.Id).Scales(mSelectedScale.Id).LastBatchNumber = mSettings.LastGlobalBatchNumber
-                    mShops(mSelectedScale.ShopID).Sections(mSelectedScale.Section.Id).Scales(mSelectedScale.Id).LastOrderNumber = mSettings.LastGlobalOrderNumber
+                    If mSettings.UseGlobalBatchNumber Then mShops(mSelectedScale.ShopID).Sections(mSelectedScale.Section.Id).Scales(mSelectedScale.Id).LastBatchNumber = mSettings.LastGlobalBatchNumber
+                    If mSettings.UseGlobalOrderNumber Then mShops(mSelectedScale.ShopID).Sections(mSelectedScale.Section.Id).Scales(mSelectedScale.Id).LastOrderNumber = mSettings.LastGlobalOrderNumber
                     mShops(mSelectedScale.ShopID).Sections(mSelectedScale.Section.Id).Scales(mSelectedScale.Id).StartReadingTickets()
 
                 End If

@@ -443,6 +443,28 @@ Public Class EuroScaleTests
     End Sub
 
     <Fact>
+    Public Sub ReadTicketsOnceWithTheScalesOwnNumbersStoresAndFilesTheTicketsUnderThem()
+        EpCom.EoTickets = True
+        Dim Scale As cScale = NewEuroScale()
+        Dim Folder As String = TicketScale(Scale, cScale.TextFileTypes.FileType_V1)
+        Dim Number As Integer = CInt(Scale.Port)
+        ApplyOrderAndBatch(True, "ORD" & Number, "B55")
+        Try
+            ApplyOrderAndBatch(False, "PS" & Number, "PB1")
+            PutTicket(Scale, "1.txt", TicketLines(2, Number))
+            Main.tsBtnManualReadTickets2.PerformClick()
+            Assert.True(WaitFor(Function() Main.tsBtnManualReadTickets2.Enabled))
+        Finally
+            EpCom.Settings.UseGlobalOrderNumber = True
+            EpCom.Settings.UseGlobalBatchNumber = True
+        End Try
+
+        Dim Tickets As DataTable = Query("SELECT OrderNumber, BatchNumber FROM Tickets WHERE TicketNumber = " & Number)
+        Assert.Equal({"PS" & Number, "PB1"}, {Tickets.Rows(0)("OrderNumber"), Tickets.Rows(0)("BatchNumber")})
+        Assert.True(File.Exists(Path.Combine(Folder, "PS" & Number & ".txt")))
+    End Sub
+
+    <Fact>
     Public Sub ReadTicketsWritesEachSaleTicketToItsPdaFileAndListsIt()
         EpCom.EoTickets = True
         EpCom.EoTicketsPda = True
