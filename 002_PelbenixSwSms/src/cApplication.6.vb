@@ -142,6 +142,7 @@ Partial Public Class cApplication
             mScale.ShopID = mSelectedShop.Id
             mScale.ShopName = mSelectedShop.Name
             mScale.Section = mSelectedSection
+            mScale.Section.IPPrefix = mSettings.IpPrefix
 
             ' Action is Add only during the Add call and is reset to None afterwards, whatever OK
             ' reports.
@@ -278,6 +279,7 @@ Partial Public Class cApplication
     Public Function AddSection() As Long
         Try
             mSection = New cSection
+            mSection.IPPrefix = mSettings.IpPrefix
 
             mSection.ShopId = mSelectedShop.Id
             mSection.ShopName = mSelectedShop.Name

@@ -204,7 +204,7 @@ Public Class frmScale
                 txtScaleSection.Text = ""
                 mScale.Number = 1
 
-                txtScaleIpAdress.Text = mScale.Section.IPPrefix
+                mScale.IpAdress = mScale.Section.IPPrefix
 
                 ' In the ADD case this text has no stop bits. The type switch below rebuilds it
                 ' for Pelravio, Dallaza Argeo and EuroScale; for CT12 it is left as is.

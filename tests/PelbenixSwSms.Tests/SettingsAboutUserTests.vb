@@ -69,6 +69,34 @@ Public Class SettingsAboutUserTests
     End Sub
 
     <Fact>
+    Public Sub ANewSectionAndANewScaleProposeTheIpPrefixOfTheSettings()
+        Dim IpPrefix As String = EpCom.Settings.IpPrefix
+        Dim Proposed As New List(Of String)
+        EpCom.Settings.IpPrefix = "010.001.002."
+        EpCom.EoEuroscale = True
+        Try
+            Dim Shop As TreeNode = AddShop("J21 shop")
+            ShowNode(Shop)
+            Using answers As New DialogAnswers(Sub(f As Form)
+                                                   Proposed.Add(CType(f, frmSection).txtSectionIpAdress.Text)
+                                                   CType(f, frmSection).btnCancel.PerformClick()
+                                               End Sub)
+                Main.tsBtnAddSection.PerformClick()
+            End Using
+            ShowNode(AddSection(Shop, "J21 section", "1"))
+            Using answers As New DialogAnswers(Sub(f As Form)
+                                                   Proposed.Add(CType(f, frmScale).txtScaleIpAdress.Text)
+                                                   CType(f, frmScale).btnCancel.PerformClick()
+                                               End Sub)
+                Main.tsBtnAddScale.PerformClick()
+            End Using
+        Finally
+            EpCom.Settings.IpPrefix = IpPrefix
+        End Try
+        Assert.Equal({"010.001.002.000", "010.001.002."}, Proposed)
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTheTrialAndModulesAndItsActivateLinkIsRefused()
         Dim Main As frmMain = ShopSectionScaleTests.Main
         EpCom.EoEuroscale = True
