@@ -19,7 +19,7 @@ Partial Public Class frmMain
 		Try
 			If node Is Nothing Then Return 0
 			' A right-click on the node whose rows are listed leaves the rows and their selection to
-			' the node's context menu. The click's button is read once: later calls are no clicks.
+			' the node's context menu. The click's button is read once, as the calls after it are not clicks.
 			Dim RightClick As Boolean = (MoseButtonClickedTvNavigator = MouseButtons.Right)
 			MoseButtonClickedTvNavigator = MouseButtons.Left
 			If RightClick And node Is ListedNode Then Return 0
