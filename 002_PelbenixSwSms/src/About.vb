@@ -108,12 +108,11 @@ Public Class About
     ''' </summary>
     Private Function ApplyMUITexts() As Long
         Try
+            ApplyMUITexts = 0
 			Label1.Text = EpCom.MUI.UiText(1290)
 		Catch ex As Exception
             iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            ApplyMUITexts = 0
         End Try
     End Function
 
