@@ -116,7 +116,7 @@ Public Class BatchPLUCodeForm
             If txtSampleCode.Text.Length > 0 Then
                 lSampleCode = txtSampleCode.Text
                 'Dlzka a cast zostavajuceho kodu **************************************************
-                If txtActualCodeStart.Text.Length > 0 And txtActualCodeLength.Text.Length > 0 Then
+                If txtActualCodeStart.Text.Length > 0 AndAlso txtActualCodeLength.Text.Length > 0 AndAlso CInt(txtActualCodeStart.Text) > 0 Then
                     lMiddlePart = ""
                     lCodeStartPart = ""
                     lCodeEndPart = ""
@@ -132,8 +132,7 @@ Public Class BatchPLUCodeForm
                     ' Start is 1-based. With sample 123456, start 2 and length 3 this gives start
                     ' part 1, middle 234 and end part 56. If start plus length runs past the
                     ' sample, the middle set above is kept and the start part stays empty. A start
-                    ' of 0 makes Substring throw; the catch logs it and the preview keeps its last
-                    ' text and OK state.
+                    ' of 0 is handled like an empty start: no preview and OK disabled.
                     If CInt(txtActualCodeLength.Text) + CInt(txtActualCodeStart.Text) - 1 <= lSampleCode.Length Then
                         'Zostavajuca cast kodu
                         lMiddlePart = lSampleCode.Substring(CInt(txtActualCodeStart.Text) - 1, CInt(txtActualCodeLength.Text))
