@@ -7,13 +7,15 @@ Public Class DebugForm
     End Sub
 
     Private Sub btnEraseItem_Click(sender As Object, e As EventArgs) Handles btnEraseItem.Click
-        ' Parsed before the Try, so non-numeric or out-of-range text throws here and is not caught
-        ' or logged by the handler below.
-        Dim Mode As Integer = CInt(txtEraseItemMode.Text)
-        Dim Number As Integer = CInt(txtEraseItemNumber.Text)
+        ' Parsed inside the Try, so non-numeric or out-of-range text is caught by the handler
+        ' below and shown in the results box.
+        Dim Mode As Integer
+        Dim Number As Integer
         Dim DllOk As New ElbeNix.Garrenia
         Dim ErrPs As Integer = -1
         Try
+            Mode = CInt(txtEraseItemMode.Text)
+            Number = CInt(txtEraseItemNumber.Text)
 
             ' Each click builds a fresh Garrenia instance, then resets it and configures it with the
             ' selected scale as "address:port" before any item command.
