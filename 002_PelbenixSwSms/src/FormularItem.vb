@@ -67,6 +67,7 @@ Public Class FormularItem
     Private m_CursorOffset As Point
     Private m_Moving As Boolean
     Private m_StayWithinParent As Boolean
+    Private m_ResizeParent As Control
     ' 2. used for resizing purposes
     Private IsResizingPositionLeft As Boolean
     Private IsResizingPositionRight As Boolean
@@ -305,6 +306,7 @@ Public Class FormularItem
     ''' and do not reach the mouse handler.
     ''' </summary>
     Function SelectItem() As Long
+        SelectItem = 0
         Try
             If mRemoveItem = True Then
                 ' A removed item asks whether to bring it back; answering No leaves it removed and
@@ -323,18 +325,15 @@ Public Class FormularItem
             End If
         Catch ex As Exception
             Return -1
-        Finally
-            SelectItem = 0
         End Try
     End Function
 
     Function ReleaseItem() As Long
+        ReleaseItem = 0
         Try
             mEventHandler.RaiseItemReleasedEvent(Me)
         Catch ex As Exception
             Return -1
-        Finally
-            ReleaseItem = 0
         End Try
     End Function
 
@@ -423,7 +422,7 @@ Public Class FormularItem
         Try
             ' The new delegate matches the one added in ParentChanged because both point to the
             ' same method on this instance.
-            RemoveHandler Me.Parent.Resize, New EventHandler(AddressOf Parent_Resize)
+            If Not Me.RecreatingHandle Then RemoveHandler Me.Parent.Resize, New EventHandler(AddressOf Parent_Resize)
         Catch null As NullReferenceException
             ' ignore null reference exceptions -- these are thrown if the control doesn't yet have a parent container
         End Try
@@ -442,6 +441,8 @@ Public Class FormularItem
     ' change the Parent.Resize event handler when the control's parent container changes
     Private Sub MovableLabel_ParentChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ParentChanged
         Try
+            If m_ResizeParent IsNot Nothing Then RemoveHandler m_ResizeParent.Resize, New EventHandler(AddressOf Parent_Resize)
+            m_ResizeParent = Me.Parent
             ' if the new (or old) parent throws a null reference exception, we ignore it (particularly, upon initialization when there is no container control)
             AddHandler Me.Parent.Resize, New EventHandler(AddressOf Parent_Resize)
         Catch null As NullReferenceException
