@@ -34,22 +34,20 @@ Public Class FormularItemsEventHandler
         ' subscriber is caught here so it does not propagate into the item's mouse handling.
         Try
             RaiseEvent ItemSelected(Item)
+            RaiseItemSelectedEvent = 0
         Catch ex As Exception
             Dim exception1 As Exception = ex
             exception1 = Nothing
             Return -1
-        Finally
-            RaiseItemSelectedEvent = 0
         End Try
     End Function
 
     Function RaiseItemReleasedEvent(Item As FormularItem) As Long
         Try
             RaiseEvent ItemReleased(Item)
+            RaiseItemReleasedEvent = 0
         Catch ex As Exception
             Return -1
-        Finally
-            RaiseItemReleasedEvent = 0
         End Try
     End Function
 
@@ -58,20 +56,18 @@ Public Class FormularItemsEventHandler
             ' Raised on every mouse-move step of a drag, after the item has been repositioned and
             ' clamped.
             RaiseEvent ItemMoving(Item)
+            RaiseItemMovingEvent = 0
         Catch ex As Exception
             Return -1
-        Finally
-            RaiseItemMovingEvent = 0
         End Try
     End Function
 
     Function RaiseItemMouseUpEvent(Item As FormularItem) As Long
         Try
             RaiseEvent ItemMouseUp(Item)
+            RaiseItemMouseUpEvent = 0
         Catch ex As Exception
             Return -1
-        Finally
-            RaiseItemMouseUpEvent = 0
         End Try
     End Function
 
