@@ -308,7 +308,7 @@ Public Class IndicatorTemplate
 					DatabasesAvailable.Add(tmpDbAF04.Copy)
 					tmpDbAF04 = New DatabaseTemplate("INPUT_TEXT", DallazaScale.DatabaseTypes.INPUT_TEXT_DB, 1, 15)
 					DatabasesAvailable.Add(tmpDbAF04.Copy)
-					tmpDbAF04 = New DatabaseTemplate("OPERATOR", DallazaScale.DatabaseTypes.OPERATOR_DB, 1, 100)
+					tmpDbAF04 = New DatabaseTemplate("OPERATOR", DallazaScale.DatabaseTypes.OPERATOR_DB, 2, 100)
 					DatabasesAvailable.Add(tmpDbAF04.Copy)
 				Case "EGT-AF05" 'Dosaggio
 					Dim tmpDbAF05 As DatabaseTemplate
