@@ -61,6 +61,7 @@ Public Class Ingredients
                     Return mFirstIndexFree
                 End If
             Next
+            Return -1
         End Get
     End Property
 
@@ -128,7 +129,9 @@ Public Class Ingredients
 
     Public Function Copy() As Ingredients
         Try
-            Return MyBase.MemberwiseClone
+            Dim c As Ingredients = CType(MyBase.MemberwiseClone, Ingredients)
+            c.mList = New List(Of Ingredient)(mList)
+            Return c
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("Ingredients.vb", "Copy", My.Computer.Name, My.User.Name, "0", "0", ex.Source, ex.Message, vbNullString)
