@@ -124,4 +124,10 @@ Public Class MainMessageForm
     Private Sub mMessage_Closing() Handles mMessage.Closing
         Close()
     End Sub
+
+    Private Sub MainMessageForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If mMessage IsNot Nothing Then
+            RemoveHandler mMessage.Closing, AddressOf mMessage_Closing
+        End If
+    End Sub
 End Class
