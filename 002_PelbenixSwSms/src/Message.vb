@@ -55,9 +55,9 @@ Public Class Message
             If ScreenIndex = -1 Then
                 f.StartPosition = FormStartPosition.CenterScreen
             Else
-                ' ScreenIndex counts from 1. A value above the screen count falls back to screen
-                ' 1; with two screens, 3 becomes 1.
-                If UBound(Screen.AllScreens) < ScreenIndex - 1 Then
+                ' ScreenIndex counts from 1. A value of 0 or above the screen count falls back to
+                ' screen 1; with two screens, 3 becomes 1.
+                If UBound(Screen.AllScreens) < ScreenIndex - 1 OrElse ScreenIndex = 0 Then
                     ScreenIndex = 1
                 End If
                 ' Other negative values keep the form's own start position and location.
