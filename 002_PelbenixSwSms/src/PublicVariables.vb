@@ -45,7 +45,7 @@ Module PublicVariables
                 End If
             Loop
 
-            Delay = 0
+            Return 0
         Catch ex As Exception
             iLog.SaveErrLog("basMain.vb", "Delay", My.Computer.Name, My.User.Name, "0", "0", ex.Source, ex.Message, vbNullString)
         Finally
