@@ -70,7 +70,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyShop", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            CopyShop = 0
+            If mOk Then CopyShop = 0
         End Try
     End Function
 
@@ -144,7 +144,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyOffers", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            CopyOffers = 0
+            If mOk Then CopyOffers = 0
         End Try
     End Function
 
@@ -211,7 +211,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyVATs", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            CopyVATs = 0
+            If mOk Then CopyVATs = 0
         End Try
     End Function
 
@@ -277,7 +277,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyHeadingsLegends", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            CopyHeadingsLegends = 0
+            If mOk Then CopyHeadingsLegends = 0
         End Try
     End Function
 
@@ -343,7 +343,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyBarcodes", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            CopyBarcodes = 0
+            If mOk Then CopyBarcodes = 0
         End Try
     End Function
 
@@ -384,7 +384,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyLabel", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            CopyLabel = 0
+            If mOk Then CopyLabel = 0
         End Try
     End Function
 
