@@ -199,12 +199,12 @@ Public Class TextBlockUIE
 
         ' Lines needed is the ceiling of characters over line length. Both operands are strings,
         ' and / converts them to Double, so Int floors the exact quotient. This expects mTextBlock
-        ' to be set and Printer_LineLength to be above zero.
-        Dim X As Integer = Int(rtxTextContent.Text.Length.ToString / mTextBlock.Printer_LineLength.ToString)
+        ' to be set; a Printer_LineLength of 0 counts no lines.
+        Dim X As Integer = If(mTextBlock.Printer_LineLength > 0, Int(rtxTextContent.Text.Length.ToString / mTextBlock.Printer_LineLength.ToString), 0)
         ' Y is nonzero only when the last line is partial. For example, 45 characters at 20 per
         ' line gives 45/20 = 2.25, X = 2 and Y = -0.25, so the label shows 3. For 40 characters, Y
         ' is 0 and the label shows 2.
-        Dim Y As Decimal = X - (rtxTextContent.Text.Length.ToString / mTextBlock.Printer_LineLength.ToString)
+        Dim Y As Decimal = If(mTextBlock.Printer_LineLength > 0, X - (rtxTextContent.Text.Length.ToString / mTextBlock.Printer_LineLength.ToString), 0)
         If Math.Abs(Y) > 0 Then
             lblPrinterLinesNeeded.Text = (X + 1).ToString & "/" & mTextBlock.Printer_LinesCount.ToString
             If X + 1 > mTextBlock.Printer_LinesCount Then
@@ -295,7 +295,8 @@ Public Class TextBlockUIE
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        Dim mArgs As TextBlocksEventArgs
+        Dim mArgs As New TextBlocksEventArgs
+        mArgs.TextBlockIndex = Index
         RaiseEvent AddNewItem(Me, mArgs)
     End Sub
 
@@ -326,7 +327,7 @@ Public Class TextBlockUIE
                 ' Pasted text bypasses KeyPress, so the value is checked again here. Empty or
                 ' non-numeric text stores 0.
                 If txtPrnLineLength.Text.Length > 0 Then
-                    If IsNumeric(txtPrnLineLength.Text) Then
+                    If IsNumeric(txtPrnLineLength.Text) AndAlso Math.Abs(CDbl(txtPrnLineLength.Text)) <= Integer.MaxValue Then
                         mTextBlock.Printer_LineLength = CInt(txtPrnLineLength.Text)
                     Else
                         mTextBlock.Printer_LineLength = 0
@@ -334,6 +335,7 @@ Public Class TextBlockUIE
                 Else
                     mTextBlock.Printer_LineLength = 0
                 End If
+                RefreshPrinterLines()
 
 
                 ' Printer settings raise ContentChanged in either UiMode.
@@ -358,7 +360,7 @@ Public Class TextBlockUIE
         If Not Initializing Then
             If Not IsNothing(mTextBlock) Then
                 If txtPrnLinesCount.Text.Length > 0 Then
-                    If IsNumeric(txtPrnLinesCount.Text) Then
+                    If IsNumeric(txtPrnLinesCount.Text) AndAlso Math.Abs(CDbl(txtPrnLinesCount.Text)) <= Integer.MaxValue Then
                         mTextBlock.Printer_LinesCount = CInt(txtPrnLinesCount.Text)
                     Else
                         mTextBlock.Printer_LinesCount = 0
@@ -366,6 +368,7 @@ Public Class TextBlockUIE
                 Else
                     mTextBlock.Printer_LinesCount = 0
                 End If
+                RefreshPrinterLines()
 
                 Dim mArgs As New TextBlocksEventArgs
                 mArgs.TextBlockIndex = Index

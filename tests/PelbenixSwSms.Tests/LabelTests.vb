@@ -239,6 +239,8 @@ Public Class LabelTests
         Main.txtFontSize.Text = "12"
         Main.txtLabelHeight.Text = "80"
         Main.chkRotate90Deg.Checked = True
+        ' A line length of 0 counts no lines, and the blocks are listed again after it.
+        Blocks(1).txtPrnLineLength.Text = "0"
 
         ' A third block, then the second goes again.
         Press(Main.btnAdd)
