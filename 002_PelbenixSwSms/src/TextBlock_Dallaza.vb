@@ -160,7 +160,7 @@ Public Class TextBlock_Dallaza
     ''' </summary>
     Public ReadOnly Property Printer_LinesNeeded As Integer
         Get
-            If Int(Me.TotalContentLength / Me.Printer_LineLength) - (Me.TotalContentLength / Me.Printer_LineLength) > 0 Then
+            If (Me.TotalContentLength / Me.Printer_LineLength) - Int(Me.TotalContentLength / Me.Printer_LineLength) > 0 Then
                 Return Int(Me.TotalContentLength / Me.Printer_LineLength) + 1
             Else
                 Return Int(Me.TotalContentLength / Me.Printer_LineLength)
