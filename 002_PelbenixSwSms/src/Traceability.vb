@@ -7,7 +7,7 @@ Public Class Traceability
 
     Private mKey As String = ""
     Private mName As String = ""
-    Private mCode As String = ""
+    Private mCode As String = "0"
     ''' <summary>
     ''' Declared with upper bound 40, so the array has 41 elements, at indices 0 through 40.
     ''' </summary>
@@ -191,14 +191,15 @@ Public Class Traceability
             Formular = New frmTraceability("UPDATE")
             Formular.Traceability = Me
             Formular.ShowDialog()
+            Formular.Dispose()
             Formular = Nothing
+            Update = 0
 
         Catch ex As Exception
             iLog.SaveErrLog("cArticle.vb", "Update", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
 
         Finally
-            Update = 0
         End Try
     End Function
 
@@ -209,18 +210,21 @@ Public Class Traceability
             ' The list is filled before ShowDialog, because ShowDialog blocks until the window is
             ' closed.
             DataStore.ListTraceability(FormularList.lvTraceability, EpCom.SelectedScale.Id)
+            mOk = False
             FormularList.ShowDialog()
-            ' OK is not cleared before this dialog, so a True left over from an earlier call also
-            ' causes a reload from DataStore.
+            ' OK is cleared before this dialog, so afterwards it reflects only what the
+            ' dialog set.
             If mOk Then
                 DataStore.GetTraceability(Me)
             End If
 
+            FormularList.Dispose()
             FormularList = Nothing
 
         Catch ex As Exception
             Debug.Print(ex.Message)
             iLog.SaveErrLog("cScale.vb", "SelectFromList", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
+            Return -1
         End Try
     End Function
 
