@@ -216,7 +216,9 @@ Public Class User
                     mOk = False
             End Select
 
+            Formular.Dispose()
             Formular = Nothing
+            Update = 0
 
         Catch ex As Exception
             iLog.SaveErrLog("cUser.vb", "Update", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
@@ -224,7 +226,6 @@ Public Class User
             Return -1
 
         Finally
-            Update = 0
 
         End Try
 
