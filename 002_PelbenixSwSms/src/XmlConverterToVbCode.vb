@@ -7,7 +7,7 @@ Public Class XmlConverterToVbCode
 
 
     Private Sub ButtonCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCopy.Click
-        Clipboard.SetText(RichTextBoxOutput.Text)
+        If RichTextBoxOutput.Text <> "" Then Clipboard.SetText(RichTextBoxOutput.Text)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -23,8 +23,8 @@ Public Class XmlConverterToVbCode
         ' they stay literal.
         Dim Result As String = DoubleQuote & Text.Replace(DoubleQuote, DoubleQuote & " & Chr(34) & " & DoubleQuote) & DoubleQuote 'Substitute " with Chr(34)
         ' Must run after the quote step, or the quotes it inserts would also become Chr(34); each
-        ' CRLF closes the literal and continues it on a new source line.
-        Result = Result.Replace(vbCrLf, DoubleQuote & " & vbCrLf & _" & vbCrLf & DoubleQuote)
+        ' line break closes the literal and continues it on a new source line.
+        Result = Result.Replace(vbCrLf, vbLf).Replace(vbLf, DoubleQuote & " & vbCrLf & _" & vbCrLf & DoubleQuote)
         Return Result
     End Function
 
