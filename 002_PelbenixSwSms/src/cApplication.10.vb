@@ -203,17 +203,17 @@ Partial Public Class cApplication
 
             ' This runs last, after both letter maps, on all ten heading and legend fields.
             If Scale.RemoveNationalCharacters Then
-                ConvertToScaleChars(SendData.Heading1)
-                ConvertToScaleChars(SendData.Heading2)
-                ConvertToScaleChars(SendData.Heading3)
-                ConvertToScaleChars(SendData.Heading4)
-                ConvertToScaleChars(SendData.Heading5)
+                SendData.Heading1 = ConvertToScaleChars(SendData.Heading1)
+                SendData.Heading2 = ConvertToScaleChars(SendData.Heading2)
+                SendData.Heading3 = ConvertToScaleChars(SendData.Heading3)
+                SendData.Heading4 = ConvertToScaleChars(SendData.Heading4)
+                SendData.Heading5 = ConvertToScaleChars(SendData.Heading5)
 
-                ConvertToScaleChars(SendData.Legend1)
-                ConvertToScaleChars(SendData.Legend2)
-                ConvertToScaleChars(SendData.Legend3)
-                ConvertToScaleChars(SendData.Legend4)
-                ConvertToScaleChars(SendData.Legend5)
+                SendData.Legend1 = ConvertToScaleChars(SendData.Legend1)
+                SendData.Legend2 = ConvertToScaleChars(SendData.Legend2)
+                SendData.Legend3 = ConvertToScaleChars(SendData.Legend3)
+                SendData.Legend4 = ConvertToScaleChars(SendData.Legend4)
+                SendData.Legend5 = ConvertToScaleChars(SendData.Legend5)
             End If
 
 
@@ -236,7 +236,7 @@ Partial Public Class cApplication
                 ListItm.SubItems(2).Text = MUI.UiText(1543) & " " & MUI.UiText(1324)
             End If
 
-            mOk = True
+            mOk = (RetVal = 0)
 
             SendingNow = False
 
@@ -250,7 +250,7 @@ Partial Public Class cApplication
             SendScalesFreeTextsToScale = -1
             Exit Function
         Finally
-            SendScalesFreeTextsToScale = 0
+            If SendScalesFreeTextsToScale <> -1 Then SendScalesFreeTextsToScale = 0
         End Try
 
     End Function
@@ -399,7 +399,7 @@ Partial Public Class cApplication
                 ListItm.SubItems(2).Text = MUI.UiText(1274) & " " & MUI.UiText(1324)
             End If
 
-            mOk = True
+            mOk = (RetVal = 0)
 
             SendingNow = False
 
@@ -411,7 +411,7 @@ Partial Public Class cApplication
             SendScalesBarcodesToScale = -1
             Exit Function
         Finally
-            SendScalesBarcodesToScale = 0
+            If SendScalesBarcodesToScale <> -1 Then SendScalesBarcodesToScale = 0
         End Try
 
     End Function
@@ -515,6 +515,7 @@ Partial Public Class cApplication
             ' The bar is hidden and released once the write returns, so the row shows its status
             ' text again.
             SendLabelProgressBar.Visible = False
+            SendLabelProgressBar.Dispose()
             SendLabelProgressBar = Nothing
             Try
                 If Not IsNothing(mLabel.LabelPacking.FormularPrintFormBodyItems) Then mLabel.LabelPacking.FormularPrintFormBodyItems.pbSendingStatus.Visible = False
@@ -534,7 +535,7 @@ Partial Public Class cApplication
             SendScalesLabelToScale = -1
             Exit Function
         Finally
-            SendScalesLabelToScale = 0
+            If SendScalesLabelToScale <> -1 Then SendScalesLabelToScale = 0
         End Try
 
 
