@@ -65,7 +65,7 @@ Partial Public Class cApplication
       Call PublicVariables.iLog.SaveErrLog("cApplication.vb", "ReadScalesArticles", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message)
       Return -1
     Finally
-      ReadScalesArticles = 0
+      If ReadScalesArticles <> -1 Then ReadScalesArticles = 0
     End Try
 
   End Function
@@ -145,7 +145,7 @@ Partial Public Class cApplication
       Call PublicVariables.iLog.SaveErrLog("cApplication.vb", "SendScalesBarcodesToScale", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message)
       Return -1
     Finally
-      SendScalesDateTime = 0
+      If SendScalesDateTime <> -1 Then SendScalesDateTime = 0
     End Try
   End Function
 
@@ -212,7 +212,7 @@ Partial Public Class cApplication
       Call PublicVariables.iLog.SaveErrLog("cApplication.vb", "SendScalesPackingDate", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message)
       Return -1
     Finally
-      SendScalesPackingDate = 0
+      If SendScalesPackingDate <> -1 Then SendScalesPackingDate = 0
     End Try
   End Function
 
@@ -321,7 +321,7 @@ Partial Public Class cApplication
       Call PublicVariables.iLog.SaveErrLog("cApplication.vb", "SendScalesVATsToScale", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message)
       Return -1
     Finally
-      SendScalesVATsToScale = 0
+      If SendScalesVATsToScale <> -1 Then SendScalesVATsToScale = 0
     End Try
 
     Return 0
@@ -408,7 +408,7 @@ Partial Public Class cApplication
       Call PublicVariables.iLog.SaveErrLog("cApplication.vb", "SendScalesTaresToScale", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message)
       Return -1
     Finally
-      SendScalesTaresToScale = 0
+      If SendScalesTaresToScale <> -1 Then SendScalesTaresToScale = 0
     End Try
   End Function
 
@@ -544,7 +544,7 @@ Partial Public Class cApplication
       Call PublicVariables.iLog.SaveErrLog("cApplication.vb", "SendScalesOffersToScale", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message)
       Return -1
     Finally
-      SendScalesOffersToScale = 0
+      If SendScalesOffersToScale <> -1 Then SendScalesOffersToScale = 0
     End Try
   End Function
 
