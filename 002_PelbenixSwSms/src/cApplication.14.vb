@@ -14,6 +14,7 @@ Partial Public Class cApplication
     Private Function SendCustomerDatasetToScale(ByVal CustomerDataset As DataSet, ByVal Scale As cScale) As Long
         Try
             Dim ErrorCode As Integer
+            Dim SendError As Integer
             Dim TotalCounter As Long
             Dim DrCustomer As DataRow
             Dim lvItem As ListViewItem
@@ -137,6 +138,7 @@ Partial Public Class cApplication
                             ' CInt throws OverflowException for customer numbers outside the Int32
                             ' range, which also aborts the transfer.
                             ErrorCode = EuroScale.Send_Client(CInt(mCustomer.Number), mCustomer.Name, mCustomer.Data1, mCustomer.Data2, mCustomer.Data3, mCustomer.Data4, 0)
+                            If ErrorCode <> 0 Then SendError = ErrorCode
                         Case cScale.ScaleType.Pelravio
                         Case cScale.ScaleType.DallazaArgeo
                             ErrorCode = CInt(mDallaza.SendCustomer(Scale, mCustomer))
@@ -155,8 +157,12 @@ Partial Public Class cApplication
                     Case cScale.ScaleType.DallazaArgeo
                 End Select
 
-                lvItem.SubItems(2).Text = TotalCounter.ToString & " " & MUI.UiText(1440) & " " & MUI.UiText(1324)
-                mOk = True
+                If SendError <> 0 Then
+                    lvItem.SubItems(2).Text = ErrorDescription(SendError)
+                Else
+                    lvItem.SubItems(2).Text = TotalCounter.ToString & " " & MUI.UiText(1440) & " " & MUI.UiText(1324)
+                End If
+                mOk = (SendError = 0)
             Else
                 ' An empty table is not a failure. mOk is True and the row shows a count of 0.
                 lvItem.SubItems(2).Text = "0 " & MUI.UiText(1440) & " " & MUI.UiText(1326)
@@ -185,6 +191,7 @@ Partial Public Class cApplication
     Private Function SendTraceabiltyDatasetToScale(ByVal TraceabiltyDataset As DataSet, ByVal Scale As cScale) As Long
         Try
             Dim ErrorCode As Integer
+            Dim SendError As Integer
             Dim TotalCounter As Long
             Dim DrTraceabilty As DataRow
             Dim lvItem As ListViewItem
@@ -326,6 +333,7 @@ Partial Public Class cApplication
                     Select Case Scale.Type
                         Case cScale.ScaleType.EuroScale
                             ErrorCode = EuroScale.send_Trazabilidad(TrazabilidadGARRENIA)
+                            If ErrorCode <> 0 Then SendError = ErrorCode
                         Case cScale.ScaleType.Pelravio
                     End Select
 
@@ -339,8 +347,12 @@ Partial Public Class cApplication
                     Case cScale.ScaleType.Pelravio
                 End Select
 
-                lvItem.SubItems(2).Text = TotalCounter.ToString & " " & MUI.UiText(1559) & " " & MUI.UiText(1324)
-                mOk = True
+                If SendError <> 0 Then
+                    lvItem.SubItems(2).Text = ErrorDescription(SendError)
+                Else
+                    lvItem.SubItems(2).Text = TotalCounter.ToString & " " & MUI.UiText(1559) & " " & MUI.UiText(1324)
+                End If
+                mOk = (SendError = 0)
             Else
                 lvItem.SubItems(2).Text = "0 " & MUI.UiText(1440) & " " & MUI.UiText(1326)
                 If Scale.Type = cScale.ScaleType.EuroScale Then
