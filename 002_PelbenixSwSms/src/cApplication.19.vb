@@ -110,7 +110,7 @@ Partial Public Class cApplication
                 CanContinueReadingTickets = True
 
             Catch ex As System.Exception
-
+                CanContinueReadingTickets = True
             End Try
 
 exit1:
@@ -149,7 +149,8 @@ exit1:
                 End If
 
             Catch ex As System.Exception
-
+                CanContinueReadingTickets = True
+                FinishManualTicketReading = True
             End Try
 
         Else
