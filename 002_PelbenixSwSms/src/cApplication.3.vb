@@ -18,6 +18,7 @@ Partial Public Class cApplication
         ' The result is a Long that defaults to 0, so it stays 0 on every path that never assigns
         ' it: no dataset, no table, or the user cancelling the save dialog. Only an empty article
         ' list or an exception yields -1.
+        Dim writer As XmlTextWriter = Nothing
         Try
 
             Dim tsql As String = ""
@@ -50,7 +51,7 @@ Partial Public Class cApplication
                         If sfd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                             percorsofile = sfd.FileName
                             ' Encoding.UTF8 puts a byte order mark at the start of the file.
-                            Dim writer As XmlTextWriter = New XmlTextWriter(percorsofile, System.Text.Encoding.UTF8)
+                            writer = New XmlTextWriter(percorsofile, System.Text.Encoding.UTF8)
 
                             ' Indentation counts IndentChar repeats, so each level is four tabs.
                             ' EpEdit has none, PLUs has 4, PLU has 8, and each field has 12.
@@ -165,6 +166,7 @@ Partial Public Class cApplication
                                 If Not IsDBNull(r("KeyNumber")) Then writer.WriteElementString("KeyNumber", CType(r("KeyNumber"), String))
 
                                 writer.WriteEndElement()
+                                c += 1
 
 
                             Next
@@ -206,7 +208,7 @@ Partial Public Class cApplication
             Return -1
 
         Finally
-
+            If writer IsNot Nothing AndAlso writer.WriteState <> WriteState.Closed Then writer.Close()
         End Try
 
 
