@@ -93,6 +93,7 @@ Partial Public Class cApplication
   Public Function UpdateSettings() As Long
     Try
       mSettings.Update()
+      UpdateSettings = 0
 
     Catch ex As Exception
       mOk = False
@@ -106,8 +107,6 @@ Partial Public Class cApplication
                                       ex.Message,
                                       Nothing)
       Return -1
-    Finally
-      UpdateSettings = 0
     End Try
 
   End Function
@@ -115,6 +114,7 @@ Partial Public Class cApplication
   Public Function SaveSettings() As Long
     Try
       mSettings.Save()
+      SaveSettings = 0
 
     Catch ex As Exception
       PublicVariables.iLog.SaveErrLog("cApplication.vb",
@@ -127,8 +127,6 @@ Partial Public Class cApplication
                                       ex.Message,
                                       Nothing)
       Return -1
-    Finally
-      SaveSettings = 0
     End Try
 
   End Function
@@ -295,6 +293,7 @@ Partial Public Class cApplication
       If mSettings.AutoStartTicketeReading And IsAtLeastOneScaleForReading() Then
         StartReadingTickets()
       End If
+      Start = 0
 
     Catch ex As Exception
       mOk = False
@@ -309,8 +308,6 @@ Partial Public Class cApplication
                                       Nothing)
       Return -1
 
-    Finally
-      Start = 0
     End Try
   End Function
 
@@ -325,6 +322,7 @@ Partial Public Class cApplication
 
       ' mOk reports the scale's own OK state after saving, not just the absence of an exception.
       mOk = mSelectedScale.OK
+      SelectScale = 0
     Catch ex As Exception
       mOk = False
       PublicVariables.iLog.SaveErrLog("cApplication.vb",
@@ -339,8 +337,6 @@ Partial Public Class cApplication
       Return -1
 
 
-    Finally
-      SelectScale = 0
     End Try
   End Function
 
@@ -349,6 +345,7 @@ Partial Public Class cApplication
       ' Only the Id of the object returned by SelectedScale is changed. No other scale is looked
       ' up here.
       SelectedScale.Id = ScaleID
+      SelectActualScale = 0
     Catch ex As Exception
       mOk = False
       PublicVariables.iLog.SaveErrLog("cApplication.vb",
@@ -363,8 +360,6 @@ Partial Public Class cApplication
       Return -1
 
 
-    Finally
-      SelectActualScale = 0
     End Try
   End Function
 
@@ -394,6 +389,7 @@ Partial Public Class cApplication
         PublicVariables.DataStore.AddArticle(mArticle, Modified, False)
       Else
       End If
+      AddArticle = 0
 
 
     Catch ex As Exception
@@ -409,8 +405,6 @@ Partial Public Class cApplication
                                       Nothing)
       Return -1
 
-    Finally
-      AddArticle = 0
     End Try
   End Function
 
@@ -434,6 +428,7 @@ Partial Public Class cApplication
         PublicVariables.DataStore.AddCustomer(mCustomer, Modified, False)
       Else
       End If
+      AddCustomer = 0
 
 
     Catch ex As Exception
@@ -449,8 +444,6 @@ Partial Public Class cApplication
                                       Nothing)
       Return -1
 
-    Finally
-      AddCustomer = 0
     End Try
   End Function
 
@@ -463,6 +456,7 @@ Partial Public Class cApplication
       Else
         PublicVariables.DataStore.ListArticles_Family(LV, FamilyID)
       End If
+      ListArticles_Family = 0
 
       ' The articles-listed event is raised only after the list has been filled, and only for
       ' DallazaArgeo scales.
@@ -483,14 +477,13 @@ Partial Public Class cApplication
       Return -1
 
 
-    Finally
-      ListArticles_Family = 0
     End Try
   End Function
 
   Public Function ListIngredients_Scale(ByVal LV As ListView, ByVal ScaleID As Long) As Long
     Try
       PublicVariables.DataStore.ListIngredients_Scale(LV, ScaleID)
+      ListIngredients_Scale = 0
 
 
     Catch ex As Exception
@@ -506,8 +499,6 @@ Partial Public Class cApplication
       Return -1
 
 
-    Finally
-      ListIngredients_Scale = 0
     End Try
   End Function
 
@@ -638,7 +629,7 @@ Partial Public Class cApplication
 
 
                 ' -------------- Dallaza --------------
-                AddLongTextToArticleTexts(Article, Article.LongText_Blocks, 1, SelectedScale.MaxTextLength_DallazaArgeo, SelectedScale.IngredientsPerPLUCount)
+                AddLongTextToArticleTexts(Article, Article.LongText_Converted, 1, SelectedScale.MaxTextLength_DallazaArgeo, SelectedScale.IngredientsPerPLUCount)
 
               Else
                 ' This path covers no word decoding and no blocks defined. The raw LongText is
@@ -733,6 +724,7 @@ Partial Public Class cApplication
   Public Function ListArticles_Scale(ByVal LV As ListView, ByVal ScaleID As Long) As Long
     Try
       PublicVariables.DataStore.ListArticles_Scale(LV, ScaleID)
+      ListArticles_Scale = 0
 
       If SelectedScale.Type = cScale.ScaleType.DallazaArgeo Then
         SelectedScale.DoRaiseEvent_ArticlesListed()
@@ -751,8 +743,6 @@ Partial Public Class cApplication
       Return -1
 
 
-    Finally
-      ListArticles_Scale = 0
     End Try
   End Function
 
