@@ -26,7 +26,7 @@ Partial Public Class cApplication
                          Nothing)
             Return -1
         Finally
-            AddShop = 0
+            If AddShop <> -1 Then AddShop = 0
         End Try
     End Function
 
@@ -45,7 +45,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListShops = 0
+            If ListShops <> -1 Then ListShops = 0
         End Try
     End Function
 
@@ -66,7 +66,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListBarcodes = 0
+            If ListBarcodes <> -1 Then ListBarcodes = 0
         End Try
     End Function
 
@@ -85,7 +85,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListTares = 0
+            If ListTares <> -1 Then ListTares = 0
         End Try
     End Function
 
@@ -104,7 +104,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListVATs = 0
+            If ListVATs <> -1 Then ListVATs = 0
         End Try
     End Function
 
@@ -123,7 +123,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListOffers = 0
+            If ListOffers <> -1 Then ListOffers = 0
         End Try
     End Function
 
@@ -142,7 +142,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListCustomers = 0
+            If ListCustomers <> -1 Then ListCustomers = 0
         End Try
     End Function
 
@@ -161,7 +161,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListTraceability = 0
+            If ListTraceability <> -1 Then ListTraceability = 0
         End Try
     End Function
 
@@ -180,7 +180,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListHeadingsLegends = 0
+            If ListHeadingsLegends <> -1 Then ListHeadingsLegends = 0
         End Try
     End Function
 
@@ -199,7 +199,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListFreeTexts = 0
+            If ListFreeTexts <> -1 Then ListFreeTexts = 0
         End Try
     End Function
 
@@ -219,7 +219,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListLabels = 0
+            If ListLabels <> -1 Then ListLabels = 0
         End Try
     End Function
 
@@ -239,7 +239,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListSections = 0
+            If ListSections <> -1 Then ListSections = 0
         End Try
     End Function
 
@@ -278,7 +278,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            UpdateSection = 0
+            If UpdateSection <> -1 Then UpdateSection = 0
         End Try
     End Function
 
@@ -307,7 +307,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            UpdateShop = 0
+            If UpdateShop <> -1 Then UpdateShop = 0
         End Try
     End Function
 
@@ -342,7 +342,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            AddLabel = 0
+            If AddLabel <> -1 Then AddLabel = 0
         End Try
     End Function
 
@@ -365,7 +365,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            AddDefaultLabels = 0
+            If AddDefaultLabels <> -1 Then AddDefaultLabels = 0
         End Try
     End Function
 
@@ -433,7 +433,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            ListFamilies = 0
+            If ListFamilies <> -1 Then ListFamilies = 0
         End Try
     End Function
 
@@ -476,7 +476,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            UpdateFamily = 0
+            If UpdateFamily <> -1 Then UpdateFamily = 0
         End Try
     End Function
 
@@ -515,7 +515,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            UpdateBarcodes = 0
+            If UpdateBarcodes <> -1 Then UpdateBarcodes = 0
         End Try
     End Function
 
@@ -559,7 +559,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            UpdateLabel = 0
+            If UpdateLabel <> -1 Then UpdateLabel = 0
         End Try
     End Function
 
@@ -581,7 +581,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            DisplayArticleOnLabel = 0
+            If DisplayArticleOnLabel <> -1 Then DisplayArticleOnLabel = 0
         End Try
     End Function
 
@@ -620,7 +620,7 @@ Partial Public Class cApplication
                             Nothing)
             Return -1
         Finally
-            UpdateTares = 0
+            If UpdateTares <> -1 Then UpdateTares = 0
         End Try
     End Function
 
