@@ -33,7 +33,7 @@ Partial Public Class cApplication
       e = Nothing
       Return -1L
     Finally
-      UpdateVATs = 0L
+      If mOk Then UpdateVATs = 0L
     End Try
   End Function
 
@@ -61,7 +61,7 @@ Partial Public Class cApplication
       e = Nothing
       Return -1L
     Finally
-      UpdateOffers = 0L
+      If mOk Then UpdateOffers = 0L
     End Try
   End Function
 
@@ -89,7 +89,7 @@ Partial Public Class cApplication
       e = Nothing
       Return -1L
     Finally
-      UpdateCustomers = 0L
+      If mOk Then UpdateCustomers = 0L
     End Try
   End Function
 
@@ -117,7 +117,7 @@ Partial Public Class cApplication
       e = Nothing
       Return -1L
     Finally
-      UpdateHeadingsLegends = 0L
+      If mOk Then UpdateHeadingsLegends = 0L
     End Try
   End Function
 
@@ -219,7 +219,7 @@ Partial Public Class cApplication
       e = Nothing
       Return -1L
     Finally
-      SendToEveryScale = 0L
+      If mOk Then SendToEveryScale = 0L
     End Try
 
   End Function
@@ -276,7 +276,7 @@ Partial Public Class cApplication
       e = Nothing
       Return -1L
     Finally
-      SendToSelectedScales = 0L
+      If mOk Then SendToSelectedScales = 0L
     End Try
 
   End Function
@@ -304,7 +304,7 @@ Partial Public Class cApplication
       ' For scales that are not DallazaArgeo, a full send clears the scale and a partial send keeps
       ' its PLUs. DallazaArgeo always asks the user.
       If PLUsToSend = PluToSend.All Then
-        If mSelectedScale.Type = cScale.ScaleType.DallazaArgeo Then
+        If Scale.Type = cScale.ScaleType.DallazaArgeo Then
           Select Case MsgBox("Odporúča sa zmazať PLU vo váhe pred odosielaním." & Chr(13) & Chr(10) & "Zmazať teraz ?", vbYesNoCancel, "Zmazanie")
             Case MsgBoxResult.Yes
               KillAllPlus = True
@@ -321,7 +321,7 @@ Partial Public Class cApplication
           KillAllPlus = True
         End If
       Else
-        If mSelectedScale.Type = cScale.ScaleType.DallazaArgeo Then
+        If Scale.Type = cScale.ScaleType.DallazaArgeo Then
           Select Case MsgBox("Odporúča sa zmazať PLU vo váhe pred odosielaním." & Chr(13) & Chr(10) & "Zmazať teraz ?", vbYesNoCancel, "Zmazanie")
             Case MsgBoxResult.Yes
               KillAllPlus = True
@@ -373,7 +373,7 @@ Partial Public Class cApplication
       e = Nothing
       Return -1L
     Finally
-      SendScalesPluToScale = 0L
+      If mOk Then SendScalesPluToScale = 0L
     End Try
 
 
