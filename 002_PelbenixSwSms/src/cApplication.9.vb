@@ -197,26 +197,24 @@ Partial Public Class cApplication
                 Catch ex As Exception
 
                 End Try
-
-                ' ConvertToScaleChars runs only when RemoveOnlyCharacters_Makcene is also set,
-                ' because this check sits inside that branch.
-                If Scale.RemoveNationalCharacters Then
-                    ConvertToScaleChars(e1.Heading1)
-                    ConvertToScaleChars(e1.Heading2)
-                    ConvertToScaleChars(e1.Heading3)
-                    ConvertToScaleChars(e1.Heading4)
-                    ConvertToScaleChars(e1.Heading5)
-                    ConvertToScaleChars(e1.Legend1)
-                    ConvertToScaleChars(e1.Legend2)
-                    ConvertToScaleChars(e1.Legend3)
-                    ConvertToScaleChars(e1.Legend4)
-                    ConvertToScaleChars(e1.Legend5)
-                End If
-
             End If
 
-            ' Only the EuroScale send uses e1. The Pelravio scale receives Scale.HeadingsLegends, so
-            ' CommonData and the character replacements do not affect it.
+            ' ConvertToScaleChars runs after both removal blocks, whichever of them are set.
+            If Scale.RemoveNationalCharacters Then
+                e1.Heading1 = ConvertToScaleChars(e1.Heading1)
+                e1.Heading2 = ConvertToScaleChars(e1.Heading2)
+                e1.Heading3 = ConvertToScaleChars(e1.Heading3)
+                e1.Heading4 = ConvertToScaleChars(e1.Heading4)
+                e1.Heading5 = ConvertToScaleChars(e1.Heading5)
+                e1.Legend1 = ConvertToScaleChars(e1.Legend1)
+                e1.Legend2 = ConvertToScaleChars(e1.Legend2)
+                e1.Legend3 = ConvertToScaleChars(e1.Legend3)
+                e1.Legend4 = ConvertToScaleChars(e1.Legend4)
+                e1.Legend5 = ConvertToScaleChars(e1.Legend5)
+            End If
+
+            ' Only the EuroScale send uses e1. The Pelravio scale receives the HeadingsLegends
+            ' chosen by CommonData, so the character replacements do not affect it.
             Select Case Scale.Type
                 Case cScale.ScaleType.EuroScale
                     ans = EuroScale.Send_HeadingLegend(e1)
@@ -224,10 +222,11 @@ Partial Public Class cApplication
                     ' state.
                     EuroScale.Reset()
                 Case cScale.ScaleType.Pelravio
-                    ans = CInt(mPelravio.WriteHeading(Scale.HeadingsLegends))
-                    ' ans now holds only the WriteLabelHeading result, and that alone decides the
-                    ' status shown.
-                    ans = CInt(mPelravio.WriteLabelHeading(Scale.HeadingsLegends))
+                    ans = CInt(mPelravio.WriteHeading(If(CommonData, mCommonScale.HeadingsLegends, Scale.HeadingsLegends)))
+                    ' The label heading is written even when the heading write failed, and the
+                    ' first error found decides the status shown.
+                    Dim ansLabel As Integer = CInt(mPelravio.WriteLabelHeading(If(CommonData, mCommonScale.HeadingsLegends, Scale.HeadingsLegends)))
+                    If ans = 0 Then ans = ansLabel
                     mPelravio.CloseScale()
             End Select
 
@@ -239,9 +238,8 @@ Partial Public Class cApplication
                 Item.SubItems(2).Text = (MUI.UiText(1278) & " " & MUI.UiText(1324))
             End If
 
-            ' mOk records only that no exception occurred. It is also set when ans reported an
-            ' error.
-            mOk = True
+            ' mOk records that no exception occurred and that ans reported no error.
+            mOk = (ans = 0)
 
             SendingNow = False
 
@@ -253,9 +251,10 @@ Partial Public Class cApplication
             mOk = False
             PublicVariables.iLog.SaveErrLog("cApplication.vb", "SendScalesHeadingsLegendsToScale", My.Computer.Name, CStr(PublicVariables.AppUser.Name), "0", "0", ex.Source, ex.Message, Nothing)
             ex = Nothing
+            If Scale.Type = cScale.ScaleType.Pelravio Then mPelravio.CloseScale()
             Return -1
         Finally
-            SendScalesHeadingsLegendsToScale = 0
+            If mOk Then SendScalesHeadingsLegendsToScale = 0
         End Try
 
 
