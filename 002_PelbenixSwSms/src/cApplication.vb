@@ -570,6 +570,7 @@ Partial Public Class cApplication
             ' A Windows Forms Timer rejects an Interval below 1 with ArgumentOutOfRangeException.
             ' AutoRestartTime must be at least 1, or the exception lands in the Catch below.
             AutoContinueTimer.Interval = mSettings.AutoRestartTime
+            Initialize = 0
 
         Catch ex As Exception
             Debug.Print(ex.Message)
@@ -577,7 +578,6 @@ Partial Public Class cApplication
             Return -1
 
         Finally
-            Initialize = 0
         End Try
     End Function
 
@@ -592,23 +592,23 @@ Partial Public Class cApplication
             DataStore = New cDatabase
             DataStore.DataSource = mMain.ThisApplicationPath & "\Data\" & Trim(mAppName) & ".mdb"
             DataStore.Connect()
+            ConnectDB = 0
         Catch ex As Exception
             iLog.SaveErrLog("cApplication.vb", "ConnectDB", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            ConnectDB = 0
         End Try
     End Function
 
     Private Function DisConnectDB() As Long
         Try
             DataStore.DisConnect()
+            DisConnectDB = 0
         Catch ex As Exception
             iLog.SaveErrLog("cApplication.vb", "DisConnectDB", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
 
         Finally
-            DisConnectDB = 0
         End Try
     End Function
 
