@@ -17,8 +17,8 @@ Partial Public Class cApplication
     ''' <summary>
     ''' Lets the user pick an XML file and reads every /EpEdit/PLUs/PLU node into a cArticle. It
     ''' then shows the option dialog, and on OK saves each article under the selected shop,
-    ''' section and scale. It returns -1 only when the outer Catch runs. Cancelling the file
-    ''' dialog, a failed load and a failed save all return 0.
+    ''' section and scale. It returns -1 only when the outer Catch runs. A failed load or a
+    ''' failed save is passed on to it. Cancelling the file dialog returns 0.
     ''' </summary>
     Public Function ImportPLUFromXML() As Long
         Dim tXmlDoc As XmlDocument
@@ -48,8 +48,8 @@ Partial Public Class cApplication
 
                 tXmlDoc = New XmlDocument
                 ' Everything from the file load to the end of the save loop is caught by this
-                ' inner Try and not passed on. An unreadable file or a failing AddArticle
-                ' leaves the progress row as it was, shows no message and still returns 0.
+                ' inner Try. An unreadable file or a failing AddArticle writes the error to the
+                ' progress row and is passed on to the outer Catch, which returns -1.
                 Try
                     tXmlDoc.Load(tOpenFileDialog1.FileName)
 
@@ -411,6 +411,8 @@ Partial Public Class cApplication
                     End If
 
                 Catch ex As Exception
+                    tLvi.SubItems(2).Text = ex.Message
+                    Throw
                 End Try
             End If
 
