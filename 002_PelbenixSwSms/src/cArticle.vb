@@ -827,10 +827,9 @@ Public Class cArticle
         End Get
         Set(ByVal value As Int64)
             mTextsFonts(Index) = value
-            ' Index must stay within 0 to 10 for FDesc as allocated in New, while mTextsFonts
-            ' takes 0 to 20. mTextsFonts is written first, and no Try surrounds the package
-            ' write.
-            mPLU.FDesc(Index) = value
+            ' FDesc as allocated in New takes 0 to 10, while mTextsFonts takes 0 to 20.
+            ' Indexes above the FDesc bound are kept only in mTextsFonts.
+            If Index <= UBound(mPLU.FDesc) Then mPLU.FDesc(Index) = value
         End Set
     End Property
 
@@ -1027,6 +1026,7 @@ Public Class cArticle
     Dim Formular As frmPlu
     Public Function Add() As Int64
         Try
+            mOk = False
             Formular = New frmPlu("ADD")
             ' The field is set directly, so mPLU.Plu is not changed here. It is assigned
             ' before the dialog opens so the form receives the next free number for this
@@ -1036,6 +1036,7 @@ Public Class cArticle
             ' The form gets this instance, so whatever it writes into the article is already
             ' in place when ShowDialog returns.
             Formular.ShowDialog()
+            Formular.Dispose()
             If mOk = True Then
             Else
             End If
@@ -1063,6 +1064,7 @@ Public Class cArticle
             Formular.ShowDialog()
             ' Formular is shared by Add and Update and is released here once the modal dialog
             ' has closed.
+            Formular.Dispose()
             Formular = Nothing
         Catch ex As Exception
             iLog.SaveErrLog("cArticle.vb", "Update", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
