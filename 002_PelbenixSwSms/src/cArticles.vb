@@ -199,6 +199,7 @@ Public Class cArticles
 
             Formular.Articles = Me
             Formular.ShowDialog()
+            ReadScale = 0
         Catch ex As Exception
             mOk = False
 			PublicVariables.iLog.SaveErrLog("cArticles.vb", "ReadScale", My.Computer.Name, PublicVariables.AppUser.Name, 0, 0, ex.Source, ex.Message, Nothing)
@@ -207,7 +208,7 @@ Public Class cArticles
 
 		Finally
 
-			ReadScale = 0
+			If Formular IsNot Nothing Then Formular.Dispose()
 
 		End Try
 
@@ -344,6 +345,7 @@ Public Class cArticles
                     For Each art In mCol
 
                         IngredientsTargetPosition = IngredientsBasePosition
+                        IngredientsSourcePosition = IngredientsBasePosition - 1
 
                         Dim pluIngrCol As New Ingredients
 

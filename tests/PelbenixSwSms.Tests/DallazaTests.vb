@@ -32,7 +32,7 @@ Public Class DallazaTests
     Public Sub SendPLUsWritesProductsWithTheirIngredients()
         Using Device As New SerialScaleDevice()
             Dim Scale As cScale = NewScale(Device, DallazaScale.MemoryAllocationModes.Dynamic, -1)
-            SerialScaleDevice.AddArticle(Scale, 11, "Bread")
+            Dim Bread As cArticle = SerialScaleDevice.AddArticle(Scale, 11, "Bread")
             SerialScaleDevice.AddArticle(Scale, 12, "Rolls")
             ' "Erase the PLUs in the scale first?" No.
             Using answers As New DialogAnswers(DialogResult.No)
@@ -44,6 +44,14 @@ Public Class DallazaTests
             Assert.Equal("Bread;;;;;0;;;;;;0;W;12.34;0;0;;00000001;;;;;;-1;;;;0;;;;;;", Device.Held("D0,0001"))
             Assert.Equal("Bread text;", Device.Held("D1,0001"))
             Assert.Equal("Rolls text;", Device.Held("D1,0003"))
+
+            ' A first product without texts takes no slot: the next one's start at the first.
+            Bread.Texts(1) = ""
+            DataStore.UpdateArticle(Bread)
+            Using answers As New DialogAnswers(DialogResult.No)
+                Main.tsBtnSendPLUsAll.PerformClick()
+            End Using
+            Assert.Equal("Rolls text;", Device.Held("D1,0001"))
         End Using
     End Sub
 
