@@ -400,9 +400,9 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             EpCom_OleDBCommand.CommandText = "SELECT COUNT(*) FROM Shops " & _
                                              " WHERE Name = ? "
-            EpCom_OleDBCommand.Parameters.AddWithValue("@Name", If(Shop.Name, ""))
+            EpCom_OleDBCommand.Parameters.AddWithValue("@Name", Trim(If(Shop.Name, "")))
             ' A duplicate name gets " [New]" appended once without a second check, so "Main"
-            ' becomes "Main [New]". The check uses the untrimmed name, but the insert trims it.
+            ' becomes "Main [New]". The check and the insert both use the trimmed name.
             If EpCom_OleDBCommand.ExecuteScalar() > 0 Then
                 Shop.Name = Shop.Name + " [New]"
             End If
