@@ -178,7 +178,7 @@ Partial Public Class cDatabase
             End With
             Return -1
         Finally
-            AddLabel = 0
+            If AddLabel <> -1 Then AddLabel = 0
         End Try
 
     End Function
@@ -259,7 +259,7 @@ Partial Public Class cDatabase
             End With
             Return -1
         Finally
-            DeleteShop = 0
+            If DeleteShop <> -1 Then DeleteShop = 0
         End Try
 
     End Function
@@ -496,7 +496,7 @@ Partial Public Class cDatabase
             End With
             Return -1
         Finally
-            AddScale = 0
+            If AddScale <> -1 Then AddScale = 0
         End Try
 
     End Function
