@@ -286,7 +286,7 @@ Partial Public Class cDatabase
             DeleteScale = -1
             Exit Function
         Finally
-            DeleteScale = 0
+            If DeleteScale <> -1 Then DeleteScale = 0
         End Try
     End Function
 
@@ -344,7 +344,7 @@ Partial Public Class cDatabase
             AddFamily = -1
             Exit Function
         Finally
-            AddFamily = 0
+            If AddFamily <> -1 Then AddFamily = 0
         End Try
     End Function
 
@@ -410,7 +410,7 @@ Partial Public Class cDatabase
             DeleteFamily = -1
             Exit Function
         Finally
-            DeleteFamily = 0
+            If DeleteFamily <> -1 Then DeleteFamily = 0
         End Try
     End Function
 
