@@ -217,7 +217,7 @@ Partial Public Class cDatabase
                                 ' blocks, blocks 0 and 1 get "a" and "b". Block 2 hits the
                                 ' swallowed out-of-range error and keeps whatever Content it
                                 ' already had. Parts beyond the last block are dropped.
-                                For Each oTextBlock_Dallaza As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
+                                For Each oTextBlock_Dallaza As TextBlock_Dallaza In Scale.TextBlocks_Dallaza
                                     Try
                                         oTextBlock_Dallaza.Content = ss(i)
                                     Catch ex As Exception
