@@ -58,7 +58,7 @@ Partial Public Class cDatabase
             Return -1
         Finally
 
-            LinkArticleToSection = False
+            If LinkArticleToSection <> -1 Then LinkArticleToSection = False
 
         End Try
 
@@ -105,7 +105,7 @@ Partial Public Class cDatabase
             Return -1
         Finally
 
-            LinkCustomerToSection = False
+            If LinkCustomerToSection <> -1 Then LinkCustomerToSection = False
 
         End Try
 
@@ -152,7 +152,7 @@ Partial Public Class cDatabase
             Return -1
         Finally
 
-            LinkArticleToScale = False
+            If LinkArticleToScale <> -1 Then LinkArticleToScale = False
 
         End Try
 
@@ -198,7 +198,7 @@ Partial Public Class cDatabase
             Return -1
         Finally
 
-            LinkCustomerToScale = False
+            If LinkCustomerToScale <> -1 Then LinkCustomerToScale = False
 
         End Try
 
@@ -257,7 +257,7 @@ Partial Public Class cDatabase
             Return -1
         Finally
 
-            AddOffers = False
+            If AddOffers <> -1 Then AddOffers = False
 
         End Try
 
@@ -303,7 +303,7 @@ Partial Public Class cDatabase
             Return -1
         Finally
 
-            LinkOffersToSection = False
+            If LinkOffersToSection <> -1 Then LinkOffersToSection = False
 
         End Try
 
@@ -349,7 +349,7 @@ Partial Public Class cDatabase
             Return -1
         Finally
 
-            LinkOffersToScale = False
+            If LinkOffersToScale <> -1 Then LinkOffersToScale = False
 
         End Try
 
@@ -407,7 +407,7 @@ Partial Public Class cDatabase
             Return -1
         Finally
 
-            AddHeadingsLegends = False
+            If AddHeadingsLegends <> -1 Then AddHeadingsLegends = False
 
         End Try
 
@@ -493,6 +493,7 @@ Partial Public Class cDatabase
                 EpCom_OleDBCommand.CommandText = "SELECT MAX(ID) FROM Ingredients "
                 t.Id = EpCom_OleDBCommand.ExecuteScalar()
                 Debug.Print(CStr(t.Id))
+                Scale.Ingredients.List.Add(t)
             Next n
 
             Scale.OK = True
