@@ -163,13 +163,16 @@ Partial Public Class cDatabase
 
             ' TICKET ITEMS
             'lo faccio direttamente dentro la creazione del biglietto
+            Dim ItemsFailed As Boolean = False
             For Each TicketItem As TicketItem In Ticket.Items
-                ' AddTicketItem catches its own errors and returns -1. That result is not checked
-                ' here, so Ticket.OK becomes True even when a line was not stored.
+                ' AddTicketItem catches its own errors and returns -1. Any such result leaves
+                ' Ticket.OK False and makes this method return -1.
                 TicketItem.TicketNumber = Ticket.TicketNumber
                 TicketItem.TicketId = Ticket.Id
-                AddTicketItem(TicketItem, Modified)
+                If AddTicketItem(TicketItem, Modified) <> 0 Then ItemsFailed = True
             Next
+
+            If ItemsFailed Then Return -1
 
             Ticket.OK = True
 
