@@ -60,13 +60,13 @@ Partial Public Class cDatabase
             ' scale. A KeyNumber of 0 removes the article's key.
             EpCom_OleDBCommand.CommandText = "UPDATE Articles SET KeyNumber = " + KeyNumber.ToString + "  WHERE Id = " + PluID.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
+            UpdateDirectKeys = 0
 
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "UpdateDirectKeys", My.Computer.Name, AppUser.Name, 0, 0, ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            UpdateDirectKeys = 0
         End Try
     End Function
 
@@ -80,12 +80,12 @@ Partial Public Class cDatabase
             ' This clears the flag for every article in the shop, not only for one scale.
             EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Modified =  False  WHERE ShopID = " & ShopID.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
+            ResetModifiedArticles = 0
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("cData.vb", "ResetModifiedArticles", My.Computer.Name, AppUser.Name, 0, 0, ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            ResetModifiedArticles = 0
         End Try
     End Function
 
@@ -98,12 +98,12 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Selected =  False  WHERE ShopID = " & ShopID.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
+            ResetSelectedArticles = 0
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("cData.vb", "ResetSelectedArticles", My.Computer.Name, AppUser.Name, 0, 0, ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            ResetSelectedArticles = 0
         End Try
     End Function
 
@@ -116,12 +116,12 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             EpCom_OleDBCommand.CommandText = "UPDATE Customers SET Modified =  False  WHERE ShopID = " & ShopID.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
+            ResetModifiedCustomers = 0
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("cData.vb", "ResetModifiedCustomers", My.Computer.Name, AppUser.Name, 0, 0, ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            ResetModifiedCustomers = 0
         End Try
     End Function
 
@@ -134,12 +134,12 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             EpCom_OleDBCommand.CommandText = "UPDATE Customers SET Selected =  False  WHERE ShopID = " & ShopID.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
+            ResetSelectedCustomers = 0
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("cData.vb", "ResetSelectedCustomers", My.Computer.Name, AppUser.Name, 0, 0, ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            ResetSelectedCustomers = 0
         End Try
     End Function
 
@@ -174,6 +174,7 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Selected = " & SelectedState & "  WHERE Id = " & Article.Id.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
             Article.OK = True
+            SelectArticle = 0
 
         Catch ex As Exception
             Article.OK = False
@@ -181,7 +182,6 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cData.vb", "SelectArticle", My.Computer.Name, AppUser.Name, 0, 0, ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            SelectArticle = 0
         End Try
     End Function
 
@@ -216,13 +216,13 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandText = "UPDATE Scales SET Selected = " & SelectedState & "  WHERE Id = " & Scale.Id.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
             Scale.OK = True
+            SelectScale = 0
         Catch ex As Exception
             Scale.OK = False
             mOk = False
             iLog.SaveErrLog("cData.vb", "SelectScale", My.Computer.Name, AppUser.Name, 0, 0, ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            SelectScale = 0
         End Try
     End Function
 
