@@ -11,7 +11,7 @@ Partial Public Class cDatabase
 
     Public Function GetPluFamily(ByVal Family As cFamily, ByVal PluID As Long) As Long
         If AppLogEnabled Then iLog.SaveAppLog("cDatabase.vb", "GetPluFamily", "", "", "", Nothing)
-        If Not IsConnected Then Exit Function
+        If Not IsConnected Then Return -1
 
         Try
             EpCom_OleDBCommand = New OleDb.OleDbCommand
