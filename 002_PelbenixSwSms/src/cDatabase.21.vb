@@ -125,9 +125,8 @@ Partial Public Class cDatabase
             mOk = False
             PublicVariables.iLog.SaveErrLog("cDatabase.vb", "DeleteLabel", My.Computer.Name, PublicVariables.AppUser.Name, 0, 0, ex.Source, ex.Message)
             Return -1
-        Finally
-            DeleteLabel = 0
         End Try
+        Return 0
     End Function
 
     Public Function DeleteArticle(Article As cArticle, ByVal DeleteAlsoIngredients As Boolean) As Long
@@ -181,10 +180,12 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand = New OleDbCommand
             EpCom_OleDBCommand.CommandType = System.Data.CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
-            ' Runs whatever cond holds, so afterwards no FamiliesPLU row refers to this article,
+            ' Runs only while cond is False, so then no FamiliesPLU row refers to this article,
             ' not just the row for Article.Family.
+            If Not cond Then
             EpCom_OleDBCommand.CommandText = "DELETE FROM FamiliesPLU " & " WHERE ArticleID = " & Article.Id.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
+            End If
 
             '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
             'Guarda se va preso in Scale
@@ -206,10 +207,13 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             ' Likewise removes every ScalesPLU row for the article, not only the one for
             ' Article.Scale.
+            If Not cond Then
             EpCom_OleDBCommand.CommandText = "DELETE FROM ScalesPLU " & " WHERE ArticleID = " & Article.Id.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
+            End If
 
 
+            If Not cond Then
             If (DeleteAlsoIngredients) Then
                 EpCom_OleDBCommand = New OleDbCommand
                 EpCom_OleDBCommand.CommandType = System.Data.CommandType.Text
@@ -232,6 +236,7 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             EpCom_OleDBCommand.CommandText = "DELETE FROM ArticleTextBlocks " & " WHERE ArticleID = " & Article.Id.ToString
             EpCom_OleDBCommand.ExecuteNonQuery()
+            End If
 
             ' The Articles row is removed only when SectionsPLU, FamiliesPLU and ScalesPLU each
             ' held at most one row for it before the deletes. An article linked to two sections
@@ -251,9 +256,8 @@ Partial Public Class cDatabase
             mOk = False
             PublicVariables.iLog.SaveErrLog("cData.vb", "DeleteArticle", My.Computer.Name, PublicVariables.AppUser.Name, 0, 0, ex.Source, ex.Message)
             Return -1
-        Finally
-            DeleteArticle = 0
         End Try
+        Return 0
     End Function
 
     Public Function DeleteCustomer(Customer As Customer) As Long
@@ -288,9 +292,8 @@ Partial Public Class cDatabase
             mOk = False
             PublicVariables.iLog.SaveErrLog("cData.vb", "DeleteCustomer", My.Computer.Name, PublicVariables.AppUser.Name, 0, 0, ex.Source, ex.Message)
             Return -1
-        Finally
-            DeleteCustomer = 0
         End Try
+        Return 0
     End Function
 
 #End Region
@@ -347,9 +350,8 @@ Partial Public Class cDatabase
             mOk = False
             PublicVariables.iLog.SaveErrLog("cDatabase.vb", "ListShops", My.Computer.Name, PublicVariables.AppUser.Name, 0, 0, ex.Source, ex.Message)
             Return -1
-        Finally
-            ListShops = 0
         End Try
+        Return 0
     End Function
 
     Public Function ListSections(LV As ListView, DepartmentID As Long) As Long
@@ -411,9 +413,8 @@ Partial Public Class cDatabase
             mOk = False
             PublicVariables.iLog.SaveErrLog("cDatabase.vb", "ListSections", My.Computer.Name, PublicVariables.AppUser.Name, 0, 0, ex.Source, ex.Message)
             Return -1
-        Finally
-            ListSections = 0
         End Try
+        Return 0
     End Function
 
     Public Function GetSection(Section As cSection) As Long
@@ -443,9 +444,8 @@ Partial Public Class cDatabase
             mOk = False
             PublicVariables.iLog.SaveErrLog("cDatabase.vb", "GetSection", My.Computer.Name, PublicVariables.AppUser.Name, 0, 0, ex.Source, ex.Message)
             Return -1
-        Finally
-            GetSection = 0
         End Try
+        Return 0
     End Function
 
 #End Region
