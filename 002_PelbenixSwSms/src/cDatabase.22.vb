@@ -34,6 +34,7 @@ Partial Public Class cDatabase
                     Shop.Name = Trim(.Item("Name"))
                 End With
             End If
+            GetShop = 0
 
         Catch ex As Exception
             With ex
@@ -45,7 +46,6 @@ Partial Public Class cDatabase
                 Return -1
             End With
         Finally
-            GetShop = 0
         End Try
     End Function
 
