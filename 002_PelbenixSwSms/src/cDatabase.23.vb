@@ -156,7 +156,7 @@ Partial Public Class cDatabase
 
 
         Finally
-            GetLabel = 0
+            If GetLabel <> -1 Then GetLabel = 0
         End Try
 
     End Function
