@@ -423,20 +423,20 @@ Partial Public Class cDatabase
 
       Try
 
-        ' MAX over no rows yields DBNull, and adding 1 to it throws, which the inner handler turns
-        ' into 1.
-        Return EpCom_OleDBCommand.ExecuteScalar + 1
+        ' MAX over no rows yields DBNull, which means the scale has no articles, so the answer is 1.
+        Dim MaxPLU As Object = EpCom_OleDBCommand.ExecuteScalar
+        If MaxPLU Is Nothing OrElse IsDBNull(MaxPLU) Then Return 1
+        Return MaxPLU + 1
 
       Catch ex As Exception
-        ' Any failure while executing, not only the empty case, ends here, returns 1 and is not
-        ' logged.
-        Return 1
+        ' Any failure while executing is passed on to the outer handler, which logs it and
+        ' returns -1.
+        Throw
       End Try
 
 
     Catch ex As Exception
-      ' Reached only when setting up the command fails; query errors are caught by the inner
-      ' handler.
+      ' Reached when setting up or executing the command fails.
       mOk = False
       PublicVariables.iLog.SaveErrLog("cDatabase.vb", "GetNextFreePLUNumber", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
       Return -1
