@@ -26,14 +26,15 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandType = CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             Try
-                ' MAX over no linked rows gives DBNull, and DBNull + 1 throws, so an empty scale
-                ' falls to the inner Catch and starts at 1. Otherwise the number is the highest
-                ' plus one, e.g. 41 gives 42.
-                GetNextFreeCustomerNumber = EpCom_OleDBCommand.ExecuteScalar + 1
+                ' MAX over no linked rows gives DBNull, so an empty scale starts at 1. Otherwise
+                ' the number is the highest plus one, e.g. 41 gives 42.
+                Dim MaxNumber As Object = EpCom_OleDBCommand.ExecuteScalar
+                If IsDBNull(MaxNumber) Then MaxNumber = 0
+                GetNextFreeCustomerNumber = MaxNumber + 1
             Catch ex As Exception
-                ' Any failure of the query itself also lands here, so this function yields 1
-                ' rather than -1 for it.
-                GetNextFreeCustomerNumber = 1
+                ' Any failure of the query itself is passed on, so this function yields -1
+                ' for it.
+                Throw
             End Try
         Catch ex As Exception
             mOk = False
@@ -66,11 +67,12 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandType = CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             Try
-                ' An empty section yields DBNull, the addition throws, and the Catch starts
-                ' numbering at 1.
-                GetNextFreePLUNumberInSection = EpCom_OleDBCommand.ExecuteScalar + 1
+                ' An empty section yields DBNull, and numbering starts at 1.
+                Dim MaxNumber As Object = EpCom_OleDBCommand.ExecuteScalar
+                If IsDBNull(MaxNumber) Then MaxNumber = 0
+                GetNextFreePLUNumberInSection = MaxNumber + 1
             Catch ex As Exception
-                GetNextFreePLUNumberInSection = 1
+                Throw
             End Try
         Catch ex As Exception
             mOk = False
@@ -228,8 +230,8 @@ Partial Public Class cDatabase
 
         Try
             If LV IsNot Nothing Then
-                ' Hidden while columns and rows are rebuilt and shown again only after the loop
-                ' completes.
+                ' Hidden while columns and rows are rebuilt and shown again when the call
+                ' ends.
                 LV.Visible = False
                 LV.Clear()
                 LV.Columns.Clear()
@@ -285,7 +287,8 @@ Partial Public Class cDatabase
 
             ListFamilies = -1
         Finally
-            ListFamilies = 0
+            If ListFamilies <> -1 Then ListFamilies = 0
+            If LV IsNot Nothing Then LV.Visible = True
 
         End Try
     End Function
@@ -443,7 +446,7 @@ Partial Public Class cDatabase
 
             ListScales = -1
         Finally
-            ListScales = 0
+            If ListScales <> -1 Then ListScales = 0
 
         End Try
     End Function
