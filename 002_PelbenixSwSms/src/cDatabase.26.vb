@@ -154,7 +154,7 @@ Partial Public Class cDatabase
                         End Select
                     End If
                 Next
-                LV.Visible = True
+                If LV IsNot Nothing Then LV.Visible = True
 
                 Return 0
             Catch ex As Exception
@@ -257,7 +257,7 @@ Partial Public Class cDatabase
                         End With
                     End If
                 Next
-                LV.Visible = True
+                If LV IsNot Nothing Then LV.Visible = True
 
                 Return 0
             Catch ex As Exception
@@ -267,6 +267,7 @@ Partial Public Class cDatabase
                 xcp = Nothing
                 Return -1
             Finally
+                If LV IsNot Nothing Then LV.Visible = True
 
             End Try
         End If
@@ -384,7 +385,7 @@ Partial Public Class cDatabase
                         End With
                     End If
                 Next
-                LV.Visible = True
+                If LV IsNot Nothing Then LV.Visible = True
 
                 Return 0
             Catch ex As Exception
