@@ -76,12 +76,11 @@ Partial Public Class cDatabase
             Next
 
             If Not LV Is Nothing Then LV.Visible = True
+            ListLabels = 0
         Catch e As Exception
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListLabels", My.Computer.Name, AppUser.Name, "0", "0", e.Source, e.Message, Nothing)
             Return -1
-        Finally
-            ListLabels = 0
         End Try
     End Function
 
@@ -196,12 +195,11 @@ Partial Public Class cDatabase
             Next
 
             If Not LV Is Nothing Then LV.Visible = True
+            ListOffers = 0
         Catch e As Exception
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListOffers", My.Computer.Name, AppUser.Name, "0", "0", e.Source, e.Message, Nothing)
             Return -1
-        Finally
-            ListOffers = 0
         End Try
     End Function
 
@@ -271,12 +269,11 @@ Partial Public Class cDatabase
             Next
 
             If Not LV Is Nothing Then LV.Visible = True
+            ListCustomers = 0
         Catch e As Exception
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListCustomers", My.Computer.Name, AppUser.Name, "0", "0", e.Source, e.Message, Nothing)
             Return -1
-        Finally
-            ListCustomers = 0
         End Try
     End Function
 
@@ -377,13 +374,12 @@ Partial Public Class cDatabase
             Next
 
             If Not LV Is Nothing Then LV.Visible = True
+            ListTraceability = 0
         Catch e As Exception
             Debug.Print(e.Message)
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListTraceability", My.Computer.Name, AppUser.Name, "0", "0", e.Source, e.Message, Nothing)
             Return -1
-        Finally
-            ListTraceability = 0
         End Try
     End Function
 
