@@ -127,14 +127,13 @@ Partial Public Class cDatabase
                 End If
             Next
             If LV Is Nothing = False Then LV.Visible = True
+            ListFreeTexts = 0
 
         Catch ex As Exception
             ' The failure is kept in mOk for the class as well as returned as -1.
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListFreeTexts", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            ListFreeTexts = 0
         End Try
     End Function
 
@@ -295,13 +294,12 @@ Partial Public Class cDatabase
             Next
             ' This is reached only when every row was added without error.
             If LV Is Nothing = False Then LV.Visible = True
+            ListHeadingsLegends = 0
 
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListHeadingsLegends", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            ListHeadingsLegends = 0
         End Try
     End Function
 
