@@ -39,13 +39,13 @@ Partial Public Class cDatabase
                 EpCom_OleDBDAdapter.Fill(EpCom_DataSet, "Articles")
                 Me.ListArticles(LV, False)
                 LV.Visible = True
+                ListArticles_Family = 0
 
             Catch ex As Exception
                 mOk = False
                 iLog.SaveErrLog("cDatabase.vb", "ListArticles_Family", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
                 Return -1
             Finally
-                ListArticles_Family = 0
             End Try
 
         End If
@@ -88,13 +88,13 @@ Partial Public Class cDatabase
                 EpCom_OleDBDAdapter.SelectCommand = EpCom_OleDBCommand
                 EpCom_OleDBDAdapter.Fill(EpCom_DataSet, "Ingredients")
                 Me.ListIngredients(LV, False)
+                ListIngredients_Scale = 0
 
             Catch ex As Exception
                 mOk = False
                 iLog.SaveErrLog("cDatabase.vb", "ListIngredients_Scale", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
                 Return -1
             Finally
-                ListIngredients_Scale = 0
             End Try
 
         End If
@@ -129,13 +129,13 @@ Partial Public Class cDatabase
                 EpCom_OleDBDAdapter.SelectCommand = EpCom_OleDBCommand
                 EpCom_OleDBDAdapter.Fill(EpCom_DataSet, "Articles")
                 Me.ListArticles(LV, False)
+                ListArticles_Scale = 0
 
             Catch ex As Exception
                 mOk = False
                 iLog.SaveErrLog("cDatabase.vb", "ListArticles_Scale", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
                 Return -1
             Finally
-                ListArticles_Scale = 0
             End Try
 
         End If
@@ -172,6 +172,7 @@ Partial Public Class cDatabase
                 EpCom_OleDBDAdapter.SelectCommand = EpCom_OleDBCommand
                 EpCom_OleDBDAdapter.Fill(EpCom_DataSet, "Articles")
                 Me.ListArticles(LV, False)
+                ListArticles_Section = 0
 
 
             Catch ex As Exception
@@ -179,7 +180,6 @@ Partial Public Class cDatabase
                 iLog.SaveErrLog("cDatabase.vb", "ListArticles_Section", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
                 Return -1
             Finally
-                ListArticles_Section = 0
             End Try
 
         End If
@@ -221,13 +221,13 @@ Partial Public Class cDatabase
                 ' Fill adds rows to an existing Articles table in DS instead of replacing it, so
                 ' the caller should pass a fresh or emptied DataSet.
                 EpCom_OleDBDAdapter.Fill(DS, "Articles")
+                GetScalesPLUsToSend = 0
 
             Catch ex As Exception
                 mOk = False
                 iLog.SaveErrLog("cDatabase.vb", "GetPLUsToSend", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
                 Return -1
             Finally
-                GetScalesPLUsToSend = 0
             End Try
 
         End If
@@ -240,7 +240,8 @@ Partial Public Class cDatabase
 
         If Me.IsConnected = False Then
 
-            Return Nothing
+            Scale.OK = False
+            Return -1
 
         Else
 
