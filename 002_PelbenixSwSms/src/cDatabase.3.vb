@@ -19,10 +19,9 @@ Partial Public Class cDatabase
             PublicVariables.iLog.SaveAppLog("cDatabase.vb", "UpdateToVersion2", "", "", "", Nothing)
         End If
 
-        ' When IsConnected is False, nothing is changed. Returning Nothing from a Long function
-        ' gives 0.
+        ' When IsConnected is False, nothing is changed and -1 is returned.
         If IsConnected = False Then
-            Return Nothing
+            Return -1
         End If
 
         ' Every statement below has its own empty Catch, so this outer handler only sees failures
@@ -586,7 +585,7 @@ Partial Public Class cDatabase
                                             PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            UpdateToVersion2 = 0
+            If UpdateToVersion2 <> -1 Then UpdateToVersion2 = 0
         End Try
 
     End Function
