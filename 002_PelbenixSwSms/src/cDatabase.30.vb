@@ -110,6 +110,7 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             EpCom_OleDBDAdapter.SelectCommand = EpCom_OleDBCommand
             EpCom_OleDBDAdapter.Fill(DS, "Customers")
+            GetScalesCustomersToSend = 0
         Catch ex As Exception
             Dim e As Exception = ex
             mOk = False
@@ -117,7 +118,6 @@ Partial Public Class cDatabase
             e = Nothing
             Return -1
         Finally
-            GetScalesCustomersToSend = 0
         End Try
     End Function
     ''' <summary>
@@ -180,6 +180,7 @@ Partial Public Class cDatabase
                 Family.Name = Trim(row.Item("Name"))
                 Family.Number = row.Item("FamilyNumber")
             End If
+            GetFamily = 0
 
         Catch ex As Exception
             Dim e As Exception = ex
@@ -188,7 +189,6 @@ Partial Public Class cDatabase
             e = Nothing
             Return -1
         Finally
-            GetFamily = 0
         End Try
     End Function
 
@@ -372,6 +372,7 @@ Partial Public Class cDatabase
                     End If
                 Next
             End If
+            GetShopStructure = 0
         Catch ex As Exception
             Dim e As Exception = ex
             mOk = False
@@ -379,7 +380,6 @@ Partial Public Class cDatabase
             e = Nothing
             Return -1
         Finally
-            GetShopStructure = 0
         End Try
     End Function
     ''' <summary>
@@ -406,6 +406,7 @@ Partial Public Class cDatabase
 
             ' Reached only when neither call threw an exception.
             mOk = True
+            CopyCustomer = 0
         Catch ex As Exception
             Dim e As Exception = ex
             mOk = False
@@ -413,7 +414,6 @@ Partial Public Class cDatabase
             e = Nothing
             Return -1
         Finally
-            CopyCustomer = 0
         End Try
 
     End Function
