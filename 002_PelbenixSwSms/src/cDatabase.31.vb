@@ -53,7 +53,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyArticle", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopyArticle = 0
+            If mOk Then CopyArticle = 0
         End Try
 
     End Function
@@ -133,7 +133,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyArticlesDescription", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopyArticlesDescription = 0
+            If mOk Then CopyArticlesDescription = 0
         End Try
 
     End Function
@@ -422,7 +422,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyFamily", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopyFamily = 0
+            If mOk Then CopyFamily = 0
         End Try
 
     End Function
@@ -570,7 +570,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyScale", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopyScale = 0
+            If mOk Then CopyScale = 0
         End Try
 
     End Function
@@ -638,7 +638,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopySection", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopySection = 0
+            If mOk Then CopySection = 0
         End Try
 
     End Function
