@@ -17,6 +17,7 @@ Partial Public Class cDatabase
         ' Each statement below has its own Try with an empty Catch. A failure, such as a table
         ' that already exists on a repeated run, is dropped and the remaining steps still run.
         Try
+            UpdateToVersion3 = 0
 
             EpCom_OleDBCommand = New OleDbCommand
             EpCom_OleDBCommand.CommandType = CommandType.Text
@@ -108,7 +109,6 @@ Partial Public Class cDatabase
             Return -1
 
         Finally
-            UpdateToVersion3 = 0
 
         End Try
 
@@ -129,10 +129,10 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandType = CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
 
-            ' The three CREATE TABLE statements have no catch of their own. If one fails, for
-            ' example because Tickets already exists on a repeated run, control jumps to the outer
-            ' Catch. The Scales columns, the defaults and the version update are then all skipped
-            ' and -1 is returned.
+            ' Each CREATE TABLE statement has its own catch. If one fails, for example because
+            ' Tickets already exists on a repeated run, it is skipped and the Scales columns, the
+            ' defaults and the version update still run.
+            Try
             EpCom_OleDBCommand.CommandText = "CREATE TABLE Tickets(ID COUNTER NOT NULL PRIMARY KEY," + _
                                              "TicketType Long, " + _
                                              "TicketNumber Long ," + _
@@ -157,7 +157,11 @@ Partial Public Class cDatabase
                                              "Modified Bit)"
 
             EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+
+            End Try
             '////////////////////////////////////////////////////////////////
+            Try
             EpCom_OleDBCommand.CommandText = "CREATE TABLE TicketItems(ID COUNTER NOT NULL PRIMARY KEY," + _
                                  "TicketId Long REFERENCES Tickets(ID), " + _
                                  "ItemNumber Long," + _
@@ -178,15 +182,22 @@ Partial Public Class cDatabase
             ' Must run after Tickets is created, since TicketId references Tickets(ID). Jet then
             ' refuses to delete a ticket while items still point to it.
             EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+
+            End Try
             '////////////////////////////////////////////////////////////////
+            Try
             EpCom_OleDBCommand.CommandText = "CREATE TABLE ScalesTickets(ID COUNTER NOT NULL PRIMARY KEY," + _
                                              "ShopID Long REFERENCES Shops(ID)," + _
                                              "ScaleID Long  REFERENCES Scales(ID)," + _
                                              "TicketId Long REFERENCES Tickets(ID))"
 
-            ' Needs Shops, Scales and Tickets to exist. A failure here also aborts the rest of
-            ' this step.
+            ' Needs Shops, Scales and Tickets to exist. A failure here is skipped and the rest of
+            ' this step still runs.
             EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+
+            End Try
             '////////////////////////////////////////////////////////////////
 
             ' nuevos elementos en la tabla Scales
