@@ -146,94 +146,165 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandType = CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
 
-            ' All twenty ALTERs share this Try, so the first failure, such as Description21
-            ' already existing on a rerun, skips the remaining columns and the blanking UPDATE
-            ' below. On a partly upgraded table, the later Description columns are then never
-            ' added.
+            ' Each of the twenty ALTERs has its own Try, so a column that already exists, such
+            ' as Description21 on a rerun, does not stop the remaining columns from being added.
+            ' Each new column is filled with '' in every existing row, so old rows start with
+            ' empty text rather than Null.
             Try
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description21 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description22 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description23 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description24 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description25 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description26 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description27 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description28 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description29 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description30 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description31 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description32 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description33 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description34 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description35 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description36 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description37 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description38 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description39 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-                EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description40 Text(25)"
-                EpCom_OleDBCommand.ExecuteNonQuery()
-
-                ' Runs only once all twenty columns were added. It fills them with '' in every
-                ' existing Articles row, so old rows start with empty text rather than Null.
                 Try
-                    EpCom_OleDBCommand.CommandText = _
-                        "UPDATE Articles SET " _
-                        & "Description21 = '', " _
-                        & " Description22 = '', " _
-                        & " Description23 = '', " _
-                        & " Description24 = '', " _
-                        & " Description25 = '', " _
-                        & " Description26 = '', " _
-                        & " Description27 = '', " _
-                        & " Description28 = '', " _
-                        & " Description29 = '', " _
-                        & " Description30 = '', " _
-                        & " Description31 = '', " _
-                        & " Description32 = '', " _
-                        & " Description33 = '', " _
-                        & " Description34 = '', " _
-                        & " Description35 = '', " _
-                        & " Description36 = '', " _
-                        & " Description37 = '', " _
-                        & " Description38 = '', " _
-                        & " Description39 = '', " _
-                        & " Description40 = '' "
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description21 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description21 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description22 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description22 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description23 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description23 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description24 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description24 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description25 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description25 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description26 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description26 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description27 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description27 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description28 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description28 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description29 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description29 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description30 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description30 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description31 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description31 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description32 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description32 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description33 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description33 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description34 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description34 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description35 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description35 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description36 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description36 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description37 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description37 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description38 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description38 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description39 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description39 = ''"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                Catch ex
+                End Try
+                Try
+                    EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description40 Text(25)"
+                    EpCom_OleDBCommand.ExecuteNonQuery()
+                    EpCom_OleDBCommand.CommandText = "UPDATE Articles SET Description40 = ''"
                     EpCom_OleDBCommand.ExecuteNonQuery()
                 Catch ex
                 End Try
             Catch ex
-                ' Only the first failure of the grouped ALTERs reaches here. It goes to the debug
-                ' output, not to the error log.
+                ' A failure here goes to the debug output, not to the error log.
                 Debug.Print(ex.Message)
             End Try
 
 
             ' Traceability must exist before the two link tables and Articles.TraceabilityId
             ' below, because they all reference Traceability(ID). If it already exists, the error
-            ' is only printed and those steps still proceed.
+            ' is only printed and those steps still proceed. If it is still missing, the error
+            ' is passed to the outer handler and the version is not stamped.
             Try
                 EpCom_OleDBCommand.CommandText = _
                     "CREATE TABLE Traceability(" _
@@ -285,6 +356,8 @@ Partial Public Class cDatabase
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex
                 Debug.Print(ex.Message)
+                EpCom_OleDBCommand.CommandText = "SELECT COUNT(*) FROM Traceability"
+                EpCom_OleDBCommand.ExecuteScalar()
             End Try
 
             Try
