@@ -6,6 +6,19 @@ Partial Public Class cDatabase
 #End Region
 
     ''' <summary>
+    ''' True when a query naming the column runs, that is, when the table has the column.
+    ''' </summary>
+    Private Function ColumnExists(ByVal tableName As String, ByVal columnName As String) As Boolean
+        Try
+            EpCom_OleDBCommand.CommandText = "SELECT " & columnName & " FROM " & tableName & " WHERE ID = 0"
+            EpCom_OleDBCommand.ExecuteScalar()
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Returns 0 when done or when there is no connection, and -1 only if an error escapes the
     ''' inner Try blocks, in which case mOk is set to False.
     ''' </summary>
@@ -21,12 +34,13 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandType = CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
 
-            ' Each step has its own Try, so a failed ALTER, such as when the column already
-            ' exists, does not stop the later tables or the version update.
+            ' Each step has its own Try, so an ALTER that fails because the column already
+            ' exists does not stop the later tables or the version update.
             Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Families ADD COLUMN Expanded BIT "
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
+                If Not ColumnExists("Families", "Expanded") Then Throw
             End Try
             Try
                 ' Clears the flag on every row, including rows that existed before the column was
@@ -40,6 +54,7 @@ Partial Public Class cDatabase
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Scales ADD COLUMN Expanded BIT "
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
+                If Not ColumnExists("Scales", "Expanded") Then Throw
             End Try
             Try
                 EpCom_OleDBCommand.CommandText = "UPDATE Scales SET Expanded = 0 "
@@ -51,6 +66,7 @@ Partial Public Class cDatabase
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Sections ADD COLUMN Expanded BIT "
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
+                If Not ColumnExists("Sections", "Expanded") Then Throw
             End Try
             Try
                 EpCom_OleDBCommand.CommandText = "UPDATE Sections SET Expanded = 0 "
@@ -62,6 +78,7 @@ Partial Public Class cDatabase
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Shops ADD COLUMN Expanded BIT "
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
+                If Not ColumnExists("Shops", "Expanded") Then Throw
             End Try
             Try
                 EpCom_OleDBCommand.CommandText = "UPDATE Shops SET Expanded = 0 "
