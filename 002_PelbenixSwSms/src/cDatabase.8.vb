@@ -615,8 +615,8 @@ Partial Public Class cDatabase
                     Dim iKapa As Exception = ex
                     iLog.SaveErrLog("cDatabase.vb", "Connect", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
                     iKapa = Nothing
-                    Connect = -1
                 End If
+                Connect = -1
 
             End Try
 
