@@ -41,11 +41,11 @@ Partial Public Class cDatabase
             ' The event is raised only after Close succeeds. A failing Close is logged and no
             ' event is raised.
             RaiseEvent DBDisConnected()
+            Result = 0
         Catch ex As Exception
             Call iLog.SaveErrLog("cDatabase.vb", "DisConnect", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Result = -1
         Finally
-            Result = 0
         End Try
 
         Return Result
@@ -75,6 +75,7 @@ Partial Public Class cDatabase
                 ' ADOX creates an empty Access file here. The OLE DB connection below then opens
                 ' that same file with the same connection string.
                 NewDbFile.Create(OleDBConnectionString)
+                CallByName(NewDbFile.ActiveConnection, "Close", CallType.Method)
                 EpCom_OleDBConnection.ConnectionString = OleDBConnectionString
                 EpCom_OleDBConnection.Open()
                 ' This is set before the next three calls because each of them exits at once when
@@ -446,13 +447,13 @@ Partial Public Class cDatabase
             ' later reads the newest such row.
             EpCom_OleDBCommand.CommandText = "INSERT INTO Version (AppVersion, DBVersion) VALUES ('','1.0')"
             EpCom_OleDBCommand.ExecuteNonQuery()
+            Result = 0
 
         Catch ex As Exception
             Debug.Print(ex.Message)
             Call iLog.SaveErrLog("cDatabase.vb", "CreateTables", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Result = -1
         Finally
-            Result = 0
         End Try
         Return Result
     End Function
@@ -499,6 +500,7 @@ Partial Public Class cDatabase
                 ' Verzia neexistuje  tabuľka je asi prázdna
                 Version.OK = False
             End If
+            Result = 0
         Catch ex As Exception
 
             Call iLog.SaveErrLog("cDatabase.vb", "ReadVersion", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
@@ -507,7 +509,6 @@ Partial Public Class cDatabase
             ' an empty table and for a read error.
             Version.OK = False
         Finally
-            Result = 0
         End Try
 
         Return Result
