@@ -269,7 +269,7 @@ err_:
 
             Next
 
-            LV.Visible = True
+            If LV IsNot Nothing Then LV.Visible = True
 
         Catch ex As Exception
 
@@ -290,11 +290,9 @@ err_:
 
             Return (-1)
 
-        Finally
-
-            ListIngredients = 0
-
         End Try
+
+        ListIngredients = 0
 
     End Function
 
@@ -532,7 +530,7 @@ err_:
 
             Next
 
-            LV.Visible = True
+            If LV IsNot Nothing Then LV.Visible = True
 
         Catch ex As Exception
 
@@ -553,11 +551,9 @@ err_:
 
             Return (-1)
 
-        Finally
-
-            ListArticles = 0
-
         End Try
+
+        ListArticles = 0
 
     End Function
 
@@ -657,7 +653,7 @@ err_:
 
             Next
 
-            LV.Visible = True
+            If LV IsNot Nothing Then LV.Visible = True
 
         Catch ex As Exception
 
@@ -678,11 +674,9 @@ err_:
 
             Return (-1)
 
-        Finally
-
-            ListArticlesForDirectKeys = 0
-
         End Try
+
+        ListArticlesForDirectKeys = 0
 
     End Function
 
@@ -757,11 +751,9 @@ err_:
 
             Return (-1)
 
-        Finally
-
-            ListDirectKeys = 0
-
         End Try
+
+        ListDirectKeys = 0
 
     End Function
 
