@@ -115,17 +115,18 @@ Public Class cFamily
                 Formular = New frmFamily("ADD")
                 Formular.Family = Me
                 Formular.ShowDialog()
+                Formular.Dispose()
             End If
             '--------- save -------------
             If mOk = True Then
                 PublicVariables.DataStore.AddFamily(Me)
             Else
             End If
+            Add = 0
         Catch ex As Exception
             PublicVariables.iLog.SaveErrLog("cFamily.vb", "Add", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            Add = 0
         End Try
     End Function
 
@@ -152,12 +153,13 @@ Public Class cFamily
                 Node.Text = mName
             Else
             End If
+            Formular.Dispose()
             Formular = Nothing
+            Update = 0
         Catch ex As Exception
             PublicVariables.iLog.SaveErrLog("cFamily.vb", "Update", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            Update = 0
         End Try
     End Function
     '-------------------------------------------------------------
@@ -175,6 +177,7 @@ Public Class cFamily
                 PublicVariables.DataStore.GetFamily(Me)
             Else
             End If
+            FormularList.Dispose()
             FormularList = Nothing
         Catch ex As Exception
             PublicVariables.iLog.SaveErrLog("cScale.vb", "SelectFromList", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
