@@ -169,9 +169,8 @@ Public Class cHeadingLegend
         Catch ex As Exception
             PublicVariables.iLog.SaveErrLog("cVAT.vb", "Update", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            Update = 0
         End Try
+        Update = 0
     End Function
 
 
