@@ -1387,13 +1387,13 @@ Public Class cMUI
       ' on the same path.
       mLanguageDocumentWriter.Flush()
       mLanguageDocumentWriter.Close()
+      CreateLangXML = 0
     Catch g_Error As Exception
       mOk = False
       PublicVariables.iLog.SaveErrLog("cMUI.vb", "CreateLangXML", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0",
                                       g_Error.Source, g_Error.Message, Nothing)
       Return -1
     Finally
-      CreateLangXML = 0
     End Try
   End Function
 
@@ -1466,7 +1466,9 @@ Public Class cMUI
       Else
       End If
 
+      FormularList.Dispose()
       FormularList = Nothing
+      SelectLanguage = 0
 
     Catch g_Error As Exception
       mOk = False
@@ -1474,7 +1476,6 @@ Public Class cMUI
                                       g_Error.Source, g_Error.Message, Nothing)
       Return -1
     Finally
-      SelectLanguage = 0
     End Try
 
   End Function
@@ -1511,6 +1512,7 @@ Public Class cMUI
           Me.mLanguageDocument.Load(Me.mFilePath)
         End If
       End If
+      CreateDefaultLanguageFile = 0
 
     Catch g_Error As Exception
       mOk = False
@@ -1518,7 +1520,6 @@ Public Class cMUI
                                       g_Error.Source, g_Error.Message, Nothing)
       Return -1
     Finally
-      CreateDefaultLanguageFile = 0
     End Try
   End Function
 
