@@ -124,6 +124,7 @@ Public Class cOffers
             Formular = New frmOffers("UPDATE")
             Formular.Offers = Me
             Formular.ShowDialog()
+            Formular.Dispose()
             If mOk Then
                 DataStore.UpdateOffers(Me)
             Else
