@@ -132,14 +132,13 @@ Public Class cRole
             End Select
 
             Formular = Nothing
+            Add = 0
 
         Catch ex As Exception
             ' Failures are logged here and not rethrown, so callers see no exception from this
             ' method.
             iLog.SaveErrLog("cRole.vb", "Add", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            Add = 0
         End Try
     End Function
 
@@ -169,12 +168,11 @@ Public Class cRole
             End Select
 
             Formular = Nothing
+            Update = 0
 
         Catch ex As Exception
             iLog.SaveErrLog("cRole.vb", "Update", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            Update = 0
         End Try
     End Function
 
@@ -203,7 +201,9 @@ Public Class cRole
                 Case Windows.Forms.DialogResult.Cancel
                     mOk = False
             End Select
-            Formular = Nothing
+            List.Dispose()
+            List = Nothing
+            Choose = 0
 
         Catch ex As Exception
             ' OK is cleared first so that a failed choose reads as nothing chosen, even if an
@@ -211,8 +211,6 @@ Public Class cRole
             mOk = False
             iLog.SaveErrLog("cCategory.vb", "Choose", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            Choose = 0
         End Try
     End Function
 End Class
