@@ -1511,17 +1511,19 @@ Public Class cScale
 
     Public Function Add() As Long 'Adds a new Scale
         Try
+            Add = 0
             Formular = New frmScale("ADD")
             Formular.Balance = Me
             Formular.ShowDialog()
+            Formular.Dispose()
             ' mOk is set by the dialog. The scale is saved only when the dialog confirms it.
             If mOk Then
                 If mType = ScaleType.DallazaArgeo Then
                     ' New DallazaArgeo scales start with fixed memory for 1000 products and no
                     ' ingredient space. These defaults are set before the first save.
-                    mMemoryMode = DallazaScale.MemoryAllocationModes.FixedProducts
-                    mProductsCount = 1000
-                    mIngredientsPerPLUCount = 0 'Value 0 allocates zero space for all ingredients
+                    MemoryMode = DallazaScale.MemoryAllocationModes.FixedProducts
+                    ProductsCount = 1000
+                    IngredientsPerPLUCount = 0 'Value 0 allocates zero space for all ingredients
 
                 End If
 
@@ -1534,7 +1536,6 @@ Public Class cScale
             iLog.SaveErrLog("cScale.vb", "Add", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            Add = 0
         End Try
     End Function
 
@@ -1564,13 +1565,14 @@ Public Class cScale
                 mNode.Text = "[" & mNumber.ToString("00") & "] " & Trim(mName)
             End If
 
+            Formular.Dispose()
             Formular = Nothing
+            Update = 0
 
         Catch ex As System.Exception
             iLog.SaveErrLog("cScale.vb", "Update", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            Update = 0
         End Try
     End Function
 
@@ -1785,7 +1787,7 @@ Public Class cScale
             If mManualErasingTicketsAndTotals Then
                 ErrCode = EraseScalesTotals(True) 'Delete only new tickets
                 If ErrCode = 0 Then
-                    mConnectionError = True
+                    mConnectionError = False
                     mEventHandler.RaiseTicketsReadingFinishedEvent(mId, False, ErrCode)
                     Exit While
                 Else
@@ -1820,6 +1822,7 @@ Public Class cScale
             ' connection error.
             If ErrCode = 0 Then
                 Init = False
+                Try
                 Dim mTicket As New Ticket
 
                 mTicket.NumberOfItems = mCabTick0.nLines
@@ -1879,6 +1882,13 @@ Public Class cScale
                 ' once, for the whole batch, when the scale reports no more tickets.
                 PublicVariables.DataStore.AddTicket(mTicket, False, False)
                 Newtickets.Add(mTicket)
+                Catch ex As System.Exception
+                    iLog.SaveErrLog("cScale.vb", "bw_AutoTicketReadingHandler_DoWork", My.Computer.Name, My.User.Name, "0", "0", ex.Source, ex.Message, Nothing)
+                    Init = True
+                    mConnectionError = True
+                    mEventHandler.RaiseTicketsReadingFinishedEvent(mId, True, -1)
+                    Exit While
+                End Try
             ElseIf ErrCode = 4 Then
                 Debug.Print("No new ticket available ScaleID= " & mId.ToString)
                 Init = True
