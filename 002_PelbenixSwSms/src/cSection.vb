@@ -202,16 +202,17 @@ Public Class cSection
             Formular = New frmSection("ADD")
             Formular.Section = Me
             Formular.ShowDialog()
+            Formular.Dispose()
             If mOk Then
                 DataStore.AddSection(Me)
             Else
 
             End If
+            Add = 0
         Catch ex As Exception
             iLog.SaveErrLog("cScale.vb", "Add", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            Add = 0
         End Try
     End Function
     Public Function Delete() As Long
@@ -231,15 +232,16 @@ Public Class cSection
             Formular = New frmSection("UPDATE")
             Formular.Section = Me
             Formular.ShowDialog()
+            Formular.Dispose()
             If mOk Then
                 mNode.Text = mName
             End If
             Formular = Nothing
+            Update = 0
         Catch ex As Exception
             iLog.SaveErrLog("cScale.vb", "Update", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            Update = 0
         End Try
     End Function
     ''' <summary>
@@ -254,6 +256,7 @@ Public Class cSection
             DataStore.ListSections(FormularList.lvSections, PublicVariables.EpCom.SelectedShop.Id)
 
             FormularList.ShowDialog()
+            FormularList.Dispose()
             ' When the list dialog reports OK, this instance is reloaded through DataStore.
             If mOk Then
                 DataStore.GetSection(Me)
@@ -278,11 +281,11 @@ Public Class cSection
             ' OK copies the shop pick's result even when it is false, so cancelling the shop
             ' choice also clears this section's OK.
             mOk = mShop.OK
+            SelectShop = 0
         Catch ex As Exception
             iLog.SaveErrLog("cScale.vb", "SelectSection", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            SelectShop = 0
         End Try
     End Function
 
