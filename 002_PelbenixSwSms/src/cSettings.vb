@@ -377,7 +377,7 @@ Public Class cSettings
             Formular.Settings = Me
             Formular.ShowDialog()
             If mOk = True Then
-                Call Save()
+                Return Save()
             Else
 
             End If
@@ -390,6 +390,7 @@ Public Class cSettings
             sep = Nothing
             Return -1
         Finally
+            If Formular IsNot Nothing Then Formular.Dispose()
         End Try
     End Function
 
@@ -498,7 +499,7 @@ Public Class cSettings
             Catch ex As Exception
             End Try
             Try
-                mDefaultExportFileName = mSettingsDocument.SelectSingleNode("Application/DefaultExportFileName").InnerText
+                mDefaultExportFileName = mSettingsDocument.SelectSingleNode("Application/ExportFileName").InnerText
             Catch ex As Exception
             End Try
             Try
