@@ -29,6 +29,7 @@ Public Class cTare
 	''' after the dialog closes.
 	''' </summary>
 	Public Function Update() As Long
+		Update = 0
 		Try
             PublicVariables.DataStore.GetTares(Me)
 
@@ -47,8 +48,6 @@ Public Class cTare
 
 		Finally
 
-			Update = 0
-
 		End Try
 	End Function
 	''' <summary>
@@ -56,6 +55,7 @@ Public Class cTare
 	''' data store only when OK is True after the dialog closes.
 	''' </summary>
 	Public Function SelectTare(ByVal ScaleID As Long) As Long
+		SelectTare = 0
 		Try
             FormularList = New frmTares
             PublicVariables.DataStore.ListTares(FormularList.lvTares, 0, 0, ScaleID)
@@ -74,8 +74,6 @@ Public Class cTare
 			Return -1
 
 		Finally
-
-			SelectTare = 0
 
 		End Try
 	End Function
