@@ -138,7 +138,7 @@ Public Class cVAT
                             ex.Source, ex.Message, Nothing)
             Update = -1
         Finally
-            Update = 0
+            If Update <> -1 Then Update = 0
         End Try
     End Function
 
@@ -168,7 +168,7 @@ Public Class cVAT
                             ex.Source, ex.Message, Nothing)
             SelectVat = -1
         Finally
-            SelectVat = 0
+            If SelectVat <> -1 Then SelectVat = 0
         End Try
     End Function
 
@@ -194,7 +194,7 @@ Public Class cVAT
                             ex.Source, ex.Message, Nothing)
             ReadRates = -1
         Finally
-            ReadRates = 0
+            If ReadRates <> -1 Then ReadRates = 0
         End Try
     End Function
 
