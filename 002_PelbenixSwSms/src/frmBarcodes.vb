@@ -71,12 +71,11 @@ Public Class frmBarcodes
             Me.Label7.Text = EpCom.MUI.UiText(1152)
             Me.btnCancel.Text = EpCom.MUI.UiText(1153)
             Me.btnOk.Text = EpCom.MUI.UiText(1154)
+            ApplyMUITexts = 0
         Catch ex As Exception
             mOk = False
             PublicVariables.iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            ApplyMUITexts = 0
         End Try
     End Function
 
