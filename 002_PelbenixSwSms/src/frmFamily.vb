@@ -47,14 +47,13 @@ Public Class frmFamily
       Label1.Text = EpCom.MUI.UiText(1159)
       btnCancel.Text = EpCom.MUI.UiText(1160)
       btnOk.Text = EpCom.MUI.UiText(1161)
+      ApplyMUITexts = 0
     Catch ex As Exception
       Dim sm As Exception = ex
       mOk = False
       iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
       sm = Nothing
       Return -1
-    Finally
-      ApplyMUITexts = 0
     End Try
   End Function
 
