@@ -73,13 +73,13 @@ Public Class frmFreeTexts
             Me.btnCancel.Text = EpCom.MUI.UiText(1168)
             Me.btnOk.Text = EpCom.MUI.UiText(1169)
 
+            ApplyMUITexts = 0
+
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, AppUser.Name, _
                                         "0", "0", ex.Source, ex.Message)
             Return -1
-        Finally
-            ApplyMUITexts = 0
         End Try
 
     End Function
