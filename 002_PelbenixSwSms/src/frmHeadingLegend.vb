@@ -65,12 +65,11 @@ Public Class frmHeadingLegend
 
             btnCancel.Text = EpCom.MUI.UiText(1168)
             btnOk.Text = EpCom.MUI.UiText(1169)
+            ApplyMUITexts = 0
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            ApplyMUITexts = 0
         End Try
     End Function
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
@@ -80,7 +79,7 @@ Public Class frmHeadingLegend
         If EpCom.SelectedScale.Type = cScale.ScaleType.EuroScale Then
             mHeadingsLegends(1) = Trim(txtHeading1.Text)
             mHeadingsLegends(2) = Trim(txtHeading2.Text)
-            mHeadingsLegends(3) = txtHeading3.Text
+            mHeadingsLegends(3) = Trim(txtHeading3.Text)
             mHeadingsLegends(4) = Trim(txtHeading4.Text)
             mHeadingsLegends(5) = Trim(txtHeading5.Text)
 
@@ -109,7 +108,7 @@ Public Class frmHeadingLegend
             ' so their stored values come back trimmed.
             mHeadingsLegends(1) = ConvertToScaleChars(Trim(txtHeading1.Text))
             mHeadingsLegends(2) = ConvertToScaleChars(Trim(txtHeading2.Text))
-            mHeadingsLegends(3) = ConvertToScaleChars(txtHeading3.Text)
+            mHeadingsLegends(3) = ConvertToScaleChars(Trim(txtHeading3.Text))
             mHeadingsLegends(4) = ConvertToScaleChars(Trim(txtHeading4.Text))
             mHeadingsLegends(5) = ConvertToScaleChars(Trim(txtHeading5.Text))
 
