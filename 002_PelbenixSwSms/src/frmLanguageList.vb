@@ -75,13 +75,12 @@ Public Class frmLanguageList
             Me.Text = EpCom.MUI.UiText(1296)
             btnCancel.Text = EpCom.MUI.UiText(1173)
             btnOk.Text = EpCom.MUI.UiText(1174)
+            ApplyMUITexts = 0
 
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, AppUser.Name, 0, 0, ex.Source, ex.Message, Nothing)
             Return (-1)
-        Finally
-            ApplyMUITexts = 0
         End Try
     End Function
 #End Region
