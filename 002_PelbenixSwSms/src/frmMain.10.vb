@@ -204,11 +204,11 @@ Partial Public Class frmMain
                 TextBoxError = True
             End If
 
-            If Trim(txtCodePage.Text).Length = 0 Then
+            If Trim(txtCodePage.Text).Length = 0 Or Not (IsNumeric(txtCodePage.Text)) Then
                 TextBoxError = True
             End If
 
-            If Trim(txtPrinterLineLength.Text).Length = 0 Then
+            If Trim(txtPrinterLineLength.Text).Length = 0 Or Not (IsNumeric(txtPrinterLineLength.Text)) Then
                 TextBoxError = True
             End If
 
@@ -245,7 +245,9 @@ Partial Public Class frmMain
                 EpCom.SelectedScale.RemoveOnlyCharacters_Makcene = chkRemoveChars_Makcene.Checked
                 EpCom.SelectedScale.AutoTicketReading = chkAutomaticTicketReading.Checked
                 EpCom.SelectedScale.UseIntervalForTickets = chkInterval.Checked
-                EpCom.SelectedScale.UpdateInterval = CInt(txtInterval.Text)
+                If IsNumeric(txtInterval.Text) Then
+                    EpCom.SelectedScale.UpdateInterval = CInt(txtInterval.Text)
+                End If
                 EpCom.SelectedScale.StoreTicketsInFile = chkStoreInFile.Checked
                 EpCom.SelectedScale.FolderPath = txtTicketFolder.Text
                 EpCom.SelectedScale.FileNameStructure = txtFileStructure.Text
@@ -382,7 +384,9 @@ Partial Public Class frmMain
                     Scale.DecimalPlacePrice = txtDPPrice.Text
                 End If
                 Scale.UseIntervalForTickets = chkInterval.Checked
-                Scale.UpdateInterval = CInt(txtInterval.Text)
+                If IsNumeric(txtInterval.Text) Then
+                    Scale.UpdateInterval = CInt(txtInterval.Text)
+                End If
                 Scale.StoreTicketsInFile = chkStoreInFile.Checked
                 Scale.FolderPath = txtTicketFolder.Text
                 Scale.FileNameStructure = txtFileStructure.Text
@@ -507,7 +511,7 @@ Partial Public Class frmMain
 
     End Function
     Private Sub chkInterval_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkInterval.CheckedChanged
-        txtInterval.Enabled = chkInterval.Enabled
+        txtInterval.Enabled = chkInterval.Checked
     End Sub
     Private Sub NewTicketsTimer_Tick(sender As System.Object, e As System.EventArgs) Handles NewTicketsTimer.Tick
         ' Tickets arrive in EpCom.TicketListViewItems. Each one is inserted at the top so the

@@ -476,6 +476,8 @@ Public Class EuroScaleTests
         Main.tvNavigator.SelectedNode = Scale.Node
         Main.txtTicketFolder.Text = Folder
         Main.rbTextFileType_PDA.Checked = True
+        ' With automatic reading off, an empty interval box keeps the interval and the rest is saved.
+        Main.txtInterval.Text = ""
         Main.btnOk.PerformClick()
         Dim Number As Integer = CInt(Scale.Port)
         PutTicket(Scale, "1.txt", TicketLines(0, Number))
