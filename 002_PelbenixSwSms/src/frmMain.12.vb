@@ -285,11 +285,11 @@ Partial Public Class frmMain
             Dim MAXIngredientsPerPLUCount As Integer = PublicVariables.EpCom.SelectedScale.MAXIngredientsPerPLUCount
             Dim MAXProductsCount As Integer = PublicVariables.EpCom.SelectedScale.MAXProductsCount
             Dim MAXIngredientsCount As Integer = PublicVariables.EpCom.SelectedScale.MAXIngredientsCount
-            ' Uses the same comparison with the ingredient count as input. If count times per-PLU
-            ' limit fits in total ingredient memory, the products box gets the per-PLU limit.
+            ' The mirror of RecalculteDallazaIngredients. If count times the maximum product count
+            ' fits in total ingredient memory, the products box gets the maximum product count.
             ' Otherwise it gets the total divided by the count, rounded down.
-            If (Me.txtDallazaMemoryIngredientsCount.Tag * MAXIngredientsPerPLUCount) <= MAXIngredientsCount Then
-                Me.txtDallazaMemoryProductsCount.Text = MAXIngredientsPerPLUCount.ToString
+            If (Me.txtDallazaMemoryIngredientsCount.Tag * MAXProductsCount) <= MAXIngredientsCount Then
+                Me.txtDallazaMemoryProductsCount.Text = MAXProductsCount.ToString
             Else
                 Me.txtDallazaMemoryProductsCount.Text = Int(MAXIngredientsCount / Me.txtDallazaMemoryIngredientsCount.Tag)
             End If
