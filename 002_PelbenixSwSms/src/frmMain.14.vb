@@ -16,7 +16,12 @@ Partial Public Class frmMain
         ' Handlers come off the old controls before the panel is cleared and the list is rebuilt
         ' from the selected scale.
         RemoveTextBlocksDallazaEventHandlers()
+        Dim oldControls(panelLabelsScaleTextBlocks.Controls.Count - 1) As System.Windows.Forms.Control
+        panelLabelsScaleTextBlocks.Controls.CopyTo(oldControls, 0)
         panelLabelsScaleTextBlocks.Controls.Clear()
+        For Each oldControl As System.Windows.Forms.Control In oldControls
+            oldControl.Dispose()
+        Next
         TextBlock_Remove_Handler = New EventHandler(AddressOf TextBlockUIE1_Remove)
         TextBlock_ContentChanged_Handler = New EventHandler(AddressOf TextBlockUIE1_ContentChanged)
         If EpCom.SelectedScale.TextBlocks_Dallaza.Count <> 0 Then
@@ -139,13 +144,16 @@ Partial Public Class frmMain
                     Next
                 Else
                     ' Non-numeric text saves nothing, but the print format below is still rebuilt.
-                    ' CInt throws OverflowException for digit strings beyond the Integer range,
-                    ' for example "3000000000".
+                    ' Digit strings beyond the Integer range, for example "3000000000", also
+                    ' save nothing.
                     If IsNumeric(txtLabelHeight.Text) Then
-                        For Each txb As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
-                            txb.PrinterLabelHeight = CInt(txtLabelHeight.Text)
-                            DataStore.UpdateScaleTextBlock(txb)
-                        Next
+                        Try
+                            For Each txb As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
+                                txb.PrinterLabelHeight = CInt(txtLabelHeight.Text)
+                                DataStore.UpdateScaleTextBlock(txb)
+                            Next
+                        Catch ex As OverflowException
+                        End Try
                     End If
                 End If
                 Create_PrintFormat_Dallaza()
@@ -173,10 +181,13 @@ Partial Public Class frmMain
                     Next
                 Else
                     If IsNumeric(txtXpos.Text) Then
-                        For Each txb As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
-                            txb.Xpos = CInt(txtXpos.Text)
-                            DataStore.UpdateScaleTextBlock(txb)
-                        Next
+                        Try
+                            For Each txb As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
+                                txb.Xpos = CInt(txtXpos.Text)
+                                DataStore.UpdateScaleTextBlock(txb)
+                            Next
+                        Catch ex As OverflowException
+                        End Try
                     End If
                 End If
                 Create_PrintFormat_Dallaza()
@@ -202,10 +213,13 @@ Partial Public Class frmMain
                     Next
                 Else
                     If IsNumeric(txtSpacing.Text) Then
-                        For Each txb As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
-                            txb.LinesSpacing = CInt(txtSpacing.Text)
-                            DataStore.UpdateScaleTextBlock(txb)
-                        Next
+                        Try
+                            For Each txb As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
+                                txb.LinesSpacing = CInt(txtSpacing.Text)
+                                DataStore.UpdateScaleTextBlock(txb)
+                            Next
+                        Catch ex As OverflowException
+                        End Try
                     End If
                 End If
                 Create_PrintFormat_Dallaza()
@@ -232,12 +246,15 @@ Partial Public Class frmMain
                     Next
                 Else
                     If IsNumeric(txtFontSize.Text) Then
-                        For Each txb As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
-                            ' One typed number sets the horizontal and vertical factor alike; 2
-                            ' gives (2, 2).
-                            txb.FontSizeFactor = New System.Drawing.Point(CInt(txtFontSize.Text), CInt(txtFontSize.Text))
-                            DataStore.UpdateScaleTextBlock(txb)
-                        Next
+                        Try
+                            For Each txb As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
+                                ' One typed number sets the horizontal and vertical factor alike; 2
+                                ' gives (2, 2).
+                                txb.FontSizeFactor = New System.Drawing.Point(CInt(txtFontSize.Text), CInt(txtFontSize.Text))
+                                DataStore.UpdateScaleTextBlock(txb)
+                            Next
+                        Catch ex As OverflowException
+                        End Try
                     End If
                 End If
                 Create_PrintFormat_Dallaza()
@@ -263,10 +280,13 @@ Partial Public Class frmMain
                     Next
                 Else
                     If IsNumeric(txtYposStart.Text) Then
-                        For Each txb As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
-                            txb.YposStart = CInt(txtYposStart.Text)
-                            DataStore.UpdateScaleTextBlock(txb)
-                        Next
+                        Try
+                            For Each txb As TextBlock_Dallaza In EpCom.SelectedScale.TextBlocks_Dallaza
+                                txb.YposStart = CInt(txtYposStart.Text)
+                                DataStore.UpdateScaleTextBlock(txb)
+                            Next
+                        Catch ex As OverflowException
+                        End Try
                     End If
                 End If
                 Create_PrintFormat_Dallaza()
