@@ -416,6 +416,7 @@ Partial Public Class frmMain
 
             chkRotate90Deg.Text = PublicVariables.EpCom.MUI.UiText(1609)
             lblbLbelHeight.Text = PublicVariables.EpCom.MUI.UiText(1608)
+            ApplyMUITexts = 0
 
         Catch ex As Exception
             ' Records the failure in mOk. Nothing already assigned is undone, so the window can be
@@ -427,7 +428,6 @@ Partial Public Class frmMain
 
             Return -1
         Finally
-            ApplyMUITexts = 0
         End Try
 
     End Function 'ApplyMUITexts
