@@ -341,10 +341,9 @@ Partial Public Class frmMain
                 Dim sb As New Text.StringBuilder
                 sb.Append(csv)
 
-                ' Append mode: choosing an existing file adds the header and rows after its
-                ' current content instead of replacing it. Encoding.Default is the system ANSI
-                ' code page on .NET Framework.
-                Using streamwriterCtr As New IO.StreamWriter(i, True, System.Text.Encoding.Default)
+                ' Overwrite mode: choosing an existing file replaces its current content.
+                ' Encoding.Default is the system ANSI code page on .NET Framework.
+                Using streamwriterCtr As New IO.StreamWriter(i, False, System.Text.Encoding.Default)
                     streamwriterCtr.Write(sb.ToString)
                 End Using
             End If
@@ -446,8 +445,8 @@ Partial Public Class frmMain
                 Dim sb As New Text.StringBuilder
                 sb.Append(csv)
 
-                ' Same append and ANSI encoding behaviour as the plain export.
-                Using streamwriterCtr As New IO.StreamWriter(exportFileName, True, System.Text.Encoding.Default)
+                ' Same overwrite and ANSI encoding behaviour as the plain export.
+                Using streamwriterCtr As New IO.StreamWriter(exportFileName, False, System.Text.Encoding.Default)
                     streamwriterCtr.Write(sb.ToString)
                 End Using
 
@@ -464,7 +463,7 @@ Partial Public Class frmMain
             While inEx.InnerException IsNot Nothing
                 inEx = inEx.InnerException
             End While
-            iLog.SaveErrLog("frmMain.vb", "ExportPluTable_Extended", My.Computer.Name, My.User.Name, "0", "0", ex.Source, ex.Message, Nothing)
+            iLog.SaveErrLog("frmMain.vb", "ExportPluTable_Extended", My.Computer.Name, My.User.Name, "0", "0", inEx.Source, inEx.Message, Nothing)
             Return -1
         End Try
 
