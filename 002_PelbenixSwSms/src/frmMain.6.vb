@@ -189,9 +189,14 @@ Partial Public Class frmMain
                 End If
             End If
         Catch ex As Exception
-            ' An exception stops the deletion partway. Records already deleted stay deleted, and
-            ' only the cursor is restored, with no message.
+            ' An exception stops the deletion partway. Records already deleted stay deleted. The
+            ' progress window is closed, the error is shown and the list is reloaded.
+            For Each frmOwned As Form In Me.OwnedForms
+                If TypeOf frmOwned Is crstatus Then frmOwned.Close()
+            Next
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Mazanie poloziek")
+            PublicVariables.EpCom.ListArticles_Family(lvContent, PublicVariables.EpCom.SelectedFamily.Id)
         End Try
 
 
@@ -274,7 +279,12 @@ Partial Public Class frmMain
 
                     End If
                 Catch ex As Exception
+                    For Each frmOwned As Form In Me.OwnedForms
+                        If TypeOf frmOwned Is crstatus Then frmOwned.Close()
+                    Next
                     Me.Cursor = Cursors.Default
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Mazanie poloziek")
+                    PublicVariables.EpCom.ListLabels(lvContent)
                 End Try
 
             Case "CLI"
