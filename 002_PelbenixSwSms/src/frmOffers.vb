@@ -69,13 +69,13 @@ Public Class frmOffers
 
             btnCancel.Text = PublicVariables.EpCom.MUI.UiText(1181)
             btnOk.Text = PublicVariables.EpCom.MUI.UiText(1182)
+            ApplyMUITexts = 0
 
         Catch ex As Exception
             mOk = False
             PublicVariables.iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            ApplyMUITexts = 0
         End Try
     End Function
 
