@@ -213,9 +213,9 @@ Partial Public Class frmPrintFormBodyItems
               Case FormularItem.eItemAlignment.Middle
                 ' Middle and Right alignment read the control's Width, so positioning comes after
                 ' the draw call above.
-                oFormularItem.Left = (oFormularItem.ItemxPos * myCoef - oFormularItem.Width / 2) * mZoom
+                oFormularItem.Left = oFormularItem.ItemxPos * myCoef * mZoom - oFormularItem.Width / 2
               Case FormularItem.eItemAlignment.Right
-                oFormularItem.Left = (oFormularItem.ItemxPos * myCoef - oFormularItem.Width) * mZoom
+                oFormularItem.Left = oFormularItem.ItemxPos * myCoef * mZoom - oFormularItem.Width
             End Select
 
             ' Save the Width and Height
@@ -234,14 +234,13 @@ Partial Public Class frmPrintFormBodyItems
         ' This selects the blank entry so that no item starts selected.
         cboItems.SelectedIndex = 0
       End If
+      DisplayPrintFormBodyItems = 0
 
     Catch ex As Exception
       ' A failure to display clears OK and is logged instead of being raised to the caller.
       mOk = False
       PublicVariables.iLog.SaveErrLog("frmPrintFormItems.vb", "DisplayPrintFormBodyItems", My.Computer.Name, PublicVariables.AppUser.Name, Err.Erl, "0", ex.Source, ex.Message, Nothing)
       Return -1
-    Finally
-      DisplayPrintFormBodyItems = 0
     End Try
   End Function
 
