@@ -67,6 +67,7 @@ Partial Public Class frmPrintFormBodyItems
             cboFontSize.Items.Add(EpCom.MUI.UiText(1428))
             cboFontSize.Items.Add(EpCom.MUI.UiText(1429))
             lblLabelHeight.Text = EpCom.MUI.UiText(1448)
+            ApplyMUITexts = 0
 
         Catch ex As Exception
             ' mOk is set to False to mark the failure, and the error is logged with this
@@ -75,8 +76,6 @@ Partial Public Class frmPrintFormBodyItems
             iLog.SaveErrLog("frmPrintBodyItems.vb", "ApplyMUITexts",
                             My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            ApplyMUITexts = 0
         End Try
     End Function
     Private Sub btnCancel_Click(sender As Object, e As System.EventArgs) Handles btnCancel.Click
@@ -123,7 +122,7 @@ Partial Public Class frmPrintFormBodyItems
             ' The zoomed label may not fit. If it overflows, myCoef shrinks so the zoomed side
             ' equals the panel size minus 100. Example: myCoef 10, ItemWidth 80 and mZoom 1.5 give
             ' 1200 pixels; with a 900 pixel panel the factor is 800 / 1200, so myCoef becomes
-            ' about 6.67. Both checks use the sizes computed here, before either adjustment.
+            ' about 6.67. The height check uses the height after any width adjustment.
             Dim myWidth As Long = CLng(myCoef * mPrintForm.ItemWidth * mZoom)
             Dim myHeight As Long = CLng(myCoef * mPrintForm.ItemHeight * mZoom)
             If myWidth > panelWorkSpace.Width Then
@@ -131,6 +130,7 @@ Partial Public Class frmPrintFormBodyItems
                 Dim myFactor As Double = (myPanelWidth) / myWidth
                 myCoef *= myFactor
             End If
+            myHeight = CLng(myCoef * mPrintForm.ItemHeight * mZoom)
             If myHeight > panelWorkSpace.Height Then
                 Dim myPanelHeight As Long = panelWorkSpace.Height - 100
                 Dim myFactor As Double = (myPanelHeight) / myHeight
@@ -155,13 +155,12 @@ Partial Public Class frmPrintFormBodyItems
             ' This must run after ApplyMUITexts because it overwrites the translated captions of
             ' the free text menu entries.
             UpdateMenuTexts()
+            SetEnviroment = 0
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("FileName.vb", "SetEnviroment",
                 My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            SetEnviroment = 0
         End Try
     End Function
 
@@ -203,8 +202,17 @@ Partial Public Class frmPrintFormBodyItems
     ''' or CInt throws. Example: x 20, myCoef 4, mZoom 1.5 give Left 120 and ItemxPos 20.
     ''' </summary>
     Private Sub mPrintForm_BodyItemMouseUp(Item As FormularItem) Handles mPrintForm.BodyItemMouseUp
-        Item.Left = Int(CInt(txtItemxPos.Text) * myCoef * mZoom)
-        Item.ItemxPos = Math.Round((Item.Left / myCoef / mZoom))
+        Select Case Item.ItemAlignment
+            Case FormularItem.eItemAlignment.Middle
+                Item.Left = Int(CInt(txtItemxPos.Text) * myCoef * mZoom - Item.Width / 2)
+                Item.ItemxPos = Math.Round((Item.Left + Item.Width / 2) / myCoef / mZoom)
+            Case FormularItem.eItemAlignment.Right
+                Item.Left = Int(CInt(txtItemxPos.Text) * myCoef * mZoom - Item.Width)
+                Item.ItemxPos = Math.Round((Item.Left + Item.Width) / myCoef / mZoom)
+            Case Else
+                Item.Left = Int(CInt(txtItemxPos.Text) * myCoef * mZoom)
+                Item.ItemxPos = Math.Round((Item.Left / myCoef / mZoom))
+        End Select
         Item.Top = Int(CInt(txtItemyPos.Text) * myCoef * mZoom)
         Item.ItemyPos = Math.Round((Item.Top / myCoef / mZoom))
     End Sub
@@ -221,11 +229,11 @@ Partial Public Class frmPrintFormBodyItems
             Case FormularItem.eItemAlignment.Middle
                 ' Example for Middle alignment: Left 100, Width 40, myCoef 4 and mZoom 1 give 25 +
                 ' 5 = 30.
-                Item.ItemxPos = Int((Item.Left / myCoef) + (Item.Width / 2 / myCoef)) / mZoom
-                txtItemxPos.Text = Int((Item.Left / myCoef) + (Item.Width / 2 / myCoef)).ToString
+                Item.ItemxPos = Int((Item.Left / myCoef / mZoom) + (Item.Width / 2 / myCoef / mZoom))
+                txtItemxPos.Text = Int((Item.Left / myCoef / mZoom) + (Item.Width / 2 / myCoef / mZoom)).ToString
             Case FormularItem.eItemAlignment.Right
-                Item.ItemxPos = Int((Item.Left / myCoef) + (Item.Width / myCoef)) / mZoom
-                txtItemxPos.Text = Int((Item.Left / myCoef) + (Item.Width / myCoef)).ToString
+                Item.ItemxPos = Int((Item.Left / myCoef / mZoom) + (Item.Width / myCoef / mZoom))
+                txtItemxPos.Text = Int((Item.Left / myCoef / mZoom) + (Item.Width / myCoef / mZoom)).ToString
         End Select
 
         txtItemyPos.Text = Math.Round(Item.Top / myCoef / mZoom).ToString
@@ -280,9 +288,9 @@ Partial Public Class frmPrintFormBodyItems
                 Case FormularItem.eItemAlignment.Left
                     txtItemxPos.Text = Math.Round(Item.Left / myCoef / mZoom).ToString
                 Case FormularItem.eItemAlignment.Middle
-                    txtItemxPos.Text = Int(Item.Left / myCoef / mZoom + (Item.Width / 2 / myCoef)).ToString
+                    txtItemxPos.Text = Int(Item.Left / myCoef / mZoom + (Item.Width / 2 / myCoef / mZoom)).ToString
                 Case FormularItem.eItemAlignment.Right
-                    txtItemxPos.Text = Int(Item.Left / myCoef / mZoom + (Item.Width / myCoef)).ToString
+                    txtItemxPos.Text = Int(Item.Left / myCoef / mZoom + (Item.Width / myCoef / mZoom)).ToString
             End Select
 
             txtItemyPos.Text = Math.Round(.Top / myCoef / mZoom).ToString
