@@ -181,7 +181,7 @@ Partial Public Class frmPrintFormBodyItems
                         Case "U"
                             GetBitmap = New Bitmap(My.Resources.char_U_DW)
                         Case "V"
-                            GetBitmap = New Bitmap(My.Resources.char_U_DW)
+                            GetBitmap = New Bitmap(My.Resources.char_V_DW)
                         Case "W"
                             GetBitmap = New Bitmap(My.Resources.char_W_DW)
                         Case "X"
@@ -373,7 +373,7 @@ Partial Public Class frmPrintFormBodyItems
                         Case "U"
                             GetBitmap = New Bitmap(My.Resources.char_U_DWH)
                         Case "V"
-                            GetBitmap = New Bitmap(My.Resources.char_U_DWH)
+                            GetBitmap = New Bitmap(My.Resources.char_V_DWH)
                         Case "W"
                             GetBitmap = New Bitmap(My.Resources.char_W_DWH)
                         Case "X"

@@ -1168,6 +1168,20 @@ Namespace My.Resources
             End Get
         End Property
         
+        Friend ReadOnly Property char_V_DW() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("char_V_DW", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property char_V_DWH() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("char_V_DWH", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
         Friend ReadOnly Property char_V_N() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("char_V_N", resourceCulture)
