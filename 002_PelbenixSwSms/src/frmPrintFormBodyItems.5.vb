@@ -189,10 +189,13 @@ Partial Public Class frmPrintFormBodyItems
                 ResizeWidth = gbitmap.Width() * ScaleFactor
                 ResizeHeight = gbitmap.Height() * ScaleFactor
                 bmp_text = New Bitmap(ResizeWidth, ResizeHeight)
+                graphicFromTextImage.Dispose()
                 graphicFromTextImage = Graphics.FromImage(bmp_text)
                 ' The target is one pixel wider and taller than the bitmap so the scaled copy
                 ' reaches the last column and row; anything past the edge is clipped.
                 graphicFromTextImage.DrawImage(gbitmap, 0, 0, bmp_text.Width + 1, bmp_text.Height + 1)
+                graphicFromTextImage.Dispose()
+                gbitmap.Dispose()
                 'save image to the item
                 item.Image = bmp_text
             End If
@@ -205,7 +208,8 @@ Partial Public Class frmPrintFormBodyItems
             End With
             Return -1
         Finally
-            DrawItemText = 0
+            If DrawItemText <> -1 Then DrawItemText = 0
+            If bmp_lines IsNot Nothing Then bmp_lines.Dispose()
         End Try
     End Function
     '
@@ -439,6 +443,7 @@ Partial Public Class frmPrintFormBodyItems
         DisplayPrintFormBodyItems(False)
         aItem.AddingItem = False
         aItem.Visible = True
+        aItem.SelectItem()
     End Sub
 
     Private Sub tsBtnAddPluSDesc1_Click(sender As Object, e As EventArgs) Handles tsBtnAddPluSDesc1.Click
