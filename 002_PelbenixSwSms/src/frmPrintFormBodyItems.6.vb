@@ -623,6 +623,7 @@ Partial Public Class frmPrintFormBodyItems
                 Case Is <> FormularItem.eItemAlignment.Left
                     '// Do nothing unless left alignment
                 Case Else
+                    If Not IsNumeric(txtItemxPos.Text) Then Exit Select
                     ' The typed position is first turned into whole pixels, and the stored
                     ' ItemxPos is read back from that pixel value, so it can differ from what was
                     ' typed. With myCoef 0.7, mZoom 1 and 5 typed: 5 × 0.7 = 3.5, Int gives 3, 3 /
@@ -641,7 +642,7 @@ Partial Public Class frmPrintFormBodyItems
         Else
             e.Handled = True 'Ignore
         End If
-        If e.KeyChar = vbCr Then
+        If e.KeyChar = vbCr AndAlso IsNumeric(txtItemyPos.Text) Then
             ' Same pixel round trip as for x, but this one applies whatever the item's alignment
             ' is.
             myTempItem.Top = Int(CInt(txtItemyPos.Text) * myCoef * mZoom)
