@@ -79,7 +79,7 @@ Public Class frmRsPort
             .Items.Add("57600")
             .Items.Add("115200")
             .Items.Add("128000")
-            .Items.Add("115200")
+            .Items.Add("256000")
             .Text = mScale.RS232BaudRate.ToString
         End With
 
@@ -97,7 +97,6 @@ Public Class frmRsPort
 
         With cboDataBits
             .Items.Clear()
-            .Items.Add("4")
             .Items.Add("5")
             .Items.Add("6")
             .Items.Add("7")
