@@ -47,13 +47,12 @@ Public Class frmSection
             Me.Label4.Text = EpCom.MUI.UiText(1229)
             Me.btnCancel.Text = EpCom.MUI.UiText(1230)
             Me.btnOk.Text = EpCom.MUI.UiText(1231)
+            ApplyMUITexts = 0
 
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, AppUser.Name(), "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            ApplyMUITexts = 0
         End Try
     End Function
     Private Sub frmSection_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -97,7 +96,13 @@ Public Class frmSection
             If lPoint = 8 Then
                 lPoint = InStr(lPoint + 1, txtSectionIpAdress.Text, ".")
                 If lPoint = 12 Then
-                    If txtSectionIpAdress.Text.Length <> 15 Then lPointFail = True
+                    If txtSectionIpAdress.Text.Length <> 15 Then
+                        lPointFail = True
+                    Else
+                        For Each lGroup As String In txtSectionIpAdress.Text.Split("."c)
+                            If Val(lGroup) > 255 Then lPointFail = True
+                        Next
+                    End If
                 Else
                     lPointFail = True
                 End If
@@ -184,5 +189,6 @@ Public Class frmSection
         If mSection.OK Then
             txtSectionShop.Text = mSection.ShopName & "   [" & mSection.ShopId & "]"
         End If
+        mSection.OK = False
     End Sub
 End Class

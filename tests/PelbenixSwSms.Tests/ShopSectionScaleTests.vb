@@ -213,11 +213,13 @@ Public Class ShopSectionScaleTests
                                                                        s.txtSectionIpAdress.Text = "127.0.0.1"
                                                                        s.txtSectionPort.Text = "6000"
                                                                        s.btnOk.PerformClick()
+                                                                       s.txtSectionIpAdress.Text = "300.000.000.001"
+                                                                       s.btnOk.PerformClick()
                                                                        FillSection(f, "J09 meat", "4")
                                                                    End Sub), Says(Messages, DialogResult.OK))
             Main.tsBtnAddSection.PerformClick()
         End Using
-        Assert.Equal({"IP adress enterred incorectly !"}, Messages)
+        Assert.Equal({"IP adress enterred incorectly !", "IP adress enterred incorectly !"}, Messages)
         Dim Meat As TreeNode = Node(Shop, "SEC", "J09 meat")
         Dim MeatId As Long = CLng(Scalar("SELECT ID FROM Sections WHERE Name = 'J09 meat'"))
         Assert.Equal(4L, CLng(Scalar("SELECT SectionNumber FROM Sections WHERE ID = " & MeatId)))
