@@ -70,6 +70,7 @@ Public Class frmSettings
             rbRunInTrayIcon.Text = epCom.MUI.UiText(1553)
             chkExpandShopTree.Text = epCom.MUI.UiText(1561)
             chkApplyAutorestart.Text = epCom.MUI.UiText(1569)
+            ApplyMUITexts = 0
 
         Catch ex As Exception
             Dim sx As Exception = ex
@@ -78,7 +79,6 @@ Public Class frmSettings
             sx = Nothing
             Return -1
         Finally
-            ApplyMUITexts = 0
         End Try
 
     End Function
