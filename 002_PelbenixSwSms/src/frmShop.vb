@@ -59,12 +59,11 @@ Public Class frmShop
             Label11.Text = PublicVariables.EpCom.MUI.UiText(1236)
             btnCancel.Text = PublicVariables.EpCom.MUI.UiText(1237)
             btnOk.Text = PublicVariables.EpCom.MUI.UiText(1238)
+            ApplyMUITexts = 0
         Catch ex As Exception
             mOk = False
             PublicVariables.iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
-        Finally
-            ApplyMUITexts = 0
         End Try
     End Function
     ''' <summary>
