@@ -47,13 +47,12 @@ Public Class frmShopsList
             Me.Text = EpCom.MUI.UiText(1239)
             btnCancel.Text = EpCom.MUI.UiText(1240)
             btnOk.Text = EpCom.MUI.UiText(1241)
+            ApplyMUITexts = 0
         Catch xcp As Exception
             mOk = False
             iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, AppUser.Name, "0", "0", xcp.Source, xcp.Message, Nothing)
             ApplyMUITexts = -1
             Exit Function
-        Finally
-            ApplyMUITexts = 0
         End Try
     End Function
 
