@@ -81,6 +81,7 @@ Public Class frmTare
             Label4.Text = PublicVariables.EpCom.MUI.UiText(1196) & " 10" 'TARE 10
             btnCancel.Text = PublicVariables.EpCom.MUI.UiText(1246)
             btnOk.Text = PublicVariables.EpCom.MUI.UiText(1247)
+            ApplyMUITexts = 0
 
         Catch ex As Exception
 
@@ -89,8 +90,6 @@ Public Class frmTare
             Return -1
 
         Finally
-
-            ApplyMUITexts = 0
 
         End Try
 
@@ -181,8 +180,8 @@ Public Class frmTare
     End Sub
 
     Private Sub txtTare1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTare1.TextChanged
-        ' An empty box would make CInt throw, so the preview is cleared instead.
-        If txtTare1.Text.Length = 0 Then
+        ' An empty or non-numeric box would make CInt throw, so the preview is cleared instead.
+        If Not IsNumeric(txtTare1.Text) Then
             txtTare1P.Text = ""
             Exit Sub
         End If
@@ -193,7 +192,7 @@ Public Class frmTare
     End Sub
 
     Private Sub txtTare2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTare2.TextChanged
-        If txtTare2.Text.Length = 0 Then
+        If Not IsNumeric(txtTare2.Text) Then
             txtTare2P.Text = ""
             Exit Sub
         End If
@@ -201,7 +200,7 @@ Public Class frmTare
     End Sub
 
     Private Sub txtTare3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTare3.TextChanged
-        If txtTare3.Text.Length = 0 Then
+        If Not IsNumeric(txtTare3.Text) Then
             txtTare3P.Text = ""
             Exit Sub
         End If
@@ -209,7 +208,7 @@ Public Class frmTare
     End Sub
 
     Private Sub txtTare4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTare4.TextChanged
-        If txtTare4.Text.Length = 0 Then
+        If Not IsNumeric(txtTare4.Text) Then
             txtTare4P.Text = ""
             Exit Sub
         End If
@@ -217,7 +216,7 @@ Public Class frmTare
     End Sub
 
     Private Sub txtTare5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTare5.TextChanged
-        If txtTare5.Text.Length = 0 Then
+        If Not IsNumeric(txtTare5.Text) Then
             txtTare5P.Text = ""
             Exit Sub
         End If
@@ -225,7 +224,7 @@ Public Class frmTare
     End Sub
 
     Private Sub txtTare6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTare6.TextChanged
-        If txtTare6.Text.Length = 0 Then
+        If Not IsNumeric(txtTare6.Text) Then
             txtTare6P.Text = ""
             Exit Sub
         End If
@@ -233,7 +232,7 @@ Public Class frmTare
     End Sub
 
     Private Sub txtTare7_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTare7.TextChanged
-        If txtTare7.Text.Length = 0 Then
+        If Not IsNumeric(txtTare7.Text) Then
             txtTare7P.Text = ""
             Exit Sub
         End If
@@ -241,7 +240,7 @@ Public Class frmTare
     End Sub
 
     Private Sub txtTare8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTare8.TextChanged
-        If txtTare8.Text.Length = 0 Then
+        If Not IsNumeric(txtTare8.Text) Then
             txtTare8P.Text = ""
             Exit Sub
         End If
@@ -249,7 +248,7 @@ Public Class frmTare
     End Sub
 
     Private Sub txtTare9_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTare9.TextChanged
-        If txtTare9.Text.Length = 0 Then
+        If Not IsNumeric(txtTare9.Text) Then
             txtTare9P.Text = ""
             Exit Sub
         End If
@@ -257,7 +256,7 @@ Public Class frmTare
     End Sub
 
     Private Sub txtTare10_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTare10.TextChanged
-        If txtTare10.Text.Length = 0 Then
+        If Not IsNumeric(txtTare10.Text) Then
             txtTare10P.Text = ""
             Exit Sub
         End If
