@@ -88,6 +88,7 @@ Public Class frmTares
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
 
         ' This needs one selected row. SelectedTare is 1-based, so the first row gives 1.
+        If lvTares.SelectedItems.Count = 0 Then Return
         mTare.SelectedTare = lvTares.SelectedItems(0).Index + 1
         mTare.Id = CLng(lvTares.SelectedItems(0).Tag)
 
@@ -133,6 +134,8 @@ Public Class frmTares
                 CsvFileArray = CsvLines.Split(CType(vbCr, Char))
             ElseIf CsvLines.Contains(vbLf) Then
                 CsvFileArray = CsvLines.Split(CType(vbLf, Char))
+            Else
+                CsvFileArray = New String() {CsvLines}
             End If
 
             CsvLinesCount = CsvFileArray.Count
@@ -163,6 +166,7 @@ Public Class frmTares
 
 
             Fill_CsvImportedItems()
+            CsvTextFieldParser.Close()
             Create_ColumnHeaders()
             ListCsvData()
         End If
@@ -581,7 +585,7 @@ Public Class frmTares
     Private Sub tsBtnSend_Click(sender As Object, e As EventArgs) Handles tsBtnSend.Click
         If PublicVariables.EpCom.SelectedScale.Type = cScale.ScaleType.DallazaArgeo Then
             ' ImportFromCsv must run first because it rebuilds Dallaza.Tares before the send.
-            Me.ImportFromCsv()
+            If Me.ImportFromCsv() <> 0 Then Return
             PublicVariables.EpCom.SendScalesTaresToScale(False, PublicVariables.EpCom.SelectedScale, True)
         End If
     End Sub

@@ -239,10 +239,12 @@ Public Class ScaleItemsTests
         Assert.Equal(FormatNumber(250 / 10 ^ places, places, TriState.True) & " kg", Cell(lv, 0, 1))
         Assert.Equal(FormatNumber(1500 / 10 ^ places, places, TriState.True) & " kg", Cell(lv, 9, 1))
 
-        ' The PLU editor's picker hands back the chosen slot with its weight.
+        ' The PLU editor's picker hands back the chosen slot with its weight; OK before a row is
+        ' chosen leaves the picker open.
         Dim picked As New cTare
         Using answers As New DialogAnswers(Sub(f As Form)
                                                Dim l As frmTares = CType(f, frmTares)
+                                               l.btnOk.PerformClick()
                                                l.lvTares.Items(9).Selected = True
                                                l.btnOk.PerformClick()
                                            End Sub)
