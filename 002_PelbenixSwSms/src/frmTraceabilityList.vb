@@ -52,6 +52,7 @@ Public Class frmTraceabilityList
             Me.Text = EpCom.MUI.UiText(1162)
             btnCancel.Text = EpCom.MUI.UiText(1163)
             btnOk.Text = EpCom.MUI.UiText(1164)
+            ApplyMUITexts = 0
 
         Catch ex As Exception
             mOk = False
@@ -61,8 +62,6 @@ Public Class frmTraceabilityList
                             AppUser.Name, "0", "0", _
                             ex.Source, ex.Message, Nothing)
             ApplyMUITexts = -1
-        Finally
-            ApplyMUITexts = 0
         End Try
     End Function
 
