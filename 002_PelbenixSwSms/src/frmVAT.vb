@@ -65,6 +65,7 @@ Partial Public Class frmVAT
 
             Me.btnCancel.Text = EpCom.MUI.UiText(1246)
             Me.btnOk.Text = EpCom.MUI.UiText(1247)
+            ApplyMUITexts = 0
 
         Catch ex As Exception
             ' A failure here clears the form's own OK, not mVAT.OK.
@@ -79,8 +80,6 @@ Partial Public Class frmVAT
                            ex.Message, _
                            Nothing)
             Return -1
-        Finally
-            ApplyMUITexts = 0
         End Try
     End Function
 
@@ -135,15 +134,15 @@ Partial Public Class frmVAT
     End Sub
 
     Private Sub txtVAT1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVAT1.TextChanged
-        ' An empty box clears its percent label and returns before CInt, which would throw on an
-        ' empty string.
+        ' An empty box clears its percent label and returns early.
         If Me.txtVAT1.Text.Length = 0 Then
             Me.txtVAT1P.Text = ""
             Exit Sub
         End If
         ' Rates are in hundredths of a percent, so 2000 / 10000 = 0.2 shows as "20.00 %". The
         ' upper limit of 9999 gives "99.99 %".
-        Me.txtVAT1P.Text = FormatPercent(CInt(Me.txtVAT1.Text) / 10000, 2, TriState.True)
+        Dim tRate As Integer
+        If Integer.TryParse(Me.txtVAT1.Text, tRate) Then Me.txtVAT1P.Text = FormatPercent(tRate / 10000, 2, TriState.True) Else Me.txtVAT1P.Text = ""
     End Sub
 
     Private Sub txtVAT2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVAT2.TextChanged
@@ -151,7 +150,8 @@ Partial Public Class frmVAT
             Me.txtVAT2P.Text = ""
             Exit Sub
         End If
-        Me.txtVAT2P.Text = FormatPercent(CInt(Me.txtVAT2.Text) / 10000, 2, TriState.True)
+        Dim tRate As Integer
+        If Integer.TryParse(Me.txtVAT2.Text, tRate) Then Me.txtVAT2P.Text = FormatPercent(tRate / 10000, 2, TriState.True) Else Me.txtVAT2P.Text = ""
     End Sub
 
     Private Sub txtVAT3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVAT3.TextChanged
@@ -159,7 +159,8 @@ Partial Public Class frmVAT
             Me.txtVAT3P.Text = ""
             Exit Sub
         End If
-        Me.txtVAT3P.Text = FormatPercent(CInt(Me.txtVAT3.Text) / 10000, 2, TriState.True)
+        Dim tRate As Integer
+        If Integer.TryParse(Me.txtVAT3.Text, tRate) Then Me.txtVAT3P.Text = FormatPercent(tRate / 10000, 2, TriState.True) Else Me.txtVAT3P.Text = ""
     End Sub
 
     Private Sub txtVAT4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVAT4.TextChanged
@@ -167,7 +168,8 @@ Partial Public Class frmVAT
             Me.txtVAT4P.Text = ""
             Exit Sub
         End If
-        Me.txtVAT4P.Text = FormatPercent(CInt(Me.txtVAT4.Text) / 10000, 2, TriState.True)
+        Dim tRate As Integer
+        If Integer.TryParse(Me.txtVAT4.Text, tRate) Then Me.txtVAT4P.Text = FormatPercent(tRate / 10000, 2, TriState.True) Else Me.txtVAT4P.Text = ""
     End Sub
 
     Private Sub txtVAT5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVAT5.TextChanged
@@ -175,7 +177,8 @@ Partial Public Class frmVAT
             Me.txtVAT5P.Text = ""
             Exit Sub
         End If
-        Me.txtVAT5P.Text = FormatPercent(CInt(Me.txtVAT5.Text) / 10000, 2, TriState.True)
+        Dim tRate As Integer
+        If Integer.TryParse(Me.txtVAT5.Text, tRate) Then Me.txtVAT5P.Text = FormatPercent(tRate / 10000, 2, TriState.True) Else Me.txtVAT5P.Text = ""
     End Sub
 
     Private Sub txtVAT1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVAT1.KeyPress
