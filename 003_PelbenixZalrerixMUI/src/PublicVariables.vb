@@ -94,10 +94,10 @@ ZamenBodku_Error:
             If DecimalPosition > 0 Then
                 BeforeDecimal = Left(NumericStringToConvert, DecimalPosition - 1)
                 AfterDecimal = Right(NumericStringToConvert, NumericStringToConvert.Length - DecimalPosition)
-                ' Uses the application culture's currency decimal separator, so "3.14" with "."
+                ' Uses the application culture's number decimal separator, so "3.14" with "."
                 ' becomes "3,14" under a culture whose separator is a comma. Only the first match
                 ' is replaced.
-                OutputString = BeforeDecimal & My.Application.Culture.NumberFormat.CurrencyDecimalSeparator & AfterDecimal
+                OutputString = BeforeDecimal & My.Application.Culture.NumberFormat.NumberDecimalSeparator & AfterDecimal
             Else
                 OutputString = NumericStringToConvert
             End If
