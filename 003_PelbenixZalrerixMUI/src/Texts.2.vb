@@ -36,7 +36,7 @@ Partial Public Class Texts
                             End Try
                         End If
                         If IsReg Then
-                            MuiKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & RegPath, True)
+                            MuiKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & RegPath, False)
                             ' If the key is absent, the exception is swallowed by the surrounding
                             ' Try and SelectedCulture stays 0 until the fallback below.
                             langapplied = CBool(MuiKey.GetValue("LanguageApplied"))
@@ -47,7 +47,7 @@ Partial Public Class Texts
                         If langapplied = False Then
                             ' The key is opened here only if the IsReg branch has not already
                             ' opened it.
-                            If IsNothing(MuiKey) Then MuiKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & RegPath, True)
+                            If IsNothing(MuiKey) Then MuiKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & RegPath, False)
                             SelectedCulture = CInt(MuiKey.GetValue("SetupLanguage"))
                         Else
                             ReadAvailableLocaleFiles_CApp15()
