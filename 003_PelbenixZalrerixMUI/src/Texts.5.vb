@@ -684,6 +684,11 @@ Partial Public Class Texts
             ' name, machine name and user name. The caller only sees -1.
             mOk = False
 
+            Try
+                If Not IsNothing(writer) Then : writer.Close() : End If
+            Catch exClose As Exception
+            End Try
+
             PublicVariables.iLog.SaveErrLog("MUI.vb",
                                             "Create_CApp15_MUIFile_EN",
                                             My.Computer.Name,
@@ -756,6 +761,11 @@ Partial Public Class Texts
 
             ' Same failure handling as the CAPP15 writer: flag cleared, error logged, -1 returned.
             mOk = False
+
+            Try
+                If Not IsNothing(writer) Then : writer.Close() : End If
+            Catch exClose As Exception
+            End Try
 
             PublicVariables.iLog.SaveErrLog("MUI.vb",
                                             "Create_FormEditor_Tooltips_MUIFile_SK",
