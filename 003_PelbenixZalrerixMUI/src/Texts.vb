@@ -120,6 +120,10 @@ Partial Public Class Texts
             mOk = False
             iLog.SaveErrLog("cMui.vb", "CreateXmlFile", My.Computer.Name, My.User.Name, "0", "0", _
                                         ex.Source, ex.Message)
+            Try
+                If Not SettingsDocumentWriter Is Nothing Then SettingsDocumentWriter.Close()
+            Catch
+            End Try
             unex = Nothing
             Return -1
         Finally
@@ -240,15 +244,15 @@ Partial Public Class Texts
                             End Try
                         End If
                         If IsReg = True Then
-                            ' The key is opened with write access; any failure here or in reading
+                            ' The key is opened read-only; any failure here or in reading
                             ' the value is caught below and leaves ApplicationId at 0.
-                            regkey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & regPath, True)
+                            regkey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & regPath, False)
                             LanguageAppliedReg = regkey.GetValue("LanguageApplied")
                         End If
 
 
                         If LanguageAppliedReg = False Then
-                            If IsNothing(regkey) Then regkey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & regPath, True)
+                            If IsNothing(regkey) Then regkey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & regPath, False)
                             ApplicationId = regkey.GetValue("SetupLanguage")
                         Else
                             ' With the language already applied, the culture id comes from the
@@ -421,13 +425,13 @@ Partial Public Class Texts
                             End Try
                         End If
                         If IsReg = True Then
-                            regkey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & regPath, True)
+                            regkey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & regPath, False)
                             LanguageAppliedReg = regkey.GetValue("LanguageApplied")
                         End If
 
 
                         If LanguageAppliedReg = False Then
-                            If IsNothing(regkey) Then regkey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & regPath, True)
+                            If IsNothing(regkey) Then regkey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & regPath, False)
                             ApplicationId = regkey.GetValue("SetupLanguage")
                         Else
                             ReadAvailableLocaleFiles_CApp14()
