@@ -150,7 +150,7 @@ Imports System.ComponentModel
 
 	Public Function GetBounds(zoom As Single) As RectangleF
 		' With no children, the group's own Location and Size serve as the bounds.
-		If Me.Children.Count = 0 Then Return New RectangleF(Me.Location, Me.Size)
+		If Me.Children.Count = 0 Then Return New RectangleF(Me.Location.X * zoom, Me.Location.Y * zoom, Me.Size.Width * zoom, Me.Size.Height * zoom)
 
 		' The extremes are seeded so the first child sets all four; the early return above
 		' guarantees at least one child.
@@ -162,7 +162,7 @@ Imports System.ComponentModel
 		For Each Child In Me.Children
 			Dim r As RectangleF
 			If TypeOf Child Is DesignerGroup Then
-				r = CType(Child, DesignerGroup).GetBounds(zoom)
+				r = CType(Child, DesignerGroup).GetBounds(1)
 			ElseIf TypeOf Child Is LineObject Then
 				Dim l As LineObject = CType(Child, LineObject)
 				' A line's start may lie right of or below its end, so min and max normalize
