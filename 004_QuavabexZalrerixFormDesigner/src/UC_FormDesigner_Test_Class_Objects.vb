@@ -822,7 +822,7 @@ Public Class RoundedRectangleObject
             ' regardless of zoom.
             For Each pt In points
                 ' Scale handle position
-                Dim handleRect = New RectangleF((pt.X - half) * zoom, (pt.Y - half) * zoom, handleSize, handleSize)
+                Dim handleRect = New RectangleF(pt.X * zoom - half, pt.Y * zoom - half, handleSize, handleSize)
                 g.FillEllipse(brush, handleRect)
                 g.DrawEllipse(pen, handleRect)
             Next
