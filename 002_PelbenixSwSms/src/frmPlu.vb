@@ -116,7 +116,7 @@ Public Class frmPlu
             iLog.SaveErrLog("frmPlu.vb", "ApplyMUITexts", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            ApplyMUITexts = 0
+            If ApplyMUITexts <> -1 Then ApplyMUITexts = 0
         End Try
     End Function
 

@@ -184,7 +184,7 @@ Partial Public Class frmPrintFormBodyItems
                             My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            UpdateMenuTexts = 0
+            If UpdateMenuTexts <> -1 Then UpdateMenuTexts = 0
         End Try
     End Function
 
@@ -267,7 +267,7 @@ Partial Public Class frmPrintFormBodyItems
                             My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            ReleaseItem = 0
+            If ReleaseItem <> -1 Then ReleaseItem = 0
         End Try
     End Function
 

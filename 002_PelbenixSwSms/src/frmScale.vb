@@ -82,7 +82,7 @@ Public Class frmScale
             iLog.SaveErrLog("frmMain.vb", "ApplyMUITexts", My.Computer.Name, AppUser.Name, "0", "0", e1.Source, e1.Message, Nothing)
             Return -1
         Finally
-            ApplyMUITexts = 0
+            If ApplyMUITexts <> -1 Then ApplyMUITexts = 0
         End Try
     End Function
 

@@ -52,7 +52,7 @@ Public Class frmScalesList
             iLog.SaveErrLog("frmScalesList.vb", "ApplyMUITexts", My.Computer.Name, AppUser.Name, "0", "0", xcp.Source, xcp.Message, Nothing)
             Return -1
         Finally
-            ApplyMUITexts = 0
+            If ApplyMUITexts <> -1 Then ApplyMUITexts = 0
         End Try
     End Function
 

@@ -53,7 +53,7 @@ Public Class frmSectionsList
             ApplyMUITexts = -1
             Exit Function
         Finally
-            ApplyMUITexts = 0
+            If ApplyMUITexts <> -1 Then ApplyMUITexts = 0
         End Try
     End Function
 
