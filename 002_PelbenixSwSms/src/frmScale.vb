@@ -475,7 +475,9 @@ Public Class frmScale
                     mScale.AutoTicketReading = chkAutomaticTicketReading.Checked
                     mScale.UseIntervalForTickets = chkInterval.Checked
                     ' The interval box takes at most two digits, so the stored value is 0 to 99.
-                    mScale.UpdateInterval = CInt(txtInterval.Text)
+                    If IsNumeric(txtInterval.Text) Then
+                        mScale.UpdateInterval = CInt(txtInterval.Text)
+                    End If
                     mScale.StoreTicketsInFile = chkStoreInFile.Checked
                     mScale.FolderPath = txtTicketFolder.Text
                     mScale.FileNameStructure = txtFileStructure.Text
