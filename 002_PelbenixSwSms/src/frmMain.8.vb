@@ -342,7 +342,7 @@ Partial Public Class frmMain
 
     Private Sub tsmiListViewCopyFamilyObject_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiListViewCopyFamilyObject.Click
         If lvContent.SelectedItems.Count > 0 Then
-            EpCom.Copy(tsmiListViewCopyScaleObject.Tag & lvContent.SelectedItems(0).SubItems(0).Tag & tvNavigator.SelectedNode.Name)
+            EpCom.Copy(tsmiListViewCopyFamilyObject.Tag & lvContent.SelectedItems(0).SubItems(0).Tag & tvNavigator.SelectedNode.Name)
         End If
     End Sub
 
