@@ -68,6 +68,10 @@ Partial Public Class frmMain
                     If t = 12 Then
                         If txtScaleIpAdress.Text.Length <> 15 Then
                             IpError = True
+                        Else
+                            For Each lGroup As String In txtScaleIpAdress.Text.Split("."c)
+                                If Val(lGroup) > 255 Then IpError = True
+                            Next
                         End If
                     Else
                         IpError = True
@@ -97,6 +101,10 @@ Partial Public Class frmMain
                     If t = 12 Then
                         If txtScaleIpAdress.Text.Length <> 15 Then
                             IpError = True
+                        Else
+                            For Each lGroup As String In txtScaleIpAdress.Text.Split("."c)
+                                If Val(lGroup) > 255 Then IpError = True
+                            Next
                         End If
                     Else
                         IpError = True
