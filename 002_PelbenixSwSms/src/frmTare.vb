@@ -135,18 +135,18 @@ Public Class frmTare
         ' Cleared first so that only a complete, accepted set of values leaves OK True.
         mTare.OK = False
 
-        ' Every field must hold text, and a single empty one rejects the whole set. Only digits
-        ' can be typed and MaxLength is 4, so each value is 0 to 9999, and CInt below fits.
-        If txtTare1.Text.Length = 0 Then localErr = True
-        If txtTare2.Text.Length = 0 Then localErr = True
-        If txtTare3.Text.Length = 0 Then localErr = True
-        If txtTare4.Text.Length = 0 Then localErr = True
-        If txtTare5.Text.Length = 0 Then localErr = True
-        If txtTare6.Text.Length = 0 Then localErr = True
-        If txtTare7.Text.Length = 0 Then localErr = True
-        If txtTare8.Text.Length = 0 Then localErr = True
-        If txtTare9.Text.Length = 0 Then localErr = True
-        If txtTare10.Text.Length = 0 Then localErr = True
+        ' Every field must hold a number, and a single empty or non-numeric one rejects the whole
+        ' set. MaxLength is 4, so CInt below fits.
+        If Not IsNumeric(txtTare1.Text) Then localErr = True
+        If Not IsNumeric(txtTare2.Text) Then localErr = True
+        If Not IsNumeric(txtTare3.Text) Then localErr = True
+        If Not IsNumeric(txtTare4.Text) Then localErr = True
+        If Not IsNumeric(txtTare5.Text) Then localErr = True
+        If Not IsNumeric(txtTare6.Text) Then localErr = True
+        If Not IsNumeric(txtTare7.Text) Then localErr = True
+        If Not IsNumeric(txtTare8.Text) Then localErr = True
+        If Not IsNumeric(txtTare9.Text) Then localErr = True
+        If Not IsNumeric(txtTare10.Text) Then localErr = True
 
         If localErr = False Then
 

@@ -105,13 +105,13 @@ Partial Public Class frmVAT
         ' OK is reset first, so a rejected entry leaves mVAT.OK false. Callers should read
         ' mVAT.OK, because this form sets no DialogResult.
         Me.mVAT.OK = False
-        If Me.txtVAT1.Text.Length = 0 Then tErr = True
-        If Me.txtVAT2.Text.Length = 0 Then tErr = True
-        If Me.txtVAT3.Text.Length = 0 Then tErr = True
-        If Me.txtVAT4.Text.Length = 0 Then tErr = True
-        If Me.txtVAT5.Text.Length = 0 Then tErr = True
+        If Not IsNumeric(Me.txtVAT1.Text) Then tErr = True
+        If Not IsNumeric(Me.txtVAT2.Text) Then tErr = True
+        If Not IsNumeric(Me.txtVAT3.Text) Then tErr = True
+        If Not IsNumeric(Me.txtVAT4.Text) Then tErr = True
+        If Not IsNumeric(Me.txtVAT5.Text) Then tErr = True
 
-        ' Only emptiness is checked here, since the KeyPress handlers let only digits be typed.
+        ' Empty or non-numeric boxes are rejected here, so CInt below does not throw.
         ' The VATs are written only when all five boxes are filled, so nothing is updated
         ' partially.
         If Not tErr Then
