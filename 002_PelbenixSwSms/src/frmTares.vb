@@ -206,6 +206,10 @@ Public Class frmTares
 
             xx.Close()
         Catch aa As Exception
+            For Each frmOwned As Form In Me.OwnedForms
+                If TypeOf frmOwned Is crstatus Then frmOwned.Close()
+            Next
+            Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
 
     End Sub
