@@ -231,7 +231,7 @@ Public Class Customer
             PublicVariables.iLog.SaveErrLog("cArticle.vb", "Add", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return (-1)
         Finally
-            Add = 0
+            If Add <> -1 Then Add = 0
         End Try
 
     End Function
@@ -260,7 +260,7 @@ Public Class Customer
             PublicVariables.iLog.SaveErrLog("Customer.vb", "Update", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return (-1)
         Finally
-            Update = 0
+            If Update <> -1 Then Update = 0
         End Try
 
     End Function

@@ -117,7 +117,7 @@ Partial Public Class cApplication
             njex = Nothing
             Return -1
         Finally
-            TryToConnectTomPelravio = 0L
+            If TryToConnectTomPelravio <> -1 Then TryToConnectTomPelravio = 0L
         End Try
     End Function
 

@@ -27,7 +27,7 @@ Partial Public Class cApplication
             Return -1
         Finally
 
-            ListArticles_DirectKeys = 0
+            If ListArticles_DirectKeys <> -1 Then ListArticles_DirectKeys = 0
         End Try
 
     End Function
@@ -46,7 +46,7 @@ Partial Public Class cApplication
             Return -1
         Finally
 
-            ListArticles_Section = 0
+            If ListArticles_Section <> -1 Then ListArticles_Section = 0
         End Try
 
     End Function
@@ -143,7 +143,7 @@ Partial Public Class cApplication
             Return -1
         Finally
 
-            UpdateArticle = 0
+            If UpdateArticle <> -1 Then UpdateArticle = 0
 
         End Try
 
@@ -192,7 +192,7 @@ Partial Public Class cApplication
             Return -1
         Finally
 
-            UpdateTraceability = 0
+            If UpdateTraceability <> -1 Then UpdateTraceability = 0
 
         End Try
 
@@ -281,7 +281,7 @@ Partial Public Class cApplication
             Return -1
         Finally
 
-            UpdateDirectKeys = 0
+            If UpdateDirectKeys <> -1 Then UpdateDirectKeys = 0
 
         End Try
 
@@ -300,7 +300,7 @@ Partial Public Class cApplication
             Return -1
         Finally
 
-            SelectArticle = 0
+            If SelectArticle <> -1 Then SelectArticle = 0
 
         End Try
 
@@ -351,7 +351,7 @@ Partial Public Class cApplication
         Finally
 
             frmMain.Cursor = System.Windows.Forms.Cursors.Default
-            DeleteArticle = 0
+            If DeleteArticle <> -1 Then DeleteArticle = 0
 
         End Try
 
@@ -381,7 +381,7 @@ Partial Public Class cApplication
         Finally
 
             frmMain.Cursor = System.Windows.Forms.Cursors.Default
-            DeleteCustomer = 0
+            If DeleteCustomer <> -1 Then DeleteCustomer = 0
 
         End Try
 
@@ -410,7 +410,7 @@ Partial Public Class cApplication
 		Finally
 
             frmMain.Cursor = System.Windows.Forms.Cursors.Default
-            DeleteLabel = 0
+            If DeleteLabel <> -1 Then DeleteLabel = 0
 
 		End Try
 
@@ -450,7 +450,7 @@ Partial Public Class cApplication
         Finally
 
             frmMain.Cursor = System.Windows.Forms.Cursors.Default
-            DeleteScale = 0
+            If DeleteScale <> -1 Then DeleteScale = 0
 
         End Try
 
@@ -521,7 +521,7 @@ Partial Public Class cApplication
         Finally
 
             frmMain.Cursor = System.Windows.Forms.Cursors.Default
-            DeleteFamily = 0
+            If DeleteFamily <> -1 Then DeleteFamily = 0
 
         End Try
 
@@ -554,7 +554,7 @@ Partial Public Class cApplication
         Finally
 
             frmMain.Cursor = System.Windows.Forms.Cursors.Default
-            DeleteSection = 0
+            If DeleteSection <> -1 Then DeleteSection = 0
 
         End Try
 

@@ -420,7 +420,7 @@ Partial Public Class cApplication
       e = Nothing
       Return -1L
     Finally
-      SendScalesCustomersToScale = 0L
+      If mOk Then SendScalesCustomersToScale = 0L
     End Try
 
 

@@ -245,7 +245,7 @@ Public Class cBarcodes
 			exS = Nothing
 			Return -1
 		Finally
-			Update = 0
+			If Update <> -1 Then Update = 0
 		End Try
 	End Function
 End Class

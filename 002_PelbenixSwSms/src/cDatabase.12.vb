@@ -451,7 +451,7 @@ Partial Public Class cDatabase
             AddVATs = -1
             Exit Function
         Finally
-            AddVATs = 0
+            If AddVATs <> -1 Then AddVATs = 0
         End Try
     End Function
 
@@ -495,7 +495,7 @@ Partial Public Class cDatabase
             AddTares = -1
             Exit Function
         Finally
-            AddTares = 0
+            If AddTares <> -1 Then AddTares = 0
         End Try
     End Function
 
@@ -543,7 +543,7 @@ Partial Public Class cDatabase
             LinkVATToSection = -1
             Exit Function
         Finally
-            LinkVATToSection = 0
+            If LinkVATToSection <> -1 Then LinkVATToSection = 0
         End Try
     End Function
 

@@ -56,7 +56,7 @@ Partial Public Class cDatabase
             ex2 = Nothing
             Return -1
         Finally
-            LinkVATToScale = 0
+            If LinkVATToScale <> -1 Then LinkVATToScale = 0
         End Try
     End Function
     ''' <summary>
@@ -100,7 +100,7 @@ Partial Public Class cDatabase
             ex2 = Nothing
             Return -1
         Finally
-            LinkTareToScale = 0
+            If LinkTareToScale <> -1 Then LinkTareToScale = 0
         End Try
     End Function
     ''' <summary>
@@ -146,7 +146,7 @@ Partial Public Class cDatabase
             ex2 = Nothing
             Return -1
         Finally
-            LinkTareToSection = 0
+            If LinkTareToSection <> -1 Then LinkTareToSection = 0
         End Try
     End Function
 
@@ -588,7 +588,7 @@ Partial Public Class cDatabase
             ex2 = Nothing
             Return -1
         Finally
-            LinkArticleToFamily = 0
+            If LinkArticleToFamily <> -1 Then LinkArticleToFamily = 0
         End Try
     End Function
 

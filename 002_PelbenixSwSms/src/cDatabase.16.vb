@@ -64,7 +64,7 @@ Partial Public Class cDatabase
             exc = Nothing
             Return -1
         Finally
-            UpdateHeadingsLegends = 0
+            If UpdateHeadingsLegends <> -1 Then UpdateHeadingsLegends = 0
         End Try
 
     End Function
@@ -151,7 +151,7 @@ Partial Public Class cDatabase
             exc = Nothing
             Return -1
         Finally
-            UpdateOffers = 0
+            If UpdateOffers <> -1 Then UpdateOffers = 0
         End Try
 
     End Function
@@ -187,7 +187,7 @@ Partial Public Class cDatabase
             exc = Nothing
             Return -1
         Finally
-            UpdateCustomers = 0
+            If UpdateCustomers <> -1 Then UpdateCustomers = 0
         End Try
 
     End Function
@@ -311,7 +311,7 @@ Partial Public Class cDatabase
             exc = Nothing
             Return -1
         Finally
-            UpdateLabel = 0
+            If UpdateLabel <> -1 Then UpdateLabel = 0
         End Try
 
     End Function
@@ -357,7 +357,7 @@ Partial Public Class cDatabase
             exc = Nothing
             Return -1
         Finally
-            FindLabelFromNumber = 0
+            If FindLabelFromNumber <> -1 Then FindLabelFromNumber = 0
         End Try
 
     End Function
@@ -403,7 +403,7 @@ Partial Public Class cDatabase
             exc = Nothing
             Return -1
         Finally
-            UpdateScaleFreeTexts = 0
+            If UpdateScaleFreeTexts <> -1 Then UpdateScaleFreeTexts = 0
         End Try
 
     End Function
@@ -518,7 +518,7 @@ Partial Public Class cDatabase
             exc = Nothing
             Return -1
         Finally
-            UpdateScale = 0
+            If UpdateScale <> -1 Then UpdateScale = 0
         End Try
 
     End Function

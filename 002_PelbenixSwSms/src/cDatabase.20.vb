@@ -259,7 +259,7 @@ Partial Public Class cDatabase
             Return -1
 
         Finally
-            GetArticle = 0
+            If GetArticle <> -1 Then GetArticle = 0
         End Try
 
     End Function
@@ -348,7 +348,7 @@ Partial Public Class cDatabase
             Return -1
 
         Finally
-            GetTraceability = 0
+            If GetTraceability <> -1 Then GetTraceability = 0
         End Try
 
     End Function

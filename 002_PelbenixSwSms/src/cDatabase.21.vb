@@ -106,7 +106,7 @@ Partial Public Class cDatabase
             PublicVariables.iLog.SaveErrLog("cData.vb", "GetScalesArticleFromCode", My.Computer.Name, PublicVariables.AppUser.Name, 0, 0, ex.Source, ex.Message)
             Return -1
         Finally
-            GetScalesArticleFromCode = 0
+            If GetScalesArticleFromCode <> -1 Then GetScalesArticleFromCode = 0
         End Try
     End Function
 

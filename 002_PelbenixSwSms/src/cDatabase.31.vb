@@ -173,7 +173,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyArticlesExpiration", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopyArticlesExpiration = 0
+            If mOk Then CopyArticlesExpiration = 0
         End Try
 
     End Function
@@ -213,7 +213,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyArticlesPrice", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopyArticlesPrice = 0
+            If mOk Then CopyArticlesPrice = 0
         End Try
 
     End Function
@@ -253,7 +253,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyArticlesLabel", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopyArticlesLabel = 0
+            If mOk Then CopyArticlesLabel = 0
         End Try
 
     End Function
@@ -293,7 +293,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyArticlesVAT", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopyArticlesVAT = 0
+            If mOk Then CopyArticlesVAT = 0
         End Try
 
     End Function
@@ -332,7 +332,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyArticlesTare", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopyArticlesTare = 0
+            If mOk Then CopyArticlesTare = 0
         End Try
 
     End Function
@@ -480,7 +480,7 @@ Partial Public Class cDatabase
             iLog.SaveErrLog("cDatabase.vb", "CopyCustomers", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            CopyCustomers = 0
+            If mOk Then CopyCustomers = 0
         End Try
 
     End Function

@@ -958,7 +958,7 @@ Public Class cLabel
             PublicVariables.iLog.SaveErrLog("cLabel.vb", "Add", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            Add = 0
+            If Add <> -1 Then Add = 0
         End Try
     End Function
 
@@ -976,7 +976,7 @@ Public Class cLabel
             PublicVariables.iLog.SaveErrLog("cLabel.vb", "Update", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            Update = 0
+            If Update <> -1 Then Update = 0
         End Try
     End Function
 
@@ -1019,7 +1019,7 @@ Public Class cLabel
             PublicVariables.iLog.SaveErrLog("cLabel.vb", "Edit", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            Edit = 0
+            If Edit <> -1 Then Edit = 0
         End Try
     End Function
 

@@ -425,7 +425,7 @@ Public Class cPrintForm
             Return -1
 
         Finally
-            RaiseSaveLabelEvent = 0
+            If RaiseSaveLabelEvent <> -1 Then RaiseSaveLabelEvent = 0
         End Try
     End Function
 
@@ -450,7 +450,7 @@ Public Class cPrintForm
             Return -1
 
         Finally
-            RaiseShowArticleEvent = 0
+            If RaiseShowArticleEvent <> -1 Then RaiseShowArticleEvent = 0
         End Try
     End Function
 
@@ -475,7 +475,7 @@ Public Class cPrintForm
             Return -1
 
         Finally
-            RaiseSendLabelEvent = 0
+            If RaiseSendLabelEvent <> -1 Then RaiseSendLabelEvent = 0
         End Try
     End Function
 
@@ -500,7 +500,7 @@ Public Class cPrintForm
             Return -1
 
         Finally
-            RaiseExportLabelEvent = 0
+            If RaiseExportLabelEvent <> -1 Then RaiseExportLabelEvent = 0
         End Try
     End Function
 
@@ -627,7 +627,7 @@ Public Class cPrintForm
             Return -1
 
         Finally
-            ShowPrintFormBodyItems = 0
+            If ShowPrintFormBodyItems <> -1 Then ShowPrintFormBodyItems = 0
         End Try
 
     End Function
@@ -662,7 +662,7 @@ Public Class cPrintForm
             Return -1
 
         Finally
-            SetPrintStyle = 0
+            If SetPrintStyle <> -1 Then SetPrintStyle = 0
         End Try
 
     End Function
@@ -706,7 +706,7 @@ Public Class cPrintForm
             Return -1
 
         Finally
-            PrintFormular = 0
+            If PrintFormular <> -1 Then PrintFormular = 0
         End Try
     End Function
 

@@ -1584,7 +1584,7 @@ Public Class cScale
             iLog.SaveErrLog("cScale.vb", "SelectSection", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
         Finally
-            SelectSection = 0
+            If SelectSection <> -1 Then SelectSection = 0
         End Try
     End Function
     Public Function SelectFromList() As Long      'Selecting a Scale from the list 

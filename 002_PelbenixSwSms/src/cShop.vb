@@ -286,7 +286,7 @@ Public Class cShop
             iLog.SaveErrLog("cScale.vb", "Add", My.Computer.Name, AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            Add = 0
+            If Add <> -1 Then Add = 0
         End Try
 
     End Function
@@ -307,7 +307,7 @@ Public Class cShop
             iLog.SaveErrLog("cShop.vb", "Update", My.Computer.Name, AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
             Return -1
         Finally
-            Update = 0
+            If Update <> -1 Then Update = 0
         End Try
     End Function
 
