@@ -523,7 +523,7 @@ Partial Public Class cApplication
                 ' never mind (probably opened ad-hoc without UI)
             End Try
 
-            mOk = True
+            mOk = (RetVal = 0)
 
             SendingNow = False
 

@@ -310,7 +310,7 @@ Partial Public Class cApplication
         End If
       End With
 
-      mOk = True
+      mOk = (Result = 0)
 
       SendingNow = False
 
@@ -397,7 +397,7 @@ Partial Public Class cApplication
         End If
       End With
 
-      mOk = True
+      mOk = (Result = 0)
 
       SendingNow = False
 
@@ -533,7 +533,7 @@ Partial Public Class cApplication
         EuroScale.Reset()
       End With
 
-      mOk = True
+      mOk = (Result = 0)
 
       SendingNow = False
 
