@@ -222,6 +222,7 @@ Public Class Customer
             mNumber = PublicVariables.DataStore.GetNextFreeCustomerNumber(mScaleID)
             Formular.Customer = Me
             Formular.ShowDialog()
+            Formular.Dispose()
 
             If mOk Then
             Else
@@ -248,6 +249,7 @@ Public Class Customer
             Formular.Customer = Me
             ' ShowDialog blocks until the form closes; OK is read only afterwards.
             Formular.ShowDialog()
+            Formular.Dispose()
 
             ' Changes are written only when OK is True after the dialog; otherwise the stored
             ' record stays as it was.

@@ -359,6 +359,7 @@ Partial Public Class cApplication
       ' The bar is released after every send. The next send cannot reuse it unless it is assigned
       ' again.
       SendPluProgressBar.Visible = False
+      SendPluProgressBar.Dispose()
       SendPluProgressBar = Nothing
       frmMain.tsslblStatus.Text = ""
       SendingNow = False
@@ -407,6 +408,7 @@ Partial Public Class cApplication
       Else
       End If
       SendPluProgressBar.Visible = False
+      SendPluProgressBar.Dispose()
       SendPluProgressBar = Nothing
       frmMain.tsslblStatus.Text = ""
       SendingNow = False
@@ -452,6 +454,7 @@ Partial Public Class cApplication
       Else
       End If
       SendPluProgressBar.Visible = False
+      SendPluProgressBar.Dispose()
       SendPluProgressBar = Nothing
       frmMain.tsslblStatus.Text = ""
       SendingNow = False

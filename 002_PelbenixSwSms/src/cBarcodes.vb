@@ -230,6 +230,7 @@ Public Class cBarcodes
 			Formular = New frmBarcodes("Update")
 			Formular.Barcodes = Me
 			Formular.ShowDialog()
+			Formular.Dispose()
 			' Saving depends on OK being True once the modal dialog has closed. This method
 			' itself never sets it.
 			If mOk = True Then

@@ -84,6 +84,7 @@ Public Class cFonts
                 SelectFromList = mNumber
             Else
             End If
+            FormularList.Dispose()
             FormularList = Nothing
         Catch ex As Exception
             iLog.SaveErrLog("cScale.vb", "SelectFromList", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)

@@ -122,6 +122,7 @@ Public Class cFreetexts
             Formular = New frmFreeTexts("UPDATE")
             Formular.FreeTexts = Me
             Formular.ShowDialog()
+            Formular.Dispose()
         Catch ex As Exception
             With ex
                 iLog.SaveErrLog("cVAT.vb", "Update", My.Computer.Name, AppUser.Name, "0", "0", .Source, .Message, vbNullString)

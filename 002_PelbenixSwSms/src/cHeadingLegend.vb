@@ -157,6 +157,7 @@ Public Class cHeadingLegend
             ' The dialog is given this instance itself. ShowDialog blocks until the dialog closes.
             Formular.HeadingLegend = Me
             Formular.ShowDialog()
+            Formular.Dispose()
 
             ' Nothing is written back unless OK is True when the dialog returns.
             If mOk = True Then

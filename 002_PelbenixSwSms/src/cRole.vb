@@ -131,6 +131,7 @@ Public Class cRole
                     mOk = False
             End Select
 
+            Formular.Dispose()
             Formular = Nothing
             Add = 0
 
@@ -167,6 +168,7 @@ Public Class cRole
                     mOk = False
             End Select
 
+            Formular.Dispose()
             Formular = Nothing
             Update = 0
 

@@ -1599,6 +1599,7 @@ Public Class cScale
                 PublicVariables.DataStore.GetScale(Me)
             Else
             End If
+            FormularList.Dispose()
             FormularList = Nothing
         Catch ex As System.Exception
             iLog.SaveErrLog("cScale.vb", "SelectFromList", My.Computer.Name, PublicVariables.AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)

@@ -273,6 +273,7 @@ Public Class cShop
             Formular = New frmShop("ADD")
             Formular.Shop = Me
             Formular.ShowDialog()
+            Formular.Dispose()
 
             ' The dialog was given this object, and OK is the only result read after it
             ' closes; the shop is stored only when OK is True.
@@ -302,6 +303,7 @@ Public Class cShop
             If mOk = True Then
                 mNode.Text = Me.mName
             End If
+            Formular.Dispose()
             Formular = Nothing
         Catch Ex As Exception
             iLog.SaveErrLog("cShop.vb", "Update", My.Computer.Name, AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)
@@ -329,6 +331,7 @@ Public Class cShop
             Else
                 'do nothing
             End If
+            FormularList.Dispose()
             FormularList = Nothing
         Catch Ex As Exception
             iLog.SaveErrLog("cScale.vb", "SelectFromList", My.Computer.Name, AppUser.Name, "0", "0", Ex.Source, Ex.Message, Nothing)

@@ -36,6 +36,7 @@ Public Class cTare
             Formular = New frmTare("UPDATE")
             Formular.Tare = Me
             Formular.ShowDialog()
+            Formular.Dispose()
         
             If mOk Then
                 PublicVariables.DataStore.UpdateTares(Me)
@@ -61,6 +62,7 @@ Public Class cTare
             PublicVariables.DataStore.ListTares(FormularList.lvTares, 0, 0, ScaleID)
             FormularList.Tare = Me
             FormularList.ShowDialog()
+            FormularList.Dispose()
             If mOk Then
                 PublicVariables.DataStore.GetTares(Me)
             Else

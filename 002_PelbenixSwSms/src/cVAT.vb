@@ -121,6 +121,7 @@ Public Class cVAT
             Formular = New frmVAT("UPDATE")
             Formular.VAT = Me
             Formular.ShowDialog()
+            Formular.Dispose()
 
             ' mOk is read after the modal dialog closes. The dialog holds this object through its
             ' VAT property, so only a confirmed edit is saved.
@@ -150,6 +151,7 @@ Public Class cVAT
             DataStore.ListVats(FormularList.lvVATs, 0, 0, ScaleID)
             FormularList.VAT = Me
             FormularList.ShowDialog()
+            FormularList.Dispose()
 
             ' Rates are reloaded only after a confirmed pick.
             If mOk = True Then
