@@ -417,6 +417,10 @@ Partial Public Class Texts
 
 			' mOk is cleared on any failure while the file is being written.
 			mOk = False
+			Try
+				If Not IsNothing(xmlwrt) Then : xmlwrt.Close() : End If
+			Catch exClose As Exception
+			End Try
 			' The error is logged with the method name so the failed language file can be told
 			' apart. The exception itself is not rethrown, so callers see only the -1.
 			iLog.SaveErrLog("MUI.vb", "Create_CApp14_MUIFile_SK", My.Computer.Name, My.User.Name, "0", "0", ex.Source, ex.Message, Nothing)
@@ -806,6 +810,10 @@ Partial Public Class Texts
 		Catch ex As Exception
 
 			mOk = False
+			Try
+				If Not IsNothing(xmlwrt) Then : xmlwrt.Close() : End If
+			Catch exClose As Exception
+			End Try
 			iLog.SaveErrLog("MUI.vb", "Create_CApp14_MUIFile_EN", My.Computer.Name, My.User.Name, "0", "0", ex.Source, ex.Message, Nothing)
 
 			Return -1

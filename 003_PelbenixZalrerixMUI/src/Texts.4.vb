@@ -682,6 +682,10 @@ Partial Public Class Texts
         Catch ex As Exception
             ' mOk is only ever set to False here. This method never sets it back to True.
             mOk = False
+            Try
+                If Not IsNothing(writer) Then : writer.Close() : End If
+            Catch exClose As Exception
+            End Try
             ' The log entry records the file name, the method name, the machine and the user,
             ' along with the exception source and message. This gives enough to trace which
             ' installation failed.
