@@ -106,28 +106,54 @@ Partial Public Class cDatabase
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
             End Try
-            ' Each Try block stops at its first failing statement and skips the rest of that
-            ' block, and statements already run stay applied. If Description41 already exists, 42
-            ' to 50 are not added here either.
+            ' Each ALTER has its own Try, so a column that already exists, such as Description41
+            ' on a rerun, does not stop the later columns from being added.
             Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description41 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description42 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description43 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description44 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description45 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description46 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description47 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description48 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description49 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN Description50 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
@@ -135,10 +161,19 @@ Partial Public Class cDatabase
             Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN ProductDesc02 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN ProductDesc03 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN ProductDesc04 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN ProductDesc05 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
@@ -153,12 +188,16 @@ Partial Public Class cDatabase
             Catch ex As Exception
             End Try
             Try
-                ' If LabelTPartial already exists, LabelTGeneral and LabelTGrand are not added by
-                ' this block.
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN LabelTPartial Long NOT NULL DEFAULT 0"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN LabelTGeneral Long NOT NULL DEFAULT 0"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Articles ADD COLUMN LabelTGrand Long NOT NULL DEFAULT 0"
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
@@ -211,12 +250,24 @@ Partial Public Class cDatabase
             Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE FreeTexts ADD COLUMN Freetext11 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE FreeTexts ADD COLUMN Freetext12 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE FreeTexts ADD COLUMN Freetext13 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE FreeTexts ADD COLUMN Freetext14 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE FreeTexts ADD COLUMN Freetext15 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
@@ -254,12 +305,24 @@ Partial Public Class cDatabase
             Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Scales ADD COLUMN TEXT11 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Scales ADD COLUMN TEXT12 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Scales ADD COLUMN TEXT13 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Scales ADD COLUMN TEXT14 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Scales ADD COLUMN TEXT15 Text(250)"
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
@@ -311,12 +374,17 @@ Partial Public Class cDatabase
             End Try
 
             Try
-                ' Must run before the UPDATEs below, which name these columns. If MemAllocMode
-                ' already exists, ProdCount and IngrCount are not added by this block.
+                ' Must run before the UPDATEs below, which name these columns.
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Scales ADD COLUMN MemAllocMode BYTE DEFAULT 1"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Scales ADD COLUMN ProdCount LONG DEFAULT 1000"
                 EpCom_OleDBCommand.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Try
                 EpCom_OleDBCommand.CommandText = "ALTER TABLE Scales ADD COLUMN IngrCount LONG DEFAULT 0"
                 EpCom_OleDBCommand.ExecuteNonQuery()
             Catch ex As Exception
