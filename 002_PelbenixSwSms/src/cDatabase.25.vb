@@ -137,9 +137,11 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandType = CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             Try
-                GetNextFreeFamilyNumber = EpCom_OleDBCommand.ExecuteScalar + 1
+                Dim MaxNumber As Object = EpCom_OleDBCommand.ExecuteScalar
+                If IsDBNull(MaxNumber) Then MaxNumber = 0
+                GetNextFreeFamilyNumber = MaxNumber + 1
             Catch ex As Exception
-                GetNextFreeFamilyNumber = 1
+                Throw
             End Try
         Catch ex As Exception
             mOk = False
@@ -170,9 +172,11 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandType = CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             Try
-                GetNextFreeScaleNumber = EpCom_OleDBCommand.ExecuteScalar + 1
+                Dim MaxNumber As Object = EpCom_OleDBCommand.ExecuteScalar
+                If IsDBNull(MaxNumber) Then MaxNumber = 0
+                GetNextFreeScaleNumber = MaxNumber + 1
             Catch ex As Exception
-                GetNextFreeScaleNumber = 1
+                Throw
             End Try
         Catch ex As Exception
             mOk = False
@@ -202,9 +206,11 @@ Partial Public Class cDatabase
             EpCom_OleDBCommand.CommandType = CommandType.Text
             EpCom_OleDBCommand.Connection = EpCom_OleDBConnection
             Try
-                GetNextFreeSectionNumber = EpCom_OleDBCommand.ExecuteScalar + 1
+                Dim MaxNumber As Object = EpCom_OleDBCommand.ExecuteScalar
+                If IsDBNull(MaxNumber) Then MaxNumber = 0
+                GetNextFreeSectionNumber = MaxNumber + 1
             Catch ex As Exception
-                GetNextFreeSectionNumber = 1
+                Throw
             End Try
         Catch ex As Exception
             mOk = False
