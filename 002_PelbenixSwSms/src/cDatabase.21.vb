@@ -306,8 +306,7 @@ Partial Public Class cDatabase
 
         Try
             If Not LV Is Nothing Then
-                ' Hidden while being refilled. If an exception occurs it stays hidden, since
-                ' Visible is set back only on the success path.
+                ' Hidden while being refilled and shown again when the call ends.
                 LV.Visible = False
                 LV.Clear()
 
@@ -350,6 +349,8 @@ Partial Public Class cDatabase
             mOk = False
             PublicVariables.iLog.SaveErrLog("cDatabase.vb", "ListShops", My.Computer.Name, PublicVariables.AppUser.Name, 0, 0, ex.Source, ex.Message)
             Return -1
+        Finally
+            If Not LV Is Nothing Then LV.Visible = True
         End Try
         Return 0
     End Function
@@ -397,8 +398,7 @@ Partial Public Class cDatabase
                 If Not LV Is Nothing Then
                     With LV.Items.Add(row.Item("SectionNumber").ToString)
                         .SubItems.Add(Trim(CStr(row.Item("Name"))))
-                        ' Trim(CStr(...)) throws on a DBNull Adress or Port, ending the list part
-                        ' way with LV still hidden.
+                        ' Trim(CStr(...)) throws on a DBNull Adress or Port, ending the list part way.
                         .SubItems.Add(Trim(CStr(row.Item("Adress"))))
                         .SubItems.Add(Trim(CStr(row.Item("Port"))))
                         .Tag = row.Item("ID")
@@ -413,6 +413,8 @@ Partial Public Class cDatabase
             mOk = False
             PublicVariables.iLog.SaveErrLog("cDatabase.vb", "ListSections", My.Computer.Name, PublicVariables.AppUser.Name, 0, 0, ex.Source, ex.Message)
             Return -1
+        Finally
+            If Not LV Is Nothing Then LV.Visible = True
         End Try
         Return 0
     End Function

@@ -358,6 +358,7 @@ Partial Public Class cDatabase
 
             ListTraceability = -1
         Finally
+            If LV IsNot Nothing Then LV.Visible = True
 
 
         End Try
@@ -453,6 +454,7 @@ Partial Public Class cDatabase
             ListScales = -1
         Finally
             If ListScales <> -1 Then ListScales = 0
+            If LV IsNot Nothing Then LV.Visible = True
 
         End Try
     End Function

@@ -166,6 +166,7 @@ Partial Public Class cDatabase
                 xcp = Nothing
                 Return -1
             Finally
+                If LV IsNot Nothing Then LV.Visible = True
 
             End Try
         End If
@@ -395,6 +396,7 @@ Partial Public Class cDatabase
                 xcp = Nothing
                 Return -1
             Finally
+                If LV IsNot Nothing Then LV.Visible = True
 
             End Try
         End If

@@ -29,7 +29,7 @@ Partial Public Class cDatabase
         Try
             If Not LV Is Nothing Then
                 ' The list stays hidden while its columns and rows are rebuilt. It is shown again
-                ' only after the last row is added.
+                ' when the call ends.
                 LV.Visible = False
                 LV.Clear()
                 LV.Columns.Clear()
@@ -81,6 +81,8 @@ Partial Public Class cDatabase
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListLabels", My.Computer.Name, AppUser.Name, "0", "0", e.Source, e.Message, Nothing)
             Return -1
+        Finally
+            If Not LV Is Nothing Then LV.Visible = True
         End Try
     End Function
 
@@ -200,6 +202,8 @@ Partial Public Class cDatabase
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListOffers", My.Computer.Name, AppUser.Name, "0", "0", e.Source, e.Message, Nothing)
             Return -1
+        Finally
+            If Not LV Is Nothing Then LV.Visible = True
         End Try
     End Function
 
@@ -274,6 +278,8 @@ Partial Public Class cDatabase
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListCustomers", My.Computer.Name, AppUser.Name, "0", "0", e.Source, e.Message, Nothing)
             Return -1
+        Finally
+            If Not LV Is Nothing Then LV.Visible = True
         End Try
     End Function
 
@@ -380,6 +386,8 @@ Partial Public Class cDatabase
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListTraceability", My.Computer.Name, AppUser.Name, "0", "0", e.Source, e.Message, Nothing)
             Return -1
+        Finally
+            If Not LV Is Nothing Then LV.Visible = True
         End Try
     End Function
 

@@ -22,8 +22,7 @@ Partial Public Class cDatabase
         Try
             ' LV may be Nothing. The query still runs, but nothing is displayed.
             If LV Is Nothing = False Then
-                ' The list is hidden while it is rebuilt and shown again only after the last row
-                ' has been added. After an error it stays hidden.
+                ' The list is hidden while it is rebuilt and shown again when the call ends.
                 LV.Visible = False
                 LV.Clear()
                 LV.Columns.Clear()
@@ -134,6 +133,8 @@ Partial Public Class cDatabase
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListFreeTexts", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
+        Finally
+            If LV Is Nothing = False Then LV.Visible = True
         End Try
     End Function
 
@@ -300,6 +301,8 @@ Partial Public Class cDatabase
             mOk = False
             iLog.SaveErrLog("cDatabase.vb", "ListHeadingsLegends", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
             Return -1
+        Finally
+            If LV Is Nothing = False Then LV.Visible = True
         End Try
     End Function
 
