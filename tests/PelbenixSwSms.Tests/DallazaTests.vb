@@ -92,10 +92,10 @@ Public Class DallazaTests
 
     <Fact>
     Public Sub ADallazaScaleHasTaresAndCustomersAndAPelravioScaleNoCustomers()
-        Dim Section As TreeNode = AddSection(AddShop("J18 shop"), "J18 section", "1")
+        Dim Section As TreeNode = AddSection(AddShop("Types shop"), "Types section", "1")
         Dim DataCodes = Function(Scale As TreeNode) Scale.Nodes.Cast(Of TreeNode).Select(Function(n) n.Name.Substring(n.Name.IndexOf("DTA<") + 4, 3)).ToArray()
-        Assert.Equal({"PLU", "TAR", "CLI", "LAB"}, DataCodes(AddScale(Section, ScaleTypes.DallazaArgeo, "J18 dallaza")))
-        Assert.Equal({"PLU", "KEY", "TAR", "VAT", "BAR", "HEL", "PKD", "LAB"}, DataCodes(AddScale(Section, ScaleTypes.Pelravio, "J18 pelravio")))
+        Assert.Equal({"PLU", "TAR", "CLI", "LAB"}, DataCodes(AddScale(Section, ScaleTypes.DallazaArgeo, "Types dallaza")))
+        Assert.Equal({"PLU", "KEY", "TAR", "VAT", "BAR", "HEL", "PKD", "LAB"}, DataCodes(AddScale(Section, ScaleTypes.Pelravio, "Types pelravio")))
     End Sub
 
     <Fact>

@@ -29,10 +29,10 @@ Public Class ScaleItemsTests
         EpCom.EoDallazaArgeo = True
         If mEuroScale IsNot Nothing Then Return
 
-        Dim section As TreeNode = AddSection(AddShop("J11 shop"), "J11 section", "11")
-        mEuroScale = AddScale(section, ScaleTypes.EuroScale, "J11 euro", 1)
-        mPelravio = AddScale(section, ScaleTypes.Pelravio, "J11 pelravio", 2)
-        mDallaza = AddScale(section, ScaleTypes.DallazaArgeo, "J11 dallaza", 3)
+        Dim section As TreeNode = AddSection(AddShop("Items shop"), "Items section", "11")
+        mEuroScale = AddScale(section, ScaleTypes.EuroScale, "Items euro", 1)
+        mPelravio = AddScale(section, ScaleTypes.Pelravio, "Items pelravio", 2)
+        mDallaza = AddScale(section, ScaleTypes.DallazaArgeo, "Items dallaza", 3)
     End Sub
 
     Private Shared Function AddScale(ByVal Section As TreeNode, ByVal Type As ScaleTypes, ByVal Name As String, ByVal Number As Integer) As TreeNode
@@ -386,7 +386,7 @@ Public Class ScaleItemsTests
         lv.Items(row).Selected = True
         Using answers As New DialogAnswers(DialogResult.Yes)
             Main.tsmiListViewDelete.PerformClick()
-            Assert.StartsWith("J11 euro: " & EpCom.MUI.UiText(1444) & vbCrLf & "Hotel Tatra II ?", Assert.Single(answers.Texts))
+            Assert.StartsWith("Items euro: " & EpCom.MUI.UiText(1444) & vbCrLf & "Hotel Tatra II ?", Assert.Single(answers.Texts))
         End Using
         lv = ShowData(mEuroScale, "CLI")
         Assert.Equal(count - 1, lv.Items.Count)

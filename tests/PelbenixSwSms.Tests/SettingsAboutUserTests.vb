@@ -75,7 +75,7 @@ Public Class SettingsAboutUserTests
         EpCom.Settings.IpPrefix = "010.001.002."
         EpCom.EoEuroscale = True
         Try
-            Dim Shop As TreeNode = AddShop("J21 shop")
+            Dim Shop As TreeNode = AddShop("Prefix shop")
             ShowNode(Shop)
             Using answers As New DialogAnswers(Sub(f As Form)
                                                    Proposed.Add(CType(f, frmSection).txtSectionIpAdress.Text)
@@ -83,7 +83,7 @@ Public Class SettingsAboutUserTests
                                                End Sub)
                 Main.tsBtnAddSection.PerformClick()
             End Using
-            ShowNode(AddSection(Shop, "J21 section", "1"))
+            ShowNode(AddSection(Shop, "Prefix section", "1"))
             Using answers As New DialogAnswers(Sub(f As Form)
                                                    Proposed.Add(CType(f, frmScale).txtScaleIpAdress.Text)
                                                    CType(f, frmScale).btnCancel.PerformClick()

@@ -5,7 +5,7 @@ Imports Pelbenix.Sw.Sms
 ''' Shops, sections, scales and families as a user keeps them: a node chosen in frmMain's
 ''' navigator, the toolbar's or the tree menu's Add, Edit and Delete, the dialogs filled in and
 ''' confirmed, and the result read back from the database and the tree. Every record is this
-''' class's own ("J09 ...").
+''' class's own ("Tree ...").
 ''' </summary>
 <Collection("Program")>
 Public Class ShopSectionScaleTests
@@ -141,87 +141,87 @@ Public Class ShopSectionScaleTests
         ShowNode(EpCom.Shops.Node)
         Using answers As New DialogAnswers(Sub(f As Form) Later(f, Sub()
                                                                        FillShop(f, "")
-                                                                       FillShop(f, "J09 shop")
+                                                                       FillShop(f, "Tree shop")
                                                                    End Sub), Says(Messages, DialogResult.OK))
             Main.tsBtnAddShop.PerformClick()
         End Using
         Assert.Equal({"Enter all data !"}, Messages)
-        Assert.NotNull(Node(EpCom.Shops.Node, "SHO", "J09 shop"))
+        Assert.NotNull(Node(EpCom.Shops.Node, "SHO", "Tree shop"))
 
         ' A name already used gets " [New]".
-        AddShop("J09 shop")
-        Assert.NotNull(Node(EpCom.Shops.Node, "SHO", "J09 shop [New]"))
-        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Shops WHERE Name = 'J09 shop [New]'")))
+        AddShop("Tree shop")
+        Assert.NotNull(Node(EpCom.Shops.Node, "SHO", "Tree shop [New]"))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Shops WHERE Name = 'Tree shop [New]'")))
     End Sub
 
     <Fact>
     Public Sub ShopRowsAreEditedAndDeletedEachAsItself()
-        Dim First As TreeNode = AddShop("J09 first")
-        Dim Second As TreeNode = AddShop("J09 second")
+        Dim First As TreeNode = AddShop("Tree first")
+        Dim Second As TreeNode = AddShop("Tree second")
 
         ' Two rows edited one after the other each rename their own shop.
         ShowNode(EpCom.Shops.Node)
-        SelectRow("J09 first")
-        Using answers As New DialogAnswers(Sub(f As Form) FillShop(f, "J09 first 1"))
+        SelectRow("Tree first")
+        Using answers As New DialogAnswers(Sub(f As Form) FillShop(f, "Tree first 1"))
             Main.tsBtnEdit.PerformClick()
         End Using
-        SelectRow("J09 second")
+        SelectRow("Tree second")
         Using answers As New DialogAnswers(Sub(f As Form)
-                                               Assert.Equal("J09 second", CType(f, frmShop).txtShopName.Text)
-                                               FillShop(f, "J09 second 2")
+                                               Assert.Equal("Tree second", CType(f, frmShop).txtShopName.Text)
+                                               FillShop(f, "Tree second 2")
                                            End Sub)
             Main.tsBtnEdit.PerformClick()
         End Using
-        SelectRow("J09 first 1")
+        SelectRow("Tree first 1")
         Using answers As New DialogAnswers(Sub(f As Form)
-                                               Assert.Equal("J09 first 1", CType(f, frmShop).txtShopName.Text)
-                                               FillShop(f, "J09 first 3")
+                                               Assert.Equal("Tree first 1", CType(f, frmShop).txtShopName.Text)
+                                               FillShop(f, "Tree first 3")
                                            End Sub)
             Main.tsBtnEdit.PerformClick()
         End Using
-        Assert.Equal("J09 first 3", First.Text.Trim())
-        Assert.Equal("J09 second 2", Second.Text.Trim())
-        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM Shops WHERE Name = 'J09 first 3' OR Name = 'J09 second 2'")))
+        Assert.Equal("Tree first 3", First.Text.Trim())
+        Assert.Equal("Tree second 2", Second.Text.Trim())
+        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM Shops WHERE Name = 'Tree first 3' OR Name = 'Tree second 2'")))
 
         ' The toolbar's Delete asks about the selected row's shop; No keeps it, Yes deletes it.
         ShowNode(EpCom.Shops.Node)
-        SelectRow("J09 second 2")
+        SelectRow("Tree second 2")
         Dim Messages As New List(Of String)
         Using answers As New DialogAnswers(Says(Messages, DialogResult.No))
             Main.tsBtnDelete.PerformClick()
         End Using
-        Assert.Contains("J09 second 2 ?", Messages.Single())
-        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Shops WHERE Name = 'J09 second 2'")))
-        SelectRow("J09 second 2")
+        Assert.Contains("Tree second 2 ?", Messages.Single())
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Shops WHERE Name = 'Tree second 2'")))
+        SelectRow("Tree second 2")
         Using answers As New DialogAnswers(DialogResult.Yes)
             Main.tsBtnDelete.PerformClick()
         End Using
-        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM Shops WHERE Name = 'J09 second 2'")))
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM Shops WHERE Name = 'Tree second 2'")))
         Assert.Null(Second.TreeView)
-        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Shops WHERE Name = 'J09 first 3'")))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Shops WHERE Name = 'Tree first 3'")))
     End Sub
 
     <Fact>
     Public Sub SectionAddGivesItsCommonScaleAndATakenNumberMovesOn()
-        Dim Shop As TreeNode = AddShop("J09 section shop")
+        Dim Shop As TreeNode = AddShop("Tree section shop")
         Dim Messages As New List(Of String)
         ShowNode(Shop)
         Using answers As New DialogAnswers(Sub(f As Form) Later(f, Sub()
                                                                        Dim s As frmSection = CType(f, frmSection)
-                                                                       s.txtSectionName.Text = "J09 meat"
+                                                                       s.txtSectionName.Text = "Tree meat"
                                                                        s.txtSectionNumber.Text = "4"
                                                                        s.txtSectionIpAdress.Text = "127.0.0.1"
                                                                        s.txtSectionPort.Text = "6000"
                                                                        s.btnOk.PerformClick()
                                                                        s.txtSectionIpAdress.Text = "300.000.000.001"
                                                                        s.btnOk.PerformClick()
-                                                                       FillSection(f, "J09 meat", "4")
+                                                                       FillSection(f, "Tree meat", "4")
                                                                    End Sub), Says(Messages, DialogResult.OK))
             Main.tsBtnAddSection.PerformClick()
         End Using
         Assert.Equal({"IP adress enterred incorectly !", "IP adress enterred incorectly !"}, Messages)
-        Dim Meat As TreeNode = Node(Shop, "SEC", "J09 meat")
-        Dim MeatId As Long = CLng(Scalar("SELECT ID FROM Sections WHERE Name = 'J09 meat'"))
+        Dim Meat As TreeNode = Node(Shop, "SEC", "Tree meat")
+        Dim MeatId As Long = CLng(Scalar("SELECT ID FROM Sections WHERE Name = 'Tree meat'"))
         Assert.Equal(4L, CLng(Scalar("SELECT SectionNumber FROM Sections WHERE ID = " & MeatId)))
         ' The section's common scale, with its default VAT, barcodes and family 0.
         Dim CommonId As Long = CLng(Scalar("SELECT ID FROM Scales WHERE CommonScale <> 0 AND SectionID = " & MeatId))
@@ -229,72 +229,72 @@ Public Class ShopSectionScaleTests
         Assert.Equal("Nezaradene", CStr(Scalar("SELECT Name FROM Families WHERE FamilyNumber = 0 AND ScaleID = " & CommonId)))
 
         ' Number 4 is taken in this shop: the next section gets the next free one.
-        AddSection(Shop, "J09 cheese", "4")
-        Assert.NotEqual(4L, CLng(Scalar("SELECT SectionNumber FROM Sections WHERE Name = 'J09 cheese'")))
+        AddSection(Shop, "Tree cheese", "4")
+        Assert.NotEqual(4L, CLng(Scalar("SELECT SectionNumber FROM Sections WHERE Name = 'Tree cheese'")))
 
         ' Edit on a section row rewrites the row's own columns.
         ShowNode(Shop)
-        Dim Row As ListViewItem = SelectRow("J09 meat")
+        Dim Row As ListViewItem = SelectRow("Tree meat")
         Using answers As New DialogAnswers(Sub(f As Form)
                                                Dim s As frmSection = CType(f, frmSection)
-                                               s.txtSectionName.Text = "J09 meat 2"
+                                               s.txtSectionName.Text = "Tree meat 2"
                                                s.txtSectionPort.Text = "6002"
                                                s.btnOk.PerformClick()
                                            End Sub)
             Main.tsBtnEdit.PerformClick()
         End Using
-        Assert.Equal({"4", "J09 meat 2", "127.000.000.001", "6002"}, Row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
-        Assert.Equal("J09 meat 2", Meat.Text.Trim())
+        Assert.Equal({"4", "Tree meat 2", "127.000.000.001", "6002"}, Row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
+        Assert.Equal("Tree meat 2", Meat.Text.Trim())
         Assert.Equal("6002", CStr(Scalar("SELECT Port FROM Sections WHERE ID = " & MeatId)))
 
         ' Delete from the list asks about that row's section.
-        SelectRow("J09 meat 2")
+        SelectRow("Tree meat 2")
         Messages.Clear()
         Using answers As New DialogAnswers(Says(Messages, DialogResult.Yes))
             Main.tsBtnDelete.PerformClick()
         End Using
-        Assert.Contains("J09 meat 2 ?", Messages.Single())
+        Assert.Contains("Tree meat 2 ?", Messages.Single())
         Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM Sections WHERE ID = " & MeatId)))
         Assert.Null(Meat.TreeView)
     End Sub
 
     <Fact>
     Public Sub ScaleAddChecksTheAddressAndIsEditedInItsRowAndPanel()
-        Dim Shop As TreeNode = AddShop("J09 scale shop")
-        Dim Section As TreeNode = AddSection(Shop, "J09 scales", "1")
-        Dim Other As TreeNode = AddSection(Shop, "J09 other", "2")
+        Dim Shop As TreeNode = AddShop("Tree scale shop")
+        Dim Section As TreeNode = AddSection(Shop, "Tree scales", "1")
+        Dim Other As TreeNode = AddSection(Shop, "Tree other", "2")
         Dim Messages As New List(Of String)
         EpCom.EoEuroscale = True
         EpCom.EoPelravio = True
         ShowNode(Section)
         Using answers As New DialogAnswers(Sub(f As Form) Later(f, Sub()
-                                                                       FillScale(f, ScaleTypes.EuroScale, "J09 euro", "127.0.0.1")
-                                                                       FillScale(f, ScaleTypes.EuroScale, "J09 euro", "127.000.000.001")
+                                                                       FillScale(f, ScaleTypes.EuroScale, "Tree euro", "127.0.0.1")
+                                                                       FillScale(f, ScaleTypes.EuroScale, "Tree euro", "127.000.000.001")
                                                                    End Sub), Says(Messages, DialogResult.OK))
             Main.tsBtnAddScale.PerformClick()
         End Using
         Assert.StartsWith("IP adresa je zadaná nesprávne", Messages.Single())
-        Dim Euro As TreeNode = Node(Section, "SCA", "J09 euro")
-        Dim EuroId As Long = CLng(Scalar("SELECT ID FROM Scales WHERE Name = 'J09 euro'"))
+        Dim Euro As TreeNode = Node(Section, "SCA", "Tree euro")
+        Dim EuroId As Long = CLng(Scalar("SELECT ID FROM Scales WHERE Name = 'Tree euro'"))
         Assert.Equal(CLng(ScaleTypes.EuroScale), CLng(Scalar("SELECT ScaleType FROM Scales WHERE ID = " & EuroId)))
         Assert.Equal("NONE", CStr(Scalar("SELECT Name FROM Families WHERE FamilyNumber = 0 AND ScaleID = " & EuroId)))
 
         ' Edit on the scale's row rewrites the row's own columns.
         ShowNode(Section)
-        Dim Row As ListViewItem = SelectRow("J09 euro")
+        Dim Row As ListViewItem = SelectRow("Tree euro")
         Using answers As New DialogAnswers(Sub(f As Form)
-                                               CType(f, frmScale).txtScaleName.Text = "J09 euro 2"
+                                               CType(f, frmScale).txtScaleName.Text = "Tree euro 2"
                                                CType(f, frmScale).btnOk.PerformClick()
                                            End Sub)
             Main.tsBtnEdit.PerformClick()
         End Using
-        Assert.Equal("J09 euro 2", Row.SubItems(2).Text)
+        Assert.Equal("Tree euro 2", Row.SubItems(2).Text)
         Assert.Equal("127.000.000.001", Row.SubItems(3).Text)
 
         ' The scale's panel: a bad address is refused; then a new name and another section from
         ' the section list are stored, and the tree's node shows the new name.
         ShowNode(Euro)
-        Main.txtScaleName.Text = "J09 euro 3"
+        Main.txtScaleName.Text = "Tree euro 3"
         Main.txtScaleIpAdress.Text = "127.0.0.1"
         Messages.Clear()
         Using answers As New DialogAnswers(Says(Messages, DialogResult.OK))
@@ -304,24 +304,24 @@ Public Class ShopSectionScaleTests
         Main.txtScaleIpAdress.Text = "127.000.000.002"
         Using answers As New DialogAnswers(Sub(f As Form)
                                                Dim l As frmSectionsList = CType(f, frmSectionsList)
-                                               l.lvSections.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "J09 other").Selected = True
+                                               l.lvSections.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "Tree other").Selected = True
                                                l.btnOk.PerformClick()
                                            End Sub)
             Main.btnGetScaleSection.PerformClick()
         End Using
         Main.btnOk.PerformClick()
-        Assert.Equal("J09 euro 3", CStr(Scalar("SELECT Name FROM Scales WHERE ID = " & EuroId)))
+        Assert.Equal("Tree euro 3", CStr(Scalar("SELECT Name FROM Scales WHERE ID = " & EuroId)))
         Assert.Equal("127.000.000.002", CStr(Scalar("SELECT Adress FROM Scales WHERE ID = " & EuroId)))
-        Assert.Equal(CLng(Scalar("SELECT ID FROM Sections WHERE Name = 'J09 other'")), CLng(Scalar("SELECT SectionID FROM Scales WHERE ID = " & EuroId)))
-        Assert.Equal("[05] J09 euro 3", Euro.Text)
+        Assert.Equal(CLng(Scalar("SELECT ID FROM Sections WHERE Name = 'Tree other'")), CLng(Scalar("SELECT SectionID FROM Scales WHERE ID = " & EuroId)))
+        Assert.Equal("[05] Tree euro 3", Euro.Text)
     End Sub
 
     <Fact>
     Public Sub ScaleSerialSettingsAreStoredAndAScaleRowIsDeleted()
-        Dim Shop As TreeNode = AddShop("J09 serial shop")
-        Dim Section As TreeNode = AddSection(Shop, "J09 serial", "1")
-        Dim Pelravio As TreeNode = AddScale(Section, ScaleTypes.Pelravio, "J09 pelravio")
-        Dim PelravioId As Long = CLng(Scalar("SELECT ID FROM Scales WHERE Name = 'J09 pelravio'"))
+        Dim Shop As TreeNode = AddShop("Tree serial shop")
+        Dim Section As TreeNode = AddSection(Shop, "Tree serial", "1")
+        Dim Pelravio As TreeNode = AddScale(Section, ScaleTypes.Pelravio, "Tree pelravio")
+        Dim PelravioId As Long = CLng(Scalar("SELECT ID FROM Scales WHERE Name = 'Tree pelravio'"))
 
         ShowNode(Pelravio)
         Using answers As New DialogAnswers(Sub(f As Form)
@@ -339,29 +339,29 @@ Public Class ShopSectionScaleTests
         Using answers As New DialogAnswers(DialogResult.Yes)
             Main.tsBtnDelete.PerformClick()
         End Using
-        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Scales WHERE CommonScale <> 0 AND SectionID = (SELECT ID FROM Sections WHERE Name = 'J09 serial')")))
-        SelectRow("J09 pelravio")
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Scales WHERE CommonScale <> 0 AND SectionID = (SELECT ID FROM Sections WHERE Name = 'Tree serial')")))
+        SelectRow("Tree pelravio")
         Dim Messages As New List(Of String)
         Using answers As New DialogAnswers(Says(Messages, DialogResult.Yes))
             Main.tsBtnDelete.PerformClick()
         End Using
-        Assert.Contains("J09 pelravio ?", Messages.Single())
+        Assert.Contains("Tree pelravio ?", Messages.Single())
         Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM Scales WHERE ID = " & PelravioId)))
         Assert.Null(Pelravio.TreeView)
     End Sub
 
     <Fact>
     Public Sub FamilyIsAddedEditedPickedAndDeleted()
-        Dim Shop As TreeNode = AddShop("J09 family shop")
-        Dim Section As TreeNode = AddSection(Shop, "J09 families", "1")
-        Dim Scale As TreeNode = AddScale(Section, ScaleTypes.EuroScale, "J09 family scale")
+        Dim Shop As TreeNode = AddShop("Tree family shop")
+        Dim Section As TreeNode = AddSection(Shop, "Tree families", "1")
+        Dim Scale As TreeNode = AddScale(Section, ScaleTypes.EuroScale, "Tree family scale")
         Dim Messages As New List(Of String)
 
         ' Number 0 belongs to the scale's own family "NONE" and is refused.
         ShowNode(Scale)
         Using answers As New DialogAnswers(Sub(f As Form) Later(f, Sub()
                                                                        Dim d As frmFamily = CType(f, frmFamily)
-                                                                       d.txtFamilyName.Text = "J09 cheese"
+                                                                       d.txtFamilyName.Text = "Tree cheese"
                                                                        d.txtFamilyNumber.Text = "0"
                                                                        d.btnOk.PerformClick()
                                                                        d.txtFamilyNumber.Text = "7"
@@ -370,26 +370,26 @@ Public Class ShopSectionScaleTests
             Main.tsBtnAddFamily.PerformClick()
         End Using
         Assert.Equal({EpCom.MUI.UiText(1489)}, Messages)
-        Dim Family As TreeNode = Node(Scale, "FAM", "J09 cheese")
+        Dim Family As TreeNode = Node(Scale, "FAM", "Tree cheese")
         Assert.NotNull(Family)
-        Dim FamilyId As Long = CLng(Scalar("SELECT ID FROM Families WHERE Name = 'J09 cheese'"))
+        Dim FamilyId As Long = CLng(Scalar("SELECT ID FROM Families WHERE Name = 'Tree cheese'"))
         Assert.Equal("7", CStr(Scalar("SELECT FamilyNumber FROM Families WHERE ID = " & FamilyId)))
 
         ShowNode(Family)
         Using answers As New DialogAnswers(Sub(f As Form)
-                                               CType(f, frmFamily).txtFamilyName.Text = "J09 gouda"
+                                               CType(f, frmFamily).txtFamilyName.Text = "Tree gouda"
                                                CType(f, frmFamily).btnOk.PerformClick()
                                            End Sub)
             Main.cmsiScalesFamilyEdit.PerformClick()
         End Using
-        Assert.Equal("J09 gouda", CStr(Scalar("SELECT Name FROM Families WHERE ID = " & FamilyId)))
-        Assert.Equal("J09 gouda", Family.Text.Trim())
+        Assert.Equal("Tree gouda", CStr(Scalar("SELECT Name FROM Families WHERE ID = " & FamilyId)))
+        Assert.Equal("Tree gouda", Family.Text.Trim())
 
         ' The family list picks a family of the selected scale.
         Dim Picked As New cFamily
         Using answers As New DialogAnswers(Sub(f As Form)
                                                Dim l As frmFamiliesList = CType(f, frmFamiliesList)
-                                               l.lvFamilies.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "J09 gouda").Selected = True
+                                               l.lvFamilies.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "Tree gouda").Selected = True
                                                l.btnOk.PerformClick()
                                            End Sub)
             Picked.SelectFromList()
@@ -403,7 +403,7 @@ Public Class ShopSectionScaleTests
         Using answers As New DialogAnswers(Says(Messages, DialogResult.Yes), Says(Messages, DialogResult.No))
             Main.cmsiScalesFamilyDelete.PerformClick()
         End Using
-        Assert.Contains("J09 gouda ?", Messages(0))
+        Assert.Contains("Tree gouda ?", Messages(0))
         Assert.Equal("PLU ?", Messages(1))
         Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM Families WHERE ID = " & FamilyId)))
         Assert.Null(Family.TreeView)
@@ -411,23 +411,23 @@ Public Class ShopSectionScaleTests
 
     <Fact>
     Public Sub NavigatorShowsEachNodesRowsAndRecordsExpansion()
-        Dim Shop As TreeNode = AddShop("J09 tree shop")
-        Dim Section As TreeNode = AddSection(Shop, "J09 tree", "1")
-        Dim Scale As TreeNode = AddScale(Section, ScaleTypes.EuroScale, "J09 tree scale")
+        Dim Shop As TreeNode = AddShop("Tree tree shop")
+        Dim Section As TreeNode = AddSection(Shop, "Tree tree", "1")
+        Dim Scale As TreeNode = AddScale(Section, ScaleTypes.EuroScale, "Tree tree scale")
 
         ShowNode(Shop)
         Assert.Equal("SEC", EpCom.SelectedType)
-        Assert.NotNull(SelectRow("J09 tree"))
+        Assert.NotNull(SelectRow("Tree tree"))
         ShowNode(Section)
         Assert.Equal("SCA", EpCom.SelectedType)
-        Assert.NotNull(SelectRow("J09 tree scale"))
+        Assert.NotNull(SelectRow("Tree tree scale"))
         ShowNode(Scale)
         Assert.True(Main.panelScaleSettings.Visible)
-        Assert.Equal("J09 tree scale", Main.txtScaleName.Text)
+        Assert.Equal("Tree tree scale", Main.txtScaleName.Text)
 
-        Dim ShopId As String = CStr(Scalar("SELECT ID FROM Shops WHERE Name = 'J09 tree shop'"))
-        Dim SectionId As String = CStr(Scalar("SELECT ID FROM Sections WHERE Name = 'J09 tree'"))
-        Dim ScaleId As String = CStr(Scalar("SELECT ID FROM Scales WHERE Name = 'J09 tree scale'"))
+        Dim ShopId As String = CStr(Scalar("SELECT ID FROM Shops WHERE Name = 'Tree tree shop'"))
+        Dim SectionId As String = CStr(Scalar("SELECT ID FROM Sections WHERE Name = 'Tree tree'"))
+        Dim ScaleId As String = CStr(Scalar("SELECT ID FROM Scales WHERE Name = 'Tree tree scale'"))
         Section.Expand()
         Scale.Expand()
         Assert.True(EpCom.Shops(ShopId).Sections(SectionId).NodeExpanded)
