@@ -1346,7 +1346,8 @@ Public Class DesignerCanvas
                 FinishInlineEdit(CurrentTextObject, InlineTextBox)
 
             ElseIf CurrentTool <> ToolModes.None Then
-                ' TOOLS MODE
+                ' TOOLS MODE: a tool draws from the pointer itself, not from a ghost's anchor.
+                placePoint = New PointF(e.X / ZoomFactor, e.Y / ZoomFactor)
                 GhostSize = New SizeF(0, 0)
                 isDrawingNewObject = True
                 DragStart = placePoint
@@ -1393,7 +1394,8 @@ Public Class DesignerCanvas
                     Case ToolModes.DrawLine
                         ' Lines take two clicks: the first sets the start and shows a ghost line,
                         ' the second commits it. Escape in OnKeyDown cancels between the two
-                        ' clicks.
+                        ' clicks. A line has no ghost object, so it is not drawn as one.
+                        isDrawingNewObject = False
                         If Not isDrawingLine Then
                             isDrawingLine = True
                             lineStart = placePoint
@@ -1885,7 +1887,7 @@ StoreTransformState:
                         End If
                         transformBefore(obj) = state
                     Next
-                Else
+                ElseIf hitObject Is Nothing Then
                     ' Start rubber band selection
                     Dim bandStart As New PointF(e.X / ZoomFactor, e.Y / ZoomFactor)
                     SelectedObjects.Clear()
@@ -2513,7 +2515,7 @@ StoreTransformState:
                         Case RoundedRectangleObject.RadiusHandleType.BottomRight
                             radiusDelta = -(dx + dy) / 2
                         Case RoundedRectangleObject.RadiusHandleType.BottomLeft
-                            radiusDelta = (dx + dy) / 2
+                            radiusDelta = (dx - dy) / 2
                     End Select
                     Dim newRadius As Single = radiusOriginalValue + radiusDelta
                     Dim maxRadius As Single = Math.Min(activeRoundedRect.Size.Width, activeRoundedRect.Size.Height) / 2

@@ -21,6 +21,9 @@ Public Class DesignerCanvasTests
         Dim c As New TestCanvas()
         Dim placed As DesignerObject = Nothing
         AddHandler c.ToolsModePlaced_DesignerObject, Sub(ByRef o As DesignerObject) placed = o
+        ' The ghosts' anchor and the last ghost's size do not move where a tool starts.
+        c.GhostModeObjectsAlignment = DesignerCanvas.AlignmentModes.CenterMiddle
+        c.GhostSize = New SizeF(30, 20)
         c.CurrentTool = tool
         c.Drag(140, 90, 40, 30)
 
@@ -60,6 +63,12 @@ Public Class DesignerCanvasTests
         Assert.Empty(c.Objects)
         c.UndoManager.Redo()
         Assert.Same(line, Assert.Single(c.Objects))
+
+        ' A paste after the line moves its preview and places the clone.
+        c.GhostObjects.Add(Rect(0, 0, 10, 10))
+        c.GhostModeState = DesignerCanvas.GhostMode.Paste
+        c.Click(200, 100)
+        Assert.Equal(New PointF(200, 100), c.Objects(1).Location)
     End Sub
 
     <Fact>
@@ -206,6 +215,17 @@ Public Class DesignerCanvasTests
 
         c.UndoManager.Undo()
         Assert.Equal(New SizeF(40, 20), r.Size)
+    End Sub
+
+    <Fact>
+    Public Sub DraggingARadiusHandleInwardGrowsTheRadius()
+        Dim c As New TestCanvas()
+        Dim r As New RoundedRectangleObject() With {.Location = New PointF(10, 10), .Size = New SizeF(100, 60), .CornerRadius = 10}
+        c.Objects.Add(r)
+        c.Click(60, 40)
+        ' The bottom-left handle sits at (20, 60); inward is right and up.
+        c.Drag(20, 60, 25, 55)
+        Assert.Equal(15.0F, r.CornerRadius)
     End Sub
 
     <Fact>
