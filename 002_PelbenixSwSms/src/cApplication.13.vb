@@ -33,6 +33,7 @@ Partial Public Class cApplication
 
             Dim Row As DataRow
             Dim iResult As Integer
+            Dim SendError As Integer
             Dim lvi As ListViewItem
             Dim Rect As Rectangle
 
@@ -552,8 +553,8 @@ Partial Public Class cApplication
                             Case cScale.ScaleType.EuroScale
 
                                 ' Without a full wipe, the item with this code is erased first so
-                                ' the full send replaces it. An erase exception is ignored and the
-                                ' send still goes ahead.
+                                ' the full send replaces it. An erase result (4 when the scale has
+                                ' no such item) or exception is ignored and the send still goes ahead.
                                 If Not KillAllPlus Then
                                     Try
 
@@ -565,7 +566,7 @@ Partial Public Class cApplication
 
                                         Debug.Print(String.Concat("ERASE PLUS >>> ", mArticle.Code.ToString))
 
-                                        iResult = EuroScale.Erase_Item(PartNumber, CInt(mArticle.Code))
+                                        EuroScale.Erase_Item(PartNumber, CInt(mArticle.Code))
 
                                     Catch ex As Exception
 
@@ -684,6 +685,8 @@ Partial Public Class cApplication
 #End Region
 
                         End Select
+                        ' The first failed send is kept; the other articles still go out.
+                        If iResult <> 0 AndAlso SendError = 0 Then SendError = iResult
 
                         frmMain.tsslblStatus.Text = String.Concat(MUI.UiText(1323), " ", MUI.UiText(1273), " ", qty.ToString, " / ", qtyArticles.ToString)
                         SendPluProgressBar.Value = CInt(qty)
@@ -707,8 +710,9 @@ Partial Public Class cApplication
                     End Select
 
                     lvi.SubItems(2).Text = String.Concat(qty.ToString, " ", MUI.UiText(1273), " ", MUI.UiText(1324)) ' plu odoslanych ...
+                    If SendError <> 0 Then lvi.SubItems(2).Text = ErrorDescription(SendError)
 
-                    mOk = True
+                    mOk = (SendError = 0)
 
                 Else
 

@@ -180,7 +180,7 @@ Partial Public Class cApplication
         ' Scales with any other TextFileType produce neither list items nor files.
         Select Case mShops(ShopID).Sections(SectionID).Scales(ScaleID).TextFileType
             Case cScale.TextFileTypes.FileType_V1
-                ' Any exception in this branch ends it silently. List items added before the
+                ' Any exception in this branch ends it and is logged. List items added before the
                 ' failure stay in the list, and nothing is written to the file.
                 Try
                     Dim mOrderNumber As String = ""
@@ -342,7 +342,7 @@ Partial Public Class cApplication
                     End Using
 
                 Catch ex As Exception
-
+                    iLog.SaveErrLog("cApplication.vb", "mShops_NewTicket", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
                 End Try
             Case cScale.TextFileTypes.FileType_PDA
                 Try
@@ -553,7 +553,7 @@ Partial Public Class cApplication
                     End If
 
                 Catch ex As Exception
-
+                    iLog.SaveErrLog("cApplication.vb", "mShops_NewTicket", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
                 End Try
         End Select
 

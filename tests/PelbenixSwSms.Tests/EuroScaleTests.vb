@@ -212,7 +212,20 @@ Public Class EuroScaleTests
         EpCom.SendScalesPluToScale(cApplication.PluToSend.Modified, False, EpCom.SelectedScale)
 
         Assert.Equal(1, HeldItems(Scale)(101).Plu)
-        Assert.StartsWith("PLU 0001 | PLU neexistuje - odoslané", Pelbenix.Sw.Sms.My.MyProject.Forms.PLUSendForm.txtStatus.Text)
+        Dim Status As TextBox = Pelbenix.Sw.Sms.My.MyProject.Forms.PLUSendForm.txtStatus
+        Assert.StartsWith("PLU 0001 | PLU neexistuje - odoslané", Status.Text)
+
+        ' The scale drops the line as the article goes out: the send is not reported as done.
+        Dim Driver As Object = GetType(cApplication).GetProperty("EuroScale", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(EpCom)
+        Dim Drop As EventHandler = Sub() Driver.Reset()
+        AddHandler Status.TextChanged, Drop
+        Try
+            EpCom.SendScalesPluToScale(cApplication.PluToSend.All, False, EpCom.SelectedScale)
+        Finally
+            RemoveHandler Status.TextChanged, Drop
+        End Try
+        Assert.False(EpCom.OK)
+        Assert.Equal(EpCom.ErrorDescription(1004), Main.lvProgress.Items(0).SubItems(2).Text)
     End Sub
 
     <Fact>
@@ -440,6 +453,13 @@ Public Class EuroScaleTests
                      File.ReadAllLines(Path.Combine(Folder, "O" & Number & ".txt")))
         Assert.True(File.Exists(Path.Combine(CStr(Held(Scale).TicketFolder), "1.txt.read")))
         Assert.True(WaitFor(Function() Main.lvLastTickets.Items.Cast(Of ListViewItem).Count(Function(i) i.SubItems(1).Text = "240131" & Number.ToString("000000")) = 2))
+
+        ' A ticket folder that is gone: the file that cannot be written is logged.
+        Directory.Delete(Folder, True)
+        PutTicket(Scale, "2.txt", TicketLines(2, Number))
+        Main.tsBtnManualReadTickets2.PerformClick()
+        Assert.True(WaitFor(Function() Main.tsBtnManualReadTickets2.Enabled))
+        Assert.Contains(File.ReadAllLines(Path.Combine(ProgramFixture.Folder, "EpCom.erl")), Function(l) l.Contains("mShops_NewTicket") AndAlso l.Contains(Folder))
     End Sub
 
     <Fact>
