@@ -295,7 +295,7 @@ Public Class ExportPlusForm
         Try
             Dim ErrorDuringExport As Boolean = False
             ' The wait cursor is reset on each exit path: after the FTP upload, after the local
-            ' write, and in the outer Catch.
+            ' write, and in both Catches.
             Me.Cursor = Cursors.WaitCursor
             ' Naplnenie struktúr
             Dim s As New cScale
@@ -530,9 +530,12 @@ Public Class ExportPlusForm
                     MsgBox(ExportPath, MsgBoxStyle.Information, "EXPORTED TO :")
                 End If
             Catch ex As Exception
-                ' A write or upload failure is recorded here, and execution still continues to
-                ' saving the settings below.
+                ' A write or upload failure is shown and logged here, and execution still
+                ' continues to saving the settings below.
                 ErrorDuringExport = True
+                Me.Cursor = Cursors.Default
+                iLog.SaveErrLog("ExportPlusForm", "ExportPluTable_Extended", My.Computer.Name, My.User.Name, "0", "0", ex.Source, ex.Message, Nothing)
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "EXPORT")
             End Try
 
             ' Save values
@@ -549,6 +552,7 @@ Public Class ExportPlusForm
             EpCom.SaveSettings()
 
 
+            If ErrorDuringExport Then Return -1
             Return 0
         Catch ex As Exception
             Me.Cursor = Cursors.Default

@@ -220,6 +220,13 @@ Public Class PluExportImportTests
                 Export.btnExport.PerformClick()
                 Assert.Equal(2, Answers.Texts.Where(Function(t) t.StartsWith("FTP")).Count)
             End Using
+            ' A folder that is not there: the failure is shown and the wait cursor goes.
+            Export.txtUrlPath.Text = Path.Combine(Root, "missing")
+            Using Answers As New DialogAnswers(DialogResult.OK)
+                Export.btnExport.PerformClick()
+                Assert.StartsWith("EXPORT:", Assert.Single(Answers.Texts))
+            End Using
+            Assert.Equal(Cursors.Default, Export.Cursor)
             Export.Close()
 
             Dim Lines() As String = File.ReadAllLines(Path.Combine(Root, "scale", "update", "epcom_plu_export.csv"))
