@@ -147,6 +147,8 @@ Public Class frmScale
             ' The section text has the form "name   [number]", for example "A   [3]".
             txtScaleSection.Text = mScale.Section.Name + "   [" + CStr(mScale.Section.Number) + "]"
         End If
+        ' The section dialog's answer is not this form's: only OK confirms the scale.
+        mScale.OK = False
     End Sub
 
     Private Sub frmScale_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -762,6 +764,8 @@ Public Class frmScale
             End Select
 
         End If
+        ' The port dialog's answer is not this form's: only OK confirms the scale.
+        mScale.OK = False
 
     End Sub
 

@@ -333,6 +333,22 @@ Public Class ShopSectionScaleTests
         Main.btnOk.PerformClick()
         Assert.Equal(19200L, CLng(Scalar("SELECT RsPortBaudRate FROM Scales WHERE ID = " & PelravioId)))
 
+        ' The port dialog confirmed and the scale dialog then closed by its close box: no scale.
+        ShowNode(Section)
+        Dim Scales As Long = CLng(Scalar("SELECT COUNT(*) FROM Scales"))
+        Using answers As New DialogAnswers(Sub(f As Form)
+                                               Dim s As frmScale = CType(f, frmScale)
+                                               s.cboDeviceType.SelectedIndex = s.cboDeviceType.Items.Cast(Of ScaleType).ToList().FindIndex(Function(t) t.Value = ScaleTypes.Pelravio)
+                                               s.txtScaleName.Text = "Tree closed"
+                                               Later(f, Sub()
+                                                            s.btnSetRSPort.PerformClick()
+                                                            s.Close()
+                                                        End Sub)
+                                           End Sub, Sub(f As Form) CType(f, frmRsPort).btnOk.PerformClick())
+            Main.tsBtnAddScale.PerformClick()
+        End Using
+        Assert.Equal(Scales, CLng(Scalar("SELECT COUNT(*) FROM Scales")))
+
         ' The common scale is never deleted; the scale's own row is.
         ShowNode(Section)
         SelectRow(EpCom.MUI.UiText(1322))
