@@ -73,6 +73,11 @@ Public Class frmHeadingLegend
         End Try
     End Function
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        ' A font box that is empty or not a number keeps the form open, with nothing written.
+        For Each FontBox As TextBox In {txtHeadingFont1, txtHeadingFont2, txtHeadingFont3, txtHeadingFont4, txtHeadingFont5,
+                                        txtLegendFont1, txtLegendFont2, txtLegendFont3, txtLegendFont4, txtLegendFont5}
+            If Not IsNumeric(FontBox.Text) Then FontBox.Focus() : Exit Sub
+        Next
         ' EuroScale stores the text as typed, while every other scale type passes it through
         ' ConvertToScaleChars. Both branches must write the same five headings, five legends and
         ' ten font numbers.
@@ -83,8 +88,7 @@ Public Class frmHeadingLegend
             mHeadingsLegends(4) = Trim(txtHeading4.Text)
             mHeadingsLegends(5) = Trim(txtHeading5.Text)
 
-            ' CLng throws InvalidCastException on empty or non-numeric font text, and the values
-            ' assigned before it stay in HeadingLegend. Text such as "2.5" is rounded to a whole
+            ' The font boxes hold numbers (checked above). Text such as "2.5" is rounded to a whole
             ' number.
             mHeadingsLegends.HeadingFonts(1) = CLng(txtHeadingFont1.Text)
             mHeadingsLegends.HeadingFonts(2) = CLng(txtHeadingFont2.Text)

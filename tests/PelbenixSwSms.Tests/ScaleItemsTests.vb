@@ -163,11 +163,20 @@ Public Class ScaleItemsTests
     Public Sub HeadingsAndLegendsAreStoredWithTheFontsChosenInTheFontPicker()
         EnsureScales()
         ShowData(mEuroScale, "HEL")
+        Dim EmptyFontRefused As Boolean = False
         EditRow(0, Sub(f As Form)
                        Dim h As frmHeadingLegend = CType(f, frmHeadingLegend)
                        h.txtHeading1.Text = "FRESH MEAT"
                        h.txtLegend5.Text = "THANK YOU"
                        Later(f, Sub()
+                                    Dim Font3 As String = h.txtHeadingFont3.Text
+                                    h.txtHeadingFont3.Text = ""
+                                    Try
+                                        h.btnOk.PerformClick()
+                                        EmptyFontRefused = h.Visible
+                                    Catch ex As InvalidCastException
+                                    End Try
+                                    h.txtHeadingFont3.Text = Font3
                                     h.btnSetHeadingFont2.PerformClick()
                                     h.btnSetLegendFont5.PerformClick()
                                     h.btnOk.PerformClick()
@@ -182,6 +191,7 @@ Public Class ScaleItemsTests
                        CType(f, frmFonts).btnOk.PerformClick()
                    End Sub)
 
+        Assert.True(EmptyFontRefused)
         Dim lv As ListView = ShowData(mEuroScale, "HEL")
         Assert.Equal("FRESH MEAT", Cell(lv, 0, 1))
         Assert.Equal("7", Cell(lv, 1, 2))
