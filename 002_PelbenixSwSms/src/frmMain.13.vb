@@ -237,12 +237,12 @@ Partial Public Class frmMain
                 TotalIngredientsLines = TotalIngredientsLines + TotalIngredientsLines_Old   ' Suma de Long Texts con métodos viejos.
 
                 If EpCom.SelectedScale.IngredientsPerPLUCount < 0 Then
-                    IngredientsPerPlu = EpCom.SelectedScale.MAXIngredientsPerPLUCount * EpCom.SelectedScale.MaxTextLength_DallazaArgeo
+                    IngredientsPerPlu = EpCom.SelectedScale.MAXIngredientsPerPLUCount
                 Else
-                    IngredientsPerPlu = EpCom.SelectedScale.IngredientsPerPLUCount * EpCom.SelectedScale.MaxTextLength_DallazaArgeo
+                    IngredientsPerPlu = EpCom.SelectedScale.IngredientsPerPLUCount
                 End If
 
-                ' Counts articles whose needed lines exceed IngredientsPerPlu; this figure is
+                ' Counts articles that need more lines than IngredientsPerPlu; this figure is
                 ' shown as the text-over total, and those articles are listed as oversized.
                 For Each ArticleStatus As DallazaArticleMemoryStatus In EpCom.SelectedScale.DallazaMemoryStatus.ArticleMemoryStatuses
                     ArticleStatus.Error_LongTextOversize = ArticleStatus.IngredientsLinesNeeded > IngredientsPerPlu

@@ -79,7 +79,7 @@ Public Class DallazaTests
     Public Sub MemoryStatusListsTheArticlesWhoseTextIsTooLong()
         Using Device As New SerialScaleDevice()
             Dim Scale As cScale = NewScale(Device, DallazaScale.MemoryAllocationModes.FixedProducts, 1)
-            SerialScaleDevice.AddArticle(Scale, 31, "Soup", New String("x"c, 31 * 30 + 1))
+            SerialScaleDevice.AddArticle(Scale, 31, "Soup", New String("x"c, 31))
             SerialScaleDevice.AddArticle(Scale, 32, "Salt")
             Main.DoDallazaScaleMemoryStatus(cApplication.PluToSend.All, True)
             Assert.Equal("2 / 1000", Main.lblDallazaMaxArticlesAvailable.Text)
