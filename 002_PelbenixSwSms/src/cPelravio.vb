@@ -388,7 +388,7 @@ Partial Public Class cPelravio
             Writing = DataType.Logo
 
             If Not Port.IsOpen Then
-                Port.PortName = "COM4"
+                Port.PortName = mPortName
                 Port.BaudRate = mBaudRate
                 Port.Parity = mParity
                 Port.DataBits = mDataBits

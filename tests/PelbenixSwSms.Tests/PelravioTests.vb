@@ -24,6 +24,9 @@ Public Class PelravioTests
                 Assert.Equal("PELRAVIO01", .ScaleVersion)
                 Assert.Equal(0L, .WriteLogo())
                 Assert.Equal(0L, .CloseScale())
+                ' With the port closed the logo opens the scale's own port again.
+                Assert.Equal(0L, .WriteLogo())
+                .CloseScale()
             End With
             Assert.Contains("<STX>4407<NUL><ETX>", Device.Log)
             Assert.Contains("<STX>7F198010011<NUL>FFFFFFFFFFFFFFFFFFF<NUL><ETX>", Device.Log)
