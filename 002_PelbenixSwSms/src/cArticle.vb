@@ -947,11 +947,16 @@ Public Class cArticle
     ''' </summary>
     Public Function Copy() As cArticle
         Try
-            ' MemberwiseClone is shallow. The copy shares mPLU, every label, the section,
-            ' family, fonts and scale objects, the text arrays, the ingredient lists and the
-            ' text block list with this instance. Setting Texts or Price on the copy therefore
-            ' also changes the package of the original.
-            Return MemberwiseClone()
+            ' MemberwiseClone is shallow. The copy shares every label, the section, family,
+            ' fonts and scale objects, the ingredient lists and the text block list with this
+            ' instance; its texts, their fonts and the package's text arrays are its own.
+            Dim Article As cArticle = CType(MemberwiseClone(), cArticle)
+            Article.mTexts = CType(mTexts.Clone(), String())
+            Article.mTextsFonts = CType(mTextsFonts.Clone(), Int64())
+            Article.mPLU.Desc = CType(mPLU.Desc.Clone(), String())
+            Article.mPLU.Desc2040 = CType(mPLU.Desc2040.Clone(), String())
+            Article.mPLU.FDesc = CType(mPLU.FDesc.Clone(), Int32())
+            Return Article
         Catch ex As Exception
             mOk = False
             iLog.SaveErrLog("cArticle.vb", "Copy", My.Computer.Name, My.User.Name, "0", "0", ex.Source, ex.Message, Nothing)

@@ -250,11 +250,11 @@ Public Class cArticles
                         ' Each product owns a fixed run of IngredientsPerPLUCount slots. For
                         ' example, with 4 per product, Index 3 owns slots 8 to 11.
                         IngredientsTargetPosition = (art.Index - 1) * mIngredientsPerPLUCount
-                        ' This clearing has no MAXIngredientsCount check. The list must hold at
-                        ' least Count * IngredientsPerPLUCount entries, or this throws and the
-                        ' call returns -1.
+                        ' The clearing stops at MAXIngredientsCount, where the loop below flags
+                        ' the overflow.
                         For B As Integer = 0 To mIngredientsPerPLUCount - 1
                             IngredientsSourcePosition = (IngredientsTargetPosition) + B
+                            If IngredientsSourcePosition > mMAXIngredientsCount - 1 Then Exit For
                             mIngredients.List(IngredientsSourcePosition).PluId = 0
                             mIngredients.List(IngredientsSourcePosition).PluNumber = 0
                             mIngredients.List(IngredientsSourcePosition).PluTextIndex = 0

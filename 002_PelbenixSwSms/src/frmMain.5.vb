@@ -242,6 +242,7 @@ Partial Public Class frmMain
             Initializing = False
             Debug.Print(ex.Message)
             Debug.Print(ex.StackTrace)
+            iLog.SaveErrLog("frmMain.vb", "frmMain_Load", My.Computer.Name, AppUser.Name, "0", "0", ex.Source, ex.Message, Nothing)
         End Try
     End Sub
     Private Sub tsBtnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsBtnExit.Click
